@@ -1,0 +1,4 @@
+Partial Class frmSettings
+    Inherits Telerik.WinControls.UI.RadForm
+
+End Class
