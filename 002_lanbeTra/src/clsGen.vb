@@ -27,6 +27,14 @@ Public Class clsGen
     '****************************************************************************************************
 
 
+    ' The application's details are kept once for every clsGen, since each class of the library makes its own.
+    Private Shared sAppName, sAppVER, sAppPath, sAppComp, sAppURL As String
+    Private ReadOnly Property LogFile As String
+        Get
+            Return sAppPath & "ErrLog.txt"
+        End Get
+    End Property
+
     Public Sub New()
         'This New Sub is called Automatically When the class is instantiated
     End Sub
