@@ -40,7 +40,14 @@ Namespace Global.ObleRa.Security.Encryption
         Public Shared Property Encoding As EncodingType = EncodingType.Hex
         Public Shared Property Key As String = ""
         Public Shared Property Content As String = ""
-        Public Shared Property CryptoException As Exception
+        Private Shared oException As Exception
+
+        ' The error of the last call that failed, Nothing after a success or Clear.
+        Public Shared ReadOnly Property CryptoException As Exception
+            Get
+                Return oException
+            End Get
+        End Property
 
         Public Shared ReadOnly Property IsHashAlgorithm As Boolean
             Get
@@ -85,17 +92,17 @@ Namespace Global.ObleRa.Security.Encryption
             Encoding = EncodingType.Hex
             Key = ""
             Content = ""
-            CryptoException = Nothing
+            oException = Nothing
         End Sub
 
         ' Runs one job; its result becomes Content, and a failure is kept in CryptoException.
         Private Shared Function Run(job As Func(Of String)) As Boolean
             Try
                 Content = job()
-                CryptoException = Nothing
+                oException = Nothing
                 Return True
             Catch ex As Exception
-                CryptoException = ex
+                oException = ex
                 Return False
             End Try
         End Function

@@ -1,0 +1,120 @@
+Imports NUnit.Framework
+Imports lanbeTra
+
+<TestFixture>
+Public Class LanbeTraTests
+
+    Private sDir As String
+
+    <SetUp>
+    Public Sub MakeFolder()
+        sDir = IO.Path.Combine(IO.Path.GetTempPath(), "LanbeTraTests", Guid.NewGuid().ToString("N")) & IO.Path.DirectorySeparatorChar
+        IO.Directory.CreateDirectory(sDir)
+    End Sub
+
+    <TearDown>
+    Public Sub RemoveFolder()
+        IO.Directory.Delete(sDir, True)
+    End Sub
+
+    <Test>
+    Public Sub AppDetailsAreSharedByEveryClsGen()
+        Dim cFirst As New clsGen With {.AppName = "Village Accounts", .AppPath = sDir}
+        Assert.That(New clsGen().AppName, [Is].EqualTo("Village Accounts"))
+        ' Msg with blnErrLog writes the line to the log file in AppPath.
+        Answer(Sub() cFirst.Msg("Disk full", False, True))
+        Assert.That(IO.Directory.GetFiles(sDir).Single(Function(f) IO.File.ReadAllText(f).Contains("Disk full")), [Is].Not.Null)
+    End Sub
+
+    <Test>
+    Public Sub CleansTextForSql()
+        Dim cGen As New clsGen
+        Assert.That(cGen.TrimQ(" O'Neil "), [Is].EqualTo("O`Neil"))
+        Assert.That(cGen.TrimQ(" O'Neil ", True, False), [Is].EqualTo("O'NEIL"))
+        Assert.That(cGen.TrimQ(DBNull.Value), [Is].EqualTo(""))
+        Assert.That(cGen.TrimD(""), [Is].EqualTo("NULL"))
+        Assert.That(cGen.TrimD("not a date"), [Is].EqualTo("NULL"))
+        Assert.That(cGen.TrimD(New Date(2020, 8, 15).ToShortDateString()), [Is].EqualTo(" DateValue('" & CDate(New Date(2020, 8, 15).ToShortDateString()) & "') "))
+    End Sub
+
+    <Test>
+    Public Sub KeepsOnlyTheWantedCharacters()
+        Dim cGen As New clsGen
+        Assert.That(cGen.OnlyInteger("12 a-3"), [Is].EqualTo("123"))
+        Assert.That(cGen.OnlyAlphabet("A-12 b"), [Is].EqualTo("Ab"))
+        Assert.That(cGen.OnlySFNo("12/3A"), [Is].EqualTo("12/3"))
+        Assert.That(cGen.AddSlash("C:\Data"), [Is].EqualTo("C:\Data\"))
+        Assert.That(cGen.AddSlash("C:\Data\"), [Is].EqualTo("C:\Data\"))
+        Assert.That(cGen.IsUnicode("café"), [Is].True)
+        Assert.That(cGen.IsUnicode("g[d;ir"), [Is].False)
+    End Sub
+
+    <Test>
+    Public Sub SpellsAmountsInIndianGrouping()
+        Dim sWords As String = New clsGen().SpellNumber("123456789")
+        Assert.That(sWords.Trim(), [Is].EqualTo("Rupees Twelve Crores Thirty Four Lakhs Fifty Six Thousand Seven Hundred Eighty Nine Only"))
+        Assert.That(New clsGen().SpellNumber("1000000000"), [Is].EqualTo("Digit exceed Maximum limit"))
+    End Sub
+
+    <Test>
+    Public Sub WritesNumbersInWords()
+        Dim cWord As New NumtoWord
+        Assert.That(cWord.GetNumberWords(1234567), [Is].EqualTo("one million two hundred and thirty-four thousand five hundred and sixty-seven"))
+        Assert.That(cWord.GetNumberWords(12.5D), [Is].EqualTo("twelve point five"))
+        Assert.That(cWord.GetDigitWords(407), [Is].EqualTo("four zero seven"))
+    End Sub
+
+    <Test>
+    Public Sub WorksWithFilesAndFolders()
+        Dim cF As New clsFileOP
+        Dim sSub As String = sDir & "Exported"
+        Assert.That(cF.CreateDirectory(sSub), [Is].True)
+        Assert.That(cF.FolderIsExists(sSub), [Is].True)
+        cF.Write_Text_File(sSub & "/a.txt", "line 1", False)
+        cF.Write_Text_File(sSub & "/a.txt", "line 2", True)
+        Assert.That(cF.Read_Text_File(sSub & "/a.txt"), [Is].EqualTo("line 1" & vbNewLine & "line 2" & vbNewLine))
+        cF.CopyFile(sSub & "/a.txt", sSub & "/b.txt")
+        Assert.That(cF.FileIsExists(sSub & "/b.txt"), [Is].True)
+        Assert.That(cF.FileInUse(sSub & "/b.txt"), [Is].False)
+        Using IO.File.Open(sSub & "/b.txt", IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None)
+            Assert.That(cF.FileInUse(sSub & "/b.txt"), [Is].True)
+        End Using
+        cF.DeleteFiles(sSub, "*.txt")
+        Assert.That(IO.Directory.GetFiles(sSub), [Is].Empty)
+    End Sub
+
+    <Test>
+    Public Sub ZipsAFolderAndUnzipsIt()
+        Dim cZip As New clsZip
+        IO.Directory.CreateDirectory(sDir & "src/inner")
+        IO.File.WriteAllText(sDir & "src/one.txt", "1")
+        IO.File.WriteAllText(sDir & "src/inner/two.txt", "2")
+        cZip.ZipIT_New(sDir & "pack.zip", sDir & "src", "*.*", "", "pass")
+        cZip.UnZipIT_New(sDir & "pack.zip", sDir & "out", "pass")
+        Assert.That(IO.File.ReadAllText(sDir & "out/two.txt"), [Is].EqualTo("2"))
+        cZip.UnZipIT_New(sDir & "pack.zip", sDir & "one", "pass", "one.txt")
+        Assert.That(IO.Directory.GetFiles(sDir & "one").Select(Function(f) IO.Path.GetFileName(f)), [Is].EqualTo({"one.txt"}))
+    End Sub
+
+    <Test>
+    Public Sub EncryptsAndDecryptsPreferenceFiles()
+        Dim cLic As New clsLic
+        IO.File.WriteAllText(sDir & "pref.ini", "[Pref]" & vbNewLine & "Line1=Update Tbl_Pref Set UOM = 1")
+        Assert.That(cLic.Encrypt_Decrypt_File(sDir & "pref.ini", sDir & "pref.enc", True), [Is].True)
+        Assert.That(IO.File.ReadAllText(sDir & "pref.enc"), Does.Not.Contain("Tbl_Pref"))
+        Assert.That(cLic.Encrypt_Decrypt_File(sDir & "pref.enc", sDir & "back.ini", False), [Is].True)
+        Assert.That(IO.File.ReadAllText(sDir & "back.ini"), Does.Contain("Update Tbl_Pref Set UOM = 1"))
+    End Sub
+
+    <Test>
+    Public Sub HashesAndRefusesAWrongLicenceKey()
+        Dim cLic As New clsLic
+        Assert.That(cLic.Encrypt_OR_Decrypt("abc"), [Is].EqualTo("A9993E364706816ABA3E25717850C26C9CD0D89D"))
+        Assert.That(cLic.Encrypt_OR_Decrypt("abc", True), [Is].EqualTo(""))
+        Assert.That(cLic.Encrypt_OR_Decrypt("  "), [Is].EqualTo(""))
+        Dim blnValid As Boolean = True
+        Answer(Sub() blnValid = cLic.IsValidLicenseKey("0123456789ABCDEF"))
+        Assert.That(blnValid, [Is].False)
+    End Sub
+
+End Class
