@@ -382,6 +382,7 @@ Namespace Telerik.WinControls.UI
         Public Property ViewDefinition As IGridViewDefinition = New TableViewDefinition()
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
+            ' Settings reach the grid as they are set; EndInit applies the edit flags once more.
         End Sub
 
         ''' <summary>The designer has set every value: the edit flags reach the grid together.</summary>
