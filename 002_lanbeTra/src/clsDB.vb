@@ -356,6 +356,8 @@ Public Class clsDB
                         cGen.Msg(ex.Message, False, False, "")
                     End If
             End Select
+        Catch ex As Exception When System.Text.RegularExpressions.Regex.IsMatch(ex.Message, "already exists|no such (table|column|view)|duplicate column|syntax error", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+            cmd2 = Nothing
         Catch ex As Exception
             cmd2 = Nothing
             If blnMsg Then
