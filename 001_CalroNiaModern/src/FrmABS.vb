@@ -488,6 +488,15 @@ Public Class FrmABS
 
     End Sub
 
+    ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdDet_CellFormatting gives the cells.
+    ''' </summary>
+    Private Sub grdDet_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs)
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+    End Sub
+
     Private Sub grdDet_ViewCellFormatting(ByVal sender As Object, ByVal e As CellFormattingEventArgs) Handles grdActual.ViewCellFormatting, grdModify.ViewCellFormatting
         Dim thisFnt As Font = New Font(New FontFamily("Diamond"), 9.0F, FontStyle.Regular)
 

@@ -112,7 +112,7 @@ Public Class FrmAdangalExport
     Private Sub txtPunchai_LostFocus(sender As Object, e As EventArgs) Handles txtPunchai.LostFocus
         ' A trailing comma means a survey number is missing after it, so focus is sent back to the
         ' box.
-        If Right(Trim(txtPunchai.Text), 1) = "," Then
+        If Strings.Right(Trim(txtPunchai.Text), 1) = "," Then
             Msg("Missing Survey Nos in Punchai. Please Check !!!", False,, True)
             txtPunchai.Focus()
         End If
@@ -120,7 +120,7 @@ Public Class FrmAdangalExport
 
 
     Private Sub txtNanchai_LostFocus(sender As Object, e As EventArgs) Handles txtNanchai.LostFocus
-        If Right(Trim(txtNanchai.Text), 1) = "," Then
+        If Strings.Right(Trim(txtNanchai.Text), 1) = "," Then
             Msg("Missing Survey Nos in Nanchai. Please Check !!!", False,, True)
             txtNanchai.Focus()
         End If

@@ -291,9 +291,9 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub btnExtractor_Click(sender As System.Object, e As System.EventArgs) Handles btnExtractor.Click
-        frmExt.MdiParent = Me
-        frmExt.Show()
-        frmExt.BringToFront()
+        FrmExec.MdiParent = Me
+        FrmExec.Show()
+        FrmExec.BringToFront()
     End Sub
 
     Private Sub FrmMain_Closed(sender As Object, e As System.EventArgs) Handles MyBase.Closed

@@ -210,7 +210,7 @@ Partial Public Class FrmMain
         MoonPDFViewer()
     End Sub
     Private Sub MoonPDFViewer()
-        Dim Ofd As New Microsoft.Win32.OpenFileDialog
+        Dim Ofd As New OpenFileDialog
         With Ofd
             .CheckFileExists = True
             .CheckPathExists = True
@@ -220,8 +220,8 @@ Partial Public Class FrmMain
             .Title = "Select any PDF Adangal to Preview"
             .FileName = ""
 
-            ' This dialog returns a nullable Boolean, and only True means a file was picked.
-            Dim blnOk As Boolean? = Ofd.ShowDialog
+            ' Only OK means a file was picked.
+            Dim blnOk As Boolean? = (Ofd.ShowDialog = DialogResult.OK)
             If blnOk = True Then
                 If Trim(.FileName) <> "" Then
                     Dim cOP As New clsFileOP

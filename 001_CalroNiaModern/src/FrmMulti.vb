@@ -53,6 +53,15 @@ Public Class FrmMulti
         e.CellElement.Font = ft
     End Sub
 
+    ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdStruct_CellFormatting gives the cells.
+    ''' </summary>
+    Private Sub grdStruct_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs) Handles grdStruct.CellEditorInitialized
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+    End Sub
+
     Private Sub grdMem_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdStruct.ViewCellFormatting
         Dim ft = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         If TypeOf (e.CellElement) Is GridHeaderCellElement Then

@@ -57,7 +57,7 @@ Public Class FrmMultiDelete
             Exit Sub
         End If
         blnAdangalDeleted = True
-        If blnMsg Then TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, "")
+        If blnMsg Then Invoke(Sub() TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, ""))
     End Sub
     Private Sub BMemo_Delete(Optional blnMsg As Boolean = True)
         Dim StrQry1 As String = ""
@@ -79,7 +79,7 @@ Public Class FrmMultiDelete
             Exit Sub
         End If
         blnBMemoDeleted = True
-        If blnMsg Then TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, "")
+        If blnMsg Then Invoke(Sub() TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, ""))
     End Sub
 
     Private Sub ARegDelete()
@@ -92,7 +92,7 @@ Public Class FrmMultiDelete
         End If
         If Not blnNatham Then AdangalDelete(False)
         blnARegDeleted = True
-        TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, "")
+        Invoke(Sub() TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, ""))
     End Sub
 
     Private Sub txtSFNo_TextChanged(sender As Object, e As EventArgs) Handles txtSFNo.TextChanged

@@ -8,9 +8,6 @@ Imports lanbeTra
 Partial Public Class frmWait
     Inherits Telerik.WinControls.UI.RadForm
 
-    Private iRow As Integer
-    Private iASC As Integer
-
     Private Sub AdangalExport_NewMethod()
 
         Dim iSno As Integer = 1

@@ -67,8 +67,10 @@ Partial Public Class frm1A
         ' cultivation month in the first half. So CropMonth 3 with CultMon 9 is reset to 0.
         cDB.UpdateDB("Update Tbl_Adangal_CropNew Set CultMon = 0  WHERE (CropMonth < " & IIf(blnFromJuly, "7", "4") & ") and (CultMon > " & IIf(blnFromJuly, "6", "3") & ") ", CN)
 
-        ' Runs before LoadCrops, so rows matched through qry1A_err never reach the grid.
-        cDB.UpdateDB("Delete from Tbl_Adangal_CropNew WHERE SF_No IN (select Tbl_Adangal_CropNew.SF_No from qry1A_err) ", CN, True)
+        ' Runs before LoadCrops, so the rows qry1A_err lists (crop rows whose survey number has no
+        ' QryAdangal row) never reach the grid. Its own SF_No columns can't be named here: a
+        ' Tbl_Adangal_CropNew.SF_No in the subquery binds to the outer row and deleted every row.
+        cDB.UpdateDB("Delete from Tbl_Adangal_CropNew WHERE NOT EXISTS (select QryAdangal.SF_No from QryAdangal Where QryAdangal.SF_No = Tbl_Adangal_CropNew.SF_No) ", CN, True)
 
         LoadCrops()
 

@@ -267,6 +267,20 @@ Partial Public Class frmAdangalEdit
             e.CellElement.Font = fNewFont
         End If
     End Sub
+
+    ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdMem_CellFormatting and grdCrops_CellFormatting give their columns.
+    ''' </summary>
+    Private Sub grdCrops_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs) Handles grdCrops.CellEditorInitialized, grdStruct.CellEditorInitialized
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        If sender Is grdStruct Or e.ColumnIndex = 2 Or e.ColumnIndex = 3 Then
+            oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Else
+            ' One editor serves every column, so the other columns drop the font again.
+            oElement.ResetValue(Telerik.WinControls.VisualElement.FontProperty, Telerik.WinControls.ValueResetFlags.Local)
+        End If
+    End Sub
     Private Sub grdCrops_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrops.ViewCellFormatting
         Dim fNewFont As New System.Drawing.Font(New System.Drawing.FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
         If TypeOf e.CellElement Is Telerik.WinControls.UI.GridHeaderCellElement Then

@@ -41,8 +41,8 @@ Partial Public Class frmAdangalView
         exportengine.ExportViewDefinition = True
         exportengine.ExportGroupedColumns = True
         exportengine.ExportGroupedColumns = True
-        exportengine.HiddenRowOption = Telerik.WinControls.UI.Export.HiddenOption.ExportAlways
-        exportengine.HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.ExportAlways
+        exportengine.HiddenRowOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport
+        exportengine.HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport
         exportengine.ChildViewExportMode = CType(3, Telerik.WinControls.UI.Export.ChildViewExportMode)
         exportengine.RunExport(FilePath, rendererengine)
 
@@ -112,8 +112,8 @@ Partial Public Class frmAdangalView
         exportengine.ExportViewDefinition = True
         exportengine.ExportGroupedColumns = True
         exportengine.ExportGroupedColumns = True
-        exportengine.HiddenRowOption = Telerik.WinControls.UI.Export.HiddenOption.ExportAlways
-        exportengine.HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.ExportAlways
+        exportengine.HiddenRowOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport
+        exportengine.HiddenColumnOption = Telerik.WinControls.UI.Export.HiddenOption.DoNotExport
         exportengine.ChildViewExportMode = CType(3, Telerik.WinControls.UI.Export.ChildViewExportMode)
         exportengine.RunExport(FilePath, rendererengine)
 

@@ -61,6 +61,20 @@ Public Class frmBills
         End Select
     End Sub
 
+    ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdChitta_CellFormatting gives the name columns.
+    ''' </summary>
+    Private Sub grdChitta_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs)
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        If Array.IndexOf(New String() {"ownername", "ben_name", "encname", "classname", "cname", "encroach"}, e.Column.Name.ToLower) >= 0 Then
+            oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Else
+            ' One editor serves every column, so the other columns drop the font again.
+            oElement.ResetValue(Telerik.WinControls.VisualElement.FontProperty, Telerik.WinControls.ValueResetFlags.Local)
+        End If
+    End Sub
+
     Private Sub grdChitta_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdChitta.ViewCellFormatting, grdDet.ViewCellFormatting, grdBMem.ViewCellFormatting, grdBill.ViewCellFormatting, grdBills.ViewCellFormatting
         Dim myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 

@@ -60,6 +60,15 @@ Public Class frmChittaa
         e.CellElement.Font = oFont
     End Sub
 
+    ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdName_CellFormatting gives the cells.
+    ''' </summary>
+    Private Sub grdName_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs)
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+    End Sub
+
 #End Region
 
 #Region " Form Events "

@@ -281,7 +281,6 @@ Public Class frmConfig
 
         End If
 
-        frmSplash.Close()
         frmLogin.Close()
     End Sub
 
@@ -385,6 +384,7 @@ Public Class frmConfig
         Next
         cIni.IniSave(sINI, "Village", "Nos", vCnt)
         cIni.IniSave(sINI, "DB", "Configured", "1")
+        blnConfig = False
     End Sub
 
     ''' <summary>

@@ -107,6 +107,20 @@ Public Class frmEncDet
     End Sub
 
     ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdEnc_CellFormatting and grdCrops_CellFormatting give their columns.
+    ''' </summary>
+    Private Sub grdCrops_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs)
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        If (sender Is grdEnc And e.ColumnIndex = 0) Or (sender Is grdCrops And (e.ColumnIndex = 2 Or e.ColumnIndex = 3)) Then
+            oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Else
+            ' One editor serves every column, so the other columns drop the font again.
+            oElement.ResetValue(Telerik.WinControls.VisualElement.FontProperty, Telerik.WinControls.ValueResetFlags.Local)
+        End If
+    End Sub
+
+    ''' <summary>
     ''' Disposing on close means this instance can't be shown again.
     ''' </summary>
     Private Sub frmEncDet_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed

@@ -231,15 +231,15 @@ Partial Public Class frmSettings
     End Sub
 
     Private Sub btnPref_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPref.Click
-        Dim dlg As New Microsoft.Win32.OpenFileDialog
+        Dim dlg As New OpenFileDialog
         dlg.CheckFileExists = True
         dlg.CheckPathExists = True
         dlg.Filter = "CalroNia Preference File(s)|*.pref"
         dlg.Title = "Select CalroNia Preference File"
 
         dlg.FileName = ""
-        ' The WPF dialog returns a nullable Boolean, so only an explicit True counts as a choice.
-        If dlg.ShowDialog = True Then
+        ' Only OK counts as a choice; Cancel keeps the earlier file.
+        If dlg.ShowDialog = DialogResult.OK Then
             If Trim(dlg.FileName) <> "" Then
                 txtPref.Text = dlg.FileName
             End If

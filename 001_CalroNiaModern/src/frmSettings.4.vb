@@ -1,6 +1,5 @@
 Option Compare Text
 
-Imports System.Data.Common
 Imports Telerik.WinControls.UI
 
 Partial Public Class frmSettings
@@ -153,29 +152,5 @@ Partial Public Class frmSettings
     Private Sub btnAddIn_Click(sender As Object, e As EventArgs) Handles btnAddIn.Click, btnLoadAddIn.Click
         SaveReg()
     End Sub
-
-    ' Runs one statement with its values as parameters on the connection cDB points at.
-    Private Function RunParamSQL(ByVal sSQL As String, ParamArray oValues() As Object) As Boolean
-        Try
-            If CN.State = ConnectionState.Open Then CN.Close()
-            CN.ConnectionString = cDB.ConnectionString
-            CN.Open()
-            Using cmd As DbCommand = CN.CreateCommand()
-                cmd.CommandText = sSQL
-                For Each oValue As Object In oValues
-                    Dim p As DbParameter = cmd.CreateParameter()
-                    p.Value = oValue
-                    cmd.Parameters.Add(p)
-                Next
-                cmd.ExecuteNonQuery()
-            End Using
-            Return True
-        Catch ex As Exception
-            MsgErr(ex.Message, "")
-            Return False
-        Finally
-            CN.Close()
-        End Try
-    End Function
 
 End Class

@@ -50,6 +50,20 @@ Public Class frmThandal
         End Select
 
     End Sub
+
+    ''' <summary>
+    ''' Gives the cell's editor the Diamond font that grdDet_CellFormatting gives the owner and payer columns.
+    ''' </summary>
+    Private Sub grdDet_CellEditorInitialized(sender As Object, e As GridViewCellEventArgs)
+        Dim oElement As Telerik.WinControls.VisualElement = TryCast(TryCast(CType(sender, RadGridView).ActiveEditor, BaseInputEditor)?.EditorElement, Telerik.WinControls.VisualElement)
+        If oElement Is Nothing Then Exit Sub
+        If e.Column.Name.ToLower = "colowner" Or e.Column.Name.ToLower = "colpayer" Then
+            oElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Else
+            ' One editor serves every column, so the other columns drop the font again.
+            oElement.ResetValue(Telerik.WinControls.VisualElement.FontProperty, Telerik.WinControls.ValueResetFlags.Local)
+        End If
+    End Sub
     Private Sub frmThandal_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         Me.Dispose()
     End Sub

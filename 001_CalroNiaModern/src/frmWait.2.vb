@@ -306,7 +306,7 @@ Partial Public Class frmWait
             strCon = String.Format(strCon, strFile)
             Dim ssql As String = ""
 
-            Dim cnExcel As New OleDbConnection
+            Dim cnExcel As System.Data.Common.DbConnection = System.Data.Common.DbProviderFactories.GetFactory(ConfigurationManager.ConnectionStrings("MyExcell").ProviderName).CreateConnection()
             cnExcel.ConnectionString = strCon
             cnExcel.Open()
 
@@ -314,7 +314,7 @@ Partial Public Class frmWait
             ' adding to them.
             cDB.UpdateDB("Delete from OnlineDataN", CN, True)
 
-            Dim cmdExcel As New OleDbCommand("Select * FROM [AReg_New$] ", cnExcel)
+            Dim cmdExcel As System.Data.Common.DbCommand = cnExcel.CreateCommand() : cmdExcel.CommandText = "Select * FROM [AReg_New$] "
             dt.Load(cmdExcel.ExecuteReader())
 
             CopyToAccess(dt, "OnlineDataN")
@@ -347,7 +347,7 @@ Partial Public Class frmWait
             strCon = String.Format(strCon, strFile)
             Dim ssql As String = ""
 
-            Dim cnExcel As New OleDbConnection
+            Dim cnExcel As System.Data.Common.DbConnection = System.Data.Common.DbProviderFactories.GetFactory(ConfigurationManager.ConnectionStrings("MyExcell").ProviderName).CreateConnection()
             cnExcel.ConnectionString = strCon
             cnExcel.Open()
 
@@ -358,7 +358,7 @@ Partial Public Class frmWait
             Dim dt As New DataTable
             Dim dtExcel As New DataTable
 
-            Dim cmdExcel As New OleDbCommand("Select * FROM [Chitta_New$] ", cnExcel)
+            Dim cmdExcel As System.Data.Common.DbCommand = cnExcel.CreateCommand() : cmdExcel.CommandText = "Select * FROM [Chitta_New$] "
             dt.Load(cmdExcel.ExecuteReader())
             CopyToAccess(dt, "OnlineChittaN")
 

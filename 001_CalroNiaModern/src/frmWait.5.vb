@@ -28,10 +28,10 @@ Partial Public Class frmWait
             Dim intIDX As Integer = cDB.GenMaxCode(CN, "Select Max(Class_ID) from Tbl_Class", 1, "")
             Dim sClass As String = ""
 
-            Dim oleCon As New OleDb.OleDbConnection
+            Dim oleCon As System.Data.Common.DbConnection = System.Data.Common.DbProviderFactories.GetFactory(ConfigurationManager.ConnectionStrings("MyExcell").ProviderName).CreateConnection()
             oleCon.ConnectionString = cnExl
             oleCon.Open()
-            Dim oleAdp As New OleDbCommand("Select * FROM [AReg_New$] ", oleCon)
+            Dim oleAdp As System.Data.Common.DbCommand = oleCon.CreateCommand() : oleAdp.CommandText = "Select * FROM [AReg_New$] "
 
             dt.Load(oleAdp.ExecuteReader())
             CopyToAccess(dt, "OnlineData")

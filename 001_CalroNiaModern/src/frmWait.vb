@@ -253,7 +253,7 @@ Partial Public Class frmWait
         ' iD_Adangal is 2, only names ending in Adangall.pdf are used.
         sArray = My.Computer.FileSystem.GetFiles(sTemplateDir & "Adangal\" & VillCode,
                                                      FileIO.SearchOption.SearchTopLevelOnly,
-                                                     {"*" & Fasli & IIf(iD_Adangal = 2, "*Adangall.pdf", "*.pdf")})
+                                                     {CStr("*" & Fasli & IIf(iD_Adangal = 2, "*Adangall.pdf", "*.pdf"))})
         oPDF = New Document()
         Try
             ' FileMode.Create overwrites any earlier output of the same name.

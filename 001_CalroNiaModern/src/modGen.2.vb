@@ -36,6 +36,7 @@ Partial Module modGen
             District = cGen.TrimQ(dRow("District"), False, False)
             DistrictE = cGen.TrimQ(dRow("DistrictE"), False, False)
             dbVersion = cGen.TrimQ(dRow("PrefCode"), False, False)
+            blnOnlineRecs = Val(cGen.TrimQ(dRow("OnlineRec"), False, True)) > 0
         End If
         dRow = Nothing
 

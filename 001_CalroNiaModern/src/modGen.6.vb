@@ -13,7 +13,7 @@ Module modGen
     ''' <summary>
     ''' Shared connection used by every helper here. It must be open before they are called.
     ''' </summary>
-    Public CN As OleDbConnection
+    Public CN As System.Data.Common.DbConnection
     Public cGen As lanbeTra.clsGen
     Public cDB As lanbeTra.clsDB
     Public dbFile As String

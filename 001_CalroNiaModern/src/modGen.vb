@@ -342,7 +342,7 @@ Partial Module modGen
 
             ' Spaces are removed from the app name for the DSN, so "App Name" becomes "AppName".
             Dim DSNName As String = Text.RegularExpressions.Regex.Replace(cGen.AppName, "[ ]", "")
-            cDB.RegDSN(lanbeTra.clsDB.DSN_Action.Register, DSNName, dbFile, "", My.Application.Info.Description.Trim, "Microsoft Access Driver (*.mdb)")
+            cDB.RegDSN(lanbeTra.clsDB.DSN_Action.ODBC_USER_DSN, DSNName, dbFile, "", My.Application.Info.Description.Trim, "Microsoft Access Driver (*.mdb)")
 
             InitPref()
 

@@ -4,7 +4,7 @@ Public Class clsFileOP
     Dim cGen As New clsGen
     Sub OpenFolder(sFolder As String)
         If FolderIsExists(sFolder) Then
-            Process.Start("explorer.exe", Trim(sFolder))
+            Process.Start("explorer.exe", """" & Trim(sFolder).Replace("\", Path.DirectorySeparatorChar) & """")
         End If
     End Sub
     ''' <summary>
@@ -12,7 +12,7 @@ Public Class clsFileOP
     ''' </summary>
     Sub OpenFile(sFile As String)
         If FileIsExists(sFile) Then
-            Process.Start(sFile)
+            Process.Start("explorer.exe", """" & sFile.Replace("\", Path.DirectorySeparatorChar) & """")
         End If
     End Sub
     Sub OpenFile(sFile As String, sArguments As String)

@@ -105,7 +105,8 @@ Public Class clsGen
 
     Public Function GetWinSysDir() As String
         Dim sDirectory As String
-        sDirectory = Environment.SystemDirectory
+        ' Mono has no system folder (""): the stand-in programs' System32 folder beside the program serves.
+        sDirectory = If(Environment.SystemDirectory <> "", Environment.SystemDirectory, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "System32"))
         GetWinSysDir = AddSlash(sDirectory)
     End Function
 
@@ -507,7 +508,7 @@ Public Class clsGen
             If Trim(sWebsite) = "" Then
             Else
                 ' With a URL this opens the default handler. Errors are shown, not rethrown.
-                System.Diagnostics.Process.Start(sWebsite)
+                System.Diagnostics.Process.Start("explorer.exe", """" & sWebsite & """")
             End If
 
         Catch ex As Exception

@@ -26,10 +26,11 @@ Public Class clsINI
                               ByVal lpString As String,
                               ByVal lpFileName As String) As Integer
 
+    ' LPStr lets Nothing through as NULL under Mono too (its write-back of a VB ByVal String fails on Nothing).
     Private Declare Ansi Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringA" (
                               ByVal lpApplicationName As String,
-                              ByVal lpKeyName As String,
-                              ByVal lpString As String,
+                              <MarshalAs(UnmanagedType.LPStr)> ByVal lpKeyName As String,
+                              <MarshalAs(UnmanagedType.LPStr)> ByVal lpString As String,
                               ByVal lpFileName As String) As Integer
 
     ''' <summary>
