@@ -435,7 +435,7 @@ Partial Public Class frmAdangalView
 
     Private Sub mnu7Part1_Click(sender As Object, e As EventArgs) Handles mnu7Part1.Click
         ExportBMemo("7Part1", "fpuhk fzf;F vz; 7 - gFjp 1",
-                    "Select Sl_No, BMemNo, SF_No, ClassName, Ext, A_Tharam, A_Theervai, EncName, Encroach, StExtt + CropExtt AS EncExt from QryBMemo_Det",
+                    "Select Sl_No, BMemNo, SF_No, ClassName, Ext, A_Tharam, A_Theervai, EncName, Encroach, StExtt + CropExtt AS EncExt from QryBMemo_Det Where StExtt + CropExtt > 0",
                     "SF_No", "Sl_No, Val(SF_No), SF_No, EncNo",
                     "t.vz;, gp-bkBkh vz;, ru;Bt vz;, jd;ik, gug;g[, juk;, jPu;it, Mf;ukzjhuu; bgau;, Mf;ukzk;, Mf;ukzg;gug;g[")
     End Sub
@@ -461,7 +461,7 @@ Partial Public Class frmAdangalView
     Private Sub ExportBMemo(ByVal sFile As String, ByVal sTitle As String, ByVal sSQL As String, ByVal sSFField As String,
                             ByVal sOrder As String, ByVal sCaptions As String)
         Dim lst As List(Of String) = CheckedSFNos()
-        If lst.Count > 0 Then sSQL &= " Where " & sSFField & " IN (" & String.Join(",", lst.Select(Function(s) "?")) & ")"
+        If lst.Count > 0 Then sSQL &= IIf(sSQL.Contains(" Where "), " and ", " Where ") & sSFField & " IN (" & String.Join(",", lst.Select(Function(s) "?")) & ")"
         Dim dt As DataTable = ParamData(sSQL & " Order by " & sOrder, lst.ToArray())
         If dt.Rows.Count = 0 Then
             Msg("No Details found to Export !", False, "", True)

@@ -141,6 +141,8 @@ Partial Module modGen
         frmConfig.ShowInTaskbar = blnConfig
         ' ShowDialog blocks, so the status text is cleared only after the dialog closes.
         frmConfig.ShowDialog()
+        ' Under Mono a modal dialog that ends by hiding itself leaves the main window disabled.
+        FrmMain.Enabled = True
         StatusMsg("")
     End Sub
 

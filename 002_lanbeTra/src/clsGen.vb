@@ -543,7 +543,8 @@ Public Class clsGen
     End Function
 
     Public Function IsOnlineNow() As Boolean
-        Dim objURL As New System.Uri("http://www.google.com/")
+        ' The address asked can be set in the program's settings (OnlineCheckUrl).
+        Dim objURL As New System.Uri(If(System.Configuration.ConfigurationManager.AppSettings("OnlineCheckUrl"), "http://www.google.com/"))
         Dim objWebReq As System.Net.WebRequest
         objWebReq = System.Net.WebRequest.Create(objURL)
         Dim objResp As System.Net.WebResponse = Nothing

@@ -46,6 +46,14 @@ Public Class clsHardware
     ''' </summary>
     Public Function GetHardDiskSerial() As String
         Dim sHardSerial As String = String.Empty
+        ' Mono has no WMI: there the IDE (ATA) disks are listed by Linux as /dev/disk/by-id/ata-<model>_<serial>.
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            If Not IO.Directory.Exists("/dev/disk/by-id") Then Return sHardSerial
+            For Each sDisk As String In IO.Directory.GetFiles("/dev/disk/by-id", "ata-*").OrderBy(Function(s) s)
+                If Not sDisk.Contains("-part") Then Return Trim(sDisk.Substring(sDisk.LastIndexOf("_") + 1))
+            Next
+            Return sHardSerial
+        End If
         Dim objQuery As New ManagementObjectSearcher("select * from Win32_DiskDrive where InterfaceType = 'IDE'")
         For Each mObj As System.Management.ManagementBaseObject In objQuery.Get
             If mObj("MediaType").ToString.Trim.ToLower.Contains("fixed") Then
