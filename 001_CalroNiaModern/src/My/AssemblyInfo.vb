@@ -6,3 +6,5 @@ Imports System.Reflection
 <Assembly: AssemblyCompany("CalroNia")>
 <Assembly: AssemblyProduct("CalroNia Modern")>
 <Assembly: AssemblyVersion("1.0.0.0")>
+' The tests reach the module's values and routines as the forms do.
+<Assembly: Runtime.CompilerServices.InternalsVisibleTo("Tests")>
