@@ -96,9 +96,12 @@ Partial Public Class frm1A
         ' DefaultButton2 makes No the default answer, so pressing Enter does not delete.
         If MsgBox("Are you sure to Delete " & lRows.Count & " Crop Entries ?" & vbCrLf & "S.F.No - " & sSFNos, MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation + MsgBoxStyle.DefaultButton2, cGen.AppName) = vbNo Then Exit Sub
 
+        ' The crop column is found in the list's table, whose names ignore case (the query names it
+        ' CropID, the saved query CropId); the grid's columns stand in the table's order.
+        Dim iCrop As Integer = CType(grdCrop.DataSource, DataTable).Columns("CropID").Ordinal
         For Each oRow As GridViewRowInfo In lRows
             If Not RunParamSQL("Delete from Tbl_Adangal_CropNew Where SF_No = ? and CropIDx = ? and Bogam = ? and CropMonth = ?",
-                               cGen.TrimQ(oRow.Cells("SF_No").Value, False, True), CInt(Val(oRow.Cells("CropID").Value)),
+                               cGen.TrimQ(oRow.Cells("SF_No").Value, False, True), CInt(Val(oRow.Cells(iCrop).Value)),
                                CInt(Val(oRow.Cells("Bogam").Value)), CInt(Val(oRow.Cells("Monthh").Value))) Then Exit Sub
         Next
 

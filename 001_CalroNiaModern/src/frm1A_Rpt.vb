@@ -265,7 +265,7 @@ Partial Public Class frm1A
             If dt.Rows.Count > 0 Then
                 If iCmd = 1 Then
                     SetBorder(xlSheet, lRow)
-                    .Range("D" & lRow & ": F" & lRow).Merge()
+                    .Range("D" & lRow & ":F" & lRow).Merge()
                     .Range("D" & lRow).Value = "gapu; rhFgo bjhFg;g[ tptuk;"
                     .Range("D" & lRow).Font.Bold = True
                     .Range("D" & lRow).Font.UnderlineType = DevExpress.Spreadsheet.UnderlineType.Single

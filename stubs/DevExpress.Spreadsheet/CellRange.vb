@@ -1,6 +1,7 @@
 ' Stand-in for the DevExpress spreadsheet engine: cell ranges, their values, formulas and formats,
 ' built on EPPlus 4.5.3.3.
 Imports System.Globalization
+Imports System.Text.RegularExpressions
 Imports OfficeOpenXml
 Imports OfficeOpenXml.Style
 
@@ -88,8 +89,26 @@ Namespace DevExpress.Spreadsheet
                 Else
                     R.Formula = body
                 End If
+                ' Excel sizes a SUMIF's sum range like its criteria range; EPPlus needs both the same size.
+                For Each c As ExcelRangeBase In R
+                    If SumIfRx.IsMatch(c.Formula) Then c.Formula = SumIfRx.Replace(c.Formula, AddressOf SizeSumRange)
+                Next
             End Set
         End Property
+
+        Private Shared ReadOnly SumIfRx As New Regex("SUMIF\((\$?[A-Z]+\$?\d+:\$?[A-Z]+\$?\d+),(""(?:[^""]|"""")*""|[^,()]+),(\$?[A-Z]+\$?\d+)(?::\$?[A-Z]+\$?\d+)?\)", RegexOptions.IgnoreCase)
+
+        Private Shared Function SizeSumRange(ByVal m As Match) As String
+            Dim oCrit As New ExcelAddress(m.Groups(1).Value.Replace("$", ""))
+            Dim oSum As New ExcelAddress(m.Groups(3).Value.Replace("$", ""))
+            Dim sSum As String = m.Groups(3).Value & ":" & ExcelCellBase.GetAddress(oSum.Start.Row + oCrit.Rows - 1, oSum.Start.Column + oCrit.Columns - 1)
+            Dim sCrit As String = m.Groups(2).Value
+            ' EPPlus takes no wildcard after "<>": what does not match is the whole less what does.
+            If sCrit.StartsWith("""<>") AndAlso (sCrit.Contains("*") OrElse sCrit.Contains("?")) Then
+                Return "(SUM(" & sSum & ")-SUMIF(" & m.Groups(1).Value & ",""" & sCrit.Substring(3) & "," & sSum & "))"
+            End If
+            Return "SUMIF(" & m.Groups(1).Value & "," & sCrit & "," & sSum & ")"
+        End Function
 
         ''' <summary>Empties values and formulas; formats stay.</summary>
         Public Sub ClearContents()

@@ -26,7 +26,7 @@ Friend NotInheritable Class JetSql
     Private Const RO As RegexOptions = RegexOptions.IgnoreCase Or RegexOptions.Singleline
     ''' <summary>Table holding each saved crosstab's Jet text, so that its view can be built again.</summary>
     Friend Const Registry As String = "JetCrosstab"
-    Private Shared ReadOnly TokRx As New Regex("(\s*)('(?:[^']|'')*'|""(?:[^""]|"""")*""|\[[^\]]*\]|\d+(?:\.\d+)?(?:[eE][-+]?\d+)?|[\p{L}_][\p{L}\p{N}_$]*|<>|<=|>=|\|\||\S)", RegexOptions.Singleline)
+    Private Shared ReadOnly TokRx As New Regex("(\s*)('(?:[^']|'')*'|""(?:[^""]|"""")*""|\[[^\]]*\]|\d+(?![eE][-+]?\d+\b)[\p{L}_][\p{L}\p{N}_$]*|\d+(?:\.\d+)?(?:[eE][-+]?\d+)?|[\p{L}_][\p{L}\p{N}_$]*|<>|<=|>=|\|\||\S)", RegexOptions.Singleline)
     Private Shared ReadOnly DateRx As New Regex("DateValue\s*\(\s*'([^']*)'\s*\)", RO)
     Private Shared ReadOnly NotFunc As New HashSet(Of String)(StringComparer.OrdinalIgnoreCase) From {"AND", "OR", "NOT", "IN", "ON", "WHERE", "SELECT", "WHEN", "THEN", "ELSE", "SET", "FROM", "BY", "AS", "IS", "LIKE", "BETWEEN", "VALUES", "HAVING", "EXISTS"}
 
@@ -286,6 +286,8 @@ Friend NotInheritable Class JetSql
         Dim t = Tokenize(sql)
         For i = t.Count - 1 To 0 Step -1
             If t(i).T.Length > 1 AndAlso t(i).T.EndsWith("$") AndAlso Char.IsLetter(t(i).T(0)) Then t(i).T = t(i).T.TrimEnd("$"c)
+            ' Jet takes names that start with a digit (an alias such as 1Src); SQLite needs them bracketed.
+            If Char.IsDigit(t(i).T(0)) AndAlso Not Regex.IsMatch(t(i).T, "^[\d.]+([eE][-+]?\d+)?$") Then t(i).T = "[" & t(i).T & "]"
             ' LEFT and RIGHT are SQLite keywords (joins): the functions go by other names.
             If (Kw(t(i), "LEFT") OrElse Kw(t(i), "RIGHT")) AndAlso i + 1 < t.Count AndAlso t(i + 1).T = "(" Then t(i).T = "Jet" & t(i).T
             If Kw(t(i), "ISNULL") AndAlso i + 1 < t.Count AndAlso t(i + 1).T = "(" Then
