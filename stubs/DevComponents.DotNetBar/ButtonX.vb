@@ -21,6 +21,23 @@ Namespace DevComponents.DotNetBar
             End Set
         End Property
 
+        ''' <summary>
+        ''' Mono ends a modal form as soon as the button hands it its DialogResult, before the Click handlers
+        ''' have run (on Windows the modal loop lets them finish first): here the handlers run first.
+        ''' </summary>
+        Protected Overrides Sub OnClick(e As EventArgs)
+            Dim dr As DialogResult = DialogResult
+            If dr = Windows.Forms.DialogResult.None Then MyBase.OnClick(e) : Return
+            DialogResult = Windows.Forms.DialogResult.None
+            Try
+                MyBase.OnClick(e)
+            Finally
+                DialogResult = dr
+            End Try
+            Dim frm As Form = FindForm()
+            If frm IsNot Nothing AndAlso Not frm.IsDisposed AndAlso frm.Modal Then frm.DialogResult = dr
+        End Sub
+
         Protected Overrides Sub Dispose(disposing As Boolean)
             If disposing AndAlso tipX IsNot Nothing Then tipX.Dispose() : tipX = Nothing
             MyBase.Dispose(disposing)
