@@ -146,6 +146,8 @@ Partial Public Class frmAdangalEdit
         End If
         LoadOrderDet(0, "t.vz;, ru;Bt vz;, tifghL, jd;ik")
         GetDet(False)
+        ' Delete (and F8) serve an entry opened for editing.
+        btnDel.Visible = (Me.Tag = "E")
 
         ' The handler is attached only after LoadOrderDet and GetDet have filled the grids, so
         ' moves made while loading neither renumber rows nor clear blnAdangalSaved.

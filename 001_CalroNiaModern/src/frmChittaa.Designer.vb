@@ -31,6 +31,7 @@ Partial Class frmChittaa
         Dim GridViewComboBoxColumn4 As Telerik.WinControls.UI.GridViewComboBoxColumn = New Telerik.WinControls.UI.GridViewComboBoxColumn()
         Dim GridViewTextBoxColumn7 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
         Dim GridViewTextBoxColumn8 As Telerik.WinControls.UI.GridViewTextBoxColumn = New Telerik.WinControls.UI.GridViewTextBoxColumn()
+        Dim GridViewCommandColumn1 As Telerik.WinControls.UI.GridViewCommandColumn = New Telerik.WinControls.UI.GridViewCommandColumn()
         Dim TableViewDefinition1 As Telerik.WinControls.UI.TableViewDefinition = New Telerik.WinControls.UI.TableViewDefinition()
         Dim TableViewDefinition2 As Telerik.WinControls.UI.TableViewDefinition = New Telerik.WinControls.UI.TableViewDefinition()
         Me.pnlBottom = New System.Windows.Forms.Panel()
@@ -355,7 +356,11 @@ Partial Class frmChittaa
         GridViewTextBoxColumn8.MaxLength = 12
         GridViewTextBoxColumn8.Name = "colAadhaar"
         GridViewTextBoxColumn8.Width = 200
-        Me.grdName.MasterTemplate.Columns.AddRange(New Telerik.WinControls.UI.GridViewDataColumn() {GridViewDecimalColumn1, GridViewTextBoxColumn5, GridViewComboBoxColumn2, GridViewTextBoxColumn6, GridViewComboBoxColumn3, GridViewComboBoxColumn4, GridViewTextBoxColumn7, GridViewTextBoxColumn8})
+        ' The owner's cultivated survey numbers (FrmSubDet, grdName_CellClick).
+        GridViewCommandColumn1.HeaderText = ".."
+        GridViewCommandColumn1.Name = "colEdit"
+        GridViewCommandColumn1.Width = 25
+        Me.grdName.MasterTemplate.Columns.AddRange(New Telerik.WinControls.UI.GridViewDataColumn() {GridViewDecimalColumn1, GridViewTextBoxColumn5, GridViewComboBoxColumn2, GridViewTextBoxColumn6, GridViewComboBoxColumn3, GridViewComboBoxColumn4, GridViewTextBoxColumn7, GridViewTextBoxColumn8, GridViewCommandColumn1})
         Me.grdName.MasterTemplate.EnableAlternatingRowColor = True
         Me.grdName.MasterTemplate.EnableFiltering = True
         Me.grdName.MasterTemplate.SelectionMode = Telerik.WinControls.UI.GridViewSelectionMode.CellSelect

@@ -353,11 +353,11 @@ Namespace Telerik.WinControls.UI
             End Get
         End Property
 
-        ''' <summary>The column of that name, or Nothing.</summary>
+        ''' <summary>The column of that name in any case (as .NET's grid; Mono's matches the case too), or Nothing.</summary>
         Default Public ReadOnly Property Item(name As String) As GridViewDataColumn
             Get
-                If Not _grid.BaseColumns.Contains(name) Then Return Nothing
-                Return _grid.Wrap(_grid.BaseColumns(name))
+                Dim inner = _grid.BaseColumns.Cast(Of DataGridViewColumn)().FirstOrDefault(Function(c) String.Equals(c.Name, name, StringComparison.OrdinalIgnoreCase))
+                Return If(inner Is Nothing, Nothing, _grid.Wrap(inner))
             End Get
         End Property
 

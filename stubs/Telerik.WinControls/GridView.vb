@@ -346,6 +346,21 @@ Namespace Telerik.WinControls.UI
                     If value IsNot Nothing AndAlso Not value.Equals(cell.Value) Then cell.Value = value
                 End If
             End If
+            ' Mono's grid keeps the text picked in a list cell as its value: the list item showing that text
+            ' gives the value, as the list cell parses it on .NET.
+            Dim listColumn As GridViewComboBoxColumn = If(e.ColumnIndex < 0, Nothing, TryCast(Columns(e.ColumnIndex), GridViewComboBoxColumn))
+            If listColumn IsNot Nothing AndAlso listColumn.DataSource IsNot Nothing AndAlso e.RowIndex >= 0 AndAlso TypeOf MyBase.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is String Then
+                Dim cell As DataGridViewCell = MyBase.Rows(e.RowIndex).Cells(e.ColumnIndex)
+                For Each item As Object In CType(ListBindingHelper.GetList(listColumn.DataSource), IEnumerable)
+                    Dim props As PropertyDescriptorCollection = TypeDescriptor.GetProperties(item)
+                    Dim valueProp As PropertyDescriptor = props.Find(If(listColumn.ValueMember, ""), True)
+                    Dim displayProp As PropertyDescriptor = props.Find(If(listColumn.DisplayMember, ""), True)
+                    If valueProp IsNot Nothing AndAlso displayProp IsNot Nothing AndAlso Convert.ToString(displayProp.GetValue(item)) = CStr(cell.Value) Then
+                        cell.Value = valueProp.GetValue(item)
+                        Exit For
+                    End If
+                Next
+            End If
             If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 Then RaiseEvent CellEndEdit(Me, CellArgs(e.RowIndex, e.ColumnIndex))
         End Sub
 
@@ -520,6 +535,15 @@ Namespace Telerik.WinControls.UI
                 ApplyElement(el, e.CellStyle)
             End If
             MyBase.OnCellPainting(e)
+            ' A list cell shows its item's text (Mono's list cell draws none once its value is set).
+            If Not e.Handled AndAlso e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso TypeOf MyBase.Columns(e.ColumnIndex) Is DataGridViewComboBoxColumn AndAlso
+                Not (IsCurrentCellInEditMode AndAlso CurrentCell IsNot Nothing AndAlso CurrentCell.RowIndex = e.RowIndex AndAlso CurrentCell.ColumnIndex = e.ColumnIndex) Then
+                e.Paint(e.ClipBounds, DataGridViewPaintParts.All And Not DataGridViewPaintParts.ContentForeground)
+                Dim selected As Boolean = (e.State And DataGridViewElementStates.Selected) <> 0
+                TextRenderer.DrawText(e.Graphics, Convert.ToString(e.FormattedValue), e.CellStyle.Font, Rectangle.Inflate(e.CellBounds, -2, 0),
+                                      If(selected, e.CellStyle.SelectionForeColor, e.CellStyle.ForeColor), TextFormatFlags.VerticalCenter Or TextFormatFlags.EndEllipsis)
+                e.Handled = True
+            End If
         End Sub
 
         Private Shared Function ToContentAlignment(alignment As DataGridViewContentAlignment) As ContentAlignment
