@@ -41,7 +41,7 @@ Partial Public Class FrmMain
                 .Filter = sFilter
                 .Title = sTitle
                 .FileName = ""
-                If .ShowDialog = Windows.Forms.DialogResult.OK Then sPath = Trim(.FileName)
+                If .ShowDialog(Me) = Windows.Forms.DialogResult.OK Then sPath = Trim(.FileName)
             End With
         End Using
         If sPath = "" Then Exit Sub
@@ -53,6 +53,9 @@ Partial Public Class FrmMain
             .Tag = sPath
             .ShowDialog()
         End With
+        ' frmWait disposes itself when it closes; under Mono it stays the active form, and the next
+        ' menu drop-down would take it as owner, so the main window is made active again.
+        Me.Activate()
     End Sub
 
 End Class

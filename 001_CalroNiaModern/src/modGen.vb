@@ -141,8 +141,9 @@ Partial Module modGen
         frmConfig.ShowInTaskbar = blnConfig
         ' ShowDialog blocks, so the status text is cleared only after the dialog closes.
         frmConfig.ShowDialog()
-        ' Under Mono a modal dialog that ends by hiding itself leaves the main window disabled.
+        ' Under Mono a modal dialog that ends by hiding itself leaves the main window and its screens disabled.
         FrmMain.Enabled = True
+        For Each frm As Form In FrmMain.MdiChildren : frm.Enabled = True : Next
         StatusMsg("")
     End Sub
 

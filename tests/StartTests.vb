@@ -1,0 +1,106 @@
+Imports NUnit.Framework
+Imports CalroNia.Modern
+
+' The way from the start to an opened village, through the program's own forms as it joins them: the
+' login (the first form), the main window with its welcome screen, the village set-up (frmConfig) that
+' creates a village from Data.dat and opens it, and the main window's closing question. Each test starts
+' the program afresh in a new program folder (Village.Start).
+' The Yes answer to the closing question ends the program (AppClose calls End, which would end the test
+' run): it is left to the run from the README's start command.
+<TestFixture>
+Public Class StartTests
+
+    Private ReadOnly Property Forms As Object
+        Get
+            Return Global.CalroNia.Modern.My.MyProject.Forms
+        End Get
+    End Property
+
+    <Test>
+    Public Sub LogInRefusesEmptyFields()
+        Start()
+        Assert.That(LogIn("", "admin"), [Is].EqualTo({"Please Enter both Username and Password !!!"}))
+        Assert.That(LogIn("admin", ""), [Is].EqualTo({"Please Enter both Username and Password !!!"}))
+        Assert.That(sUserIDX, [Is].Null.Or.Empty)
+        Assert.That(Forms.frmLogin.Visible, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub LogInRefusesAWrongPassword()
+        Start()
+        Assert.That(LogIn("admin", "admin1"), [Is].EqualTo({"Invalid Credentials !!!"}))
+        Assert.That(sUserIDX, [Is].Null.Or.Empty)
+        Assert.That(Forms.frmLogin.Visible, [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub LogInWithTheShippedUserOpensTheMainWindowAndTheVillageSetUp()
+        Start()
+        Dim lCodes As New List(Of String)
+        Dim blnEditing As Boolean
+        Dim lTexts = LogIn("admin", "admin", Sub(frm)
+                                                 blnEditing = frm.btnSave.Visible
+                                                 For Each row As Telerik.WinControls.UI.GridViewRowInfo In frm.grdDet.Rows
+                                                     lCodes.Add(Trim(CStr(If(row.Cells(0).Value, ""))))
+                                                 Next
+                                                 frm.btnExit.PerformClick()
+                                             End Sub)
+        Assert.That(sUserIDX, [Is].EqualTo("admin"))
+        Assert.That(DirectCast(Forms.FrmMain, Form).Visible, [Is].True)
+        Assert.That(DirectCast(Forms.frmWelcome, Form).Visible, [Is].True)
+        Assert.That(DirectCast(Forms.frmWelcome, Form).MdiParent, [Is].SameAs(Forms.FrmMain))
+        ' The set-up opened for editing, listing no village; leaving it asks first.
+        Assert.That(blnEditing, [Is].True)
+        Assert.That(lCodes.All(Function(s) s = ""), [Is].True, String.Join(",", lCodes))
+        Assert.That(lTexts, [Is].EqualTo({"Are you sure to Exit ?"}))
+    End Sub
+
+    <Test>
+    Public Sub CreateVillageBuildsItsDatabaseFromDataDat()
+        Start()
+        Assert.That(Make("101", "Puthur", "Salem", "Salem"), [Is].EqualTo({"Database Configured Successfully !", "Are you sure to Exit ?"}))
+        Dim sDB = Folder & "Data/Salem/101/" & Fasli & "_VillAccts.mdb"
+        Assert.That(IO.File.Exists(sDB), [Is].True, sDB)
+        Assert.That(cIni.IniRead(sINI, "Village", "Nos", ""), [Is].EqualTo("1"))
+        Assert.That(cIni.IniRead(sINI, "Village", "Vill1", ""), [Is].EqualTo("101|Puthur|Salem|Salem|Puthur|Salem|Salem|0|1"))
+        Assert.That(cIni.IniRead(sINI, "DB", "Configured", ""), [Is].EqualTo("1"))
+        Assert.That(blnConfig, [Is].False)
+        ' The blank database of Data.dat, its Tbl_Vill row made this village's.
+        Assert.That(cDB.TableExists(CN, "Tbl_Adangal"), [Is].True)
+        Assert.That(Value("Select Count(*) from Tbl_Vill"), [Is].EqualTo("1"))
+        Assert.That(Value("Select VillageE & '|' & TalukE & '|' & Fasli & '|' & VillNo from Tbl_Vill Where VillCode = '101'"), [Is].EqualTo("Puthur|Salem|" & Fasli & "|0"))
+    End Sub
+
+    <Test>
+    Public Sub OpenVillageShowsItInTheMainWindowAsTheTrialVersion()
+        Start()
+        Make("101", "Puthur", "Salem", "Salem")
+        Dim lTexts = Open("101")
+        Assert.That(lTexts, [Is].EqualTo({"CalroNia Software is not Licensed for this Village !" & vbNewLine &
+                    "but you can use this Software as Trial Version ..." & vbNewLine & vbNewLine &
+                    "Contact System Administrator for Licensing !!!"}))
+        Dim frmMain As FrmMain = Forms.FrmMain
+        Assert.That(frmMain.Text, Does.Contain("Fasli - " & Fasli))
+        Assert.That(frmMain.lblVillE.Text, [Is].EqualTo("101.PUTHUR"))
+        Assert.That(frmMain.lblTalukE.Text, [Is].EqualTo("Salem"))
+        Assert.That(frmMain.lblDistE.Text, [Is].EqualTo("Salem"))
+        Assert.That(frmMain.lblFasli.Text, [Is].EqualTo("gryp : " & Fasli))
+        Assert.That(frmMain.MainMenu.Enabled And frmMain.TB1.Enabled And frmMain.Timer1.Enabled, [Is].True)
+        Assert.That(DirectCast(Forms.frmWelcome, frmWelcome).lblTrial.Text, [Is].EqualTo("Trial Version"))
+        Assert.That(blnLicensed, [Is].False)
+        Assert.That(blnOnlineRecs, [Is].True)
+        Assert.That(DirectCast(Forms.frmWelcome, Form).Enabled, [Is].True)
+        Assert.That(dbFile, [Is].EqualTo(Folder & "Data\Salem\101\" & Fasli & "_VillAccts.mdb"))
+        Assert.That(Value("Select OpenCount from Tbl_Vill Where VillCode = '101'"), [Is].EqualTo("0"))
+    End Sub
+
+    <Test>
+    Public Sub ClosingTheMainWindowAsksFirstAndNoKeepsItOpen()
+        Start()
+        LogIn()
+        Dim frmMain As FrmMain = Forms.FrmMain
+        Assert.That(Answer(AddressOf frmMain.Close, DialogResult.No), [Is].EqualTo({"Are you sure to Exit CalroNia Modern Software ?"}))
+        Assert.That(frmMain.Visible And Not frmMain.IsDisposed, [Is].True)
+    End Sub
+
+End Class
