@@ -13,7 +13,6 @@ Imports CalroNia.Modern
 Public Class JobsMoreTests
 
     Private frmMain As FrmMain
-    Private sBin As String
     Private sLaunched As String
 
     <OneTimeSetUp>
@@ -24,7 +23,7 @@ Public Class JobsMoreTests
         frmMain = Global.CalroNia.Modern.My.MyProject.Forms.FrmMain
         ' The launchers: the program folder's System32 on PATH (README's start command), and before it
         ' a folder whose xdg-open and xcalc only write down what they were asked to open.
-        sBin = Folder & "bin"
+        Dim sBin = Folder & "bin"
         sLaunched = Folder & "launched.txt"
         Directory.CreateDirectory(sBin)
         For Each sName In {"xdg-open", "xcalc"}
@@ -105,11 +104,11 @@ Public Class JobsMoreTests
     <Test, Order(1)>
     Public Sub UpdateCheckOfflineWarnsAndGoesOn()
         ' Nothing answers at the OnlineCheckUrl setting (127.0.0.1): the Update button warns twice.
-        Dim lTexts = Answer(AddressOf frmMain.btnUpd.PerformClick)
+        Dim lTexts = Boxes(AddressOf frmMain.btnUpd.PerformClick)
         Assert.That(lTexts, [Is].EqualTo({"Make sure Internet Connecion is Available now !", "Please check Internet Connection !!!"}))
         Assert.That(Application.OpenForms.OfType(Of frmWorking).Any(), [Is].False)
         ' The check after a village opens keeps waiting for a connection, silently.
-        Assert.That(Answer(Sub() Tick(frmMain.Timer1)), [Is].Empty)
+        Assert.That(Boxes(Sub() Tick(frmMain.Timer1)), [Is].Empty)
         ' (Runs first: the online check below switches the timer off.)
         Assert.That(frmMain.Timer1.Enabled And frmMain.Visible, [Is].True)
     End Sub
@@ -131,7 +130,7 @@ Public Class JobsMoreTests
                 Assert.That(lTexts, [Is].EqualTo({"There is no update available. Please try again later."}))
                 Assert.That(blnExit, [Is].False)
                 Assert.That(frmMain.Timer1.Enabled, [Is].False)
-                Assert.That(Answer(AddressOf frmMain.btnUpd.PerformClick), [Is].EqualTo({"There is no update available. Please try again later."}))
+                Assert.That(Boxes(AddressOf frmMain.btnUpd.PerformClick), [Is].EqualTo({"There is no update available. Please try again later."}))
                 Assert.That(frmMain.Visible, [Is].True)
             Finally
                 LocalPage.sAnswerAt = Nothing
@@ -282,6 +281,11 @@ Public Class JobsMoreTests
         Return sText
     End Function
 
+    ''' <summary>Drive with no dialog: answers the message boxes only.</summary>
+    Private Function Boxes(ByVal opener As Action) As List(Of String)
+        Return Drive(opener, New Dictionary(Of String, Action(Of Form)))
+    End Function
+
     ''' <summary>Drive with one dialog, of type T.</summary>
     Private Function Reply(Of T As Form)(ByVal opener As Action, ByVal inside As Action(Of T), Optional ByVal answerWith As DialogResult = DialogResult.OK) As List(Of String)
         Return Drive(opener, New Dictionary(Of String, Action(Of Form)) From {{GetType(T).Name, Sub(f) inside(DirectCast(f, T))}}, answerWith)
@@ -290,16 +294,24 @@ Public Class JobsMoreTests
     ''' <summary>
     ''' Runs a step; each dialog it opens whose type is named in steps gets its step once it is shown
     ''' (once per name), and every message box (MsgBox and the program's Tamil FrmMsgbox) is answered
-    ''' with answerWith (FrmMsgbox with Yes). Returns the boxes' texts.
+    ''' with answerWith (FrmMsgbox with Yes), as UI.Answer does. Returns the boxes' texts.
     ''' </summary>
     Private Function Drive(ByVal opener As Action, ByVal steps As Dictionary(Of String, Action(Of Form)), Optional ByVal answerWith As DialogResult = DialogResult.OK) As List(Of String)
         Dim lTexts As New List(Of String), oError As Exception = Nothing
         ' Two timers: a timer's tick does not come again while it runs, and the steps show boxes.
         Dim tmrBox As New Timer With {.Interval = 50}, tmrStep As New Timer With {.Interval = 50}
+        Dim lAnswered As New List(Of Form)
         AddHandler tmrBox.Tick, Sub()
                                     For Each oBox In Application.OpenForms.OfType(Of FrmMsgbox).Where(Function(f) f.Visible).ToList()
                                         lTexts.Add(oBox.Msg.Text)
                                         oBox.cmdYes.PerformClick()
+                                    Next
+                                    ' A message box shown by a worker thread (frmWorking's check) is answered on
+                                    ' that thread.
+                                    For Each oBox In Application.OpenForms.Cast(Of Form).ToList().Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso f.Visible AndAlso Not lAnswered.Contains(f))
+                                        lAnswered.Add(oBox)
+                                        lTexts.Add(CStr(oBox.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(oBox)))
+                                        If oBox.InvokeRequired Then oBox.BeginInvoke(Sub() oBox.DialogResult = answerWith) Else oBox.DialogResult = answerWith
                                     Next
                                 End Sub
         AddHandler tmrStep.Tick, Sub()
@@ -321,7 +333,7 @@ Public Class JobsMoreTests
         tmrBox.Start()
         tmrStep.Start()
         Try
-            lTexts.AddRange(Answer(opener, answerWith))
+            opener()
         Finally
             tmrBox.Dispose()
             tmrStep.Dispose()
