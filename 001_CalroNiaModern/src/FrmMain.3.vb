@@ -53,9 +53,6 @@ Partial Public Class FrmMain
             .Tag = sPath
             .ShowDialog()
         End With
-        ' frmWait disposes itself when it closes; under Mono it stays the active form, and the next
-        ' menu drop-down would take it as owner, so the main window is made active again.
-        Me.Activate()
     End Sub
 
 End Class
