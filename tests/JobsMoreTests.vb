@@ -90,6 +90,18 @@ Public Class JobsMoreTests
     End Sub
 
     <Test>
+    Public Sub AdangalListShowsEachButtonBesideTheTitle()
+        frmMain.mnuAdangalList.PerformClick()
+        Dim frm As frmAdangalView = Global.CalroNia.Modern.My.MyProject.Forms.frmAdangalView
+        Dim lShown = frm.Panel1.Controls.Cast(Of Control).Where(Function(c) c.Visible).ToList()
+        frm.Close()
+        For Each ctl In lShown
+            Assert.That(lShown.Where(Function(c) c IsNot ctl AndAlso c.Bounds.IntersectsWith(ctl.Bounds)).Select(Function(c) c.Name), [Is].Empty, ctl.Name)
+            Assert.That(ctl.Left >= 0 And ctl.Right <= frm.Panel1.Width, [Is].True, ctl.Name)
+        Next
+    End Sub
+
+    <Test>
     Public Sub BackupZipsTheDatabaseTheSettingsAndTheUsers()
         Dim sDir = Folder & "Backup/Salem/101"
         If Directory.Exists(sDir) Then Directory.Delete(sDir, True)

@@ -85,6 +85,8 @@ Public Class StartTests
         Assert.That(frmMain.lblTalukE.Text, [Is].EqualTo("Salem"))
         Assert.That(frmMain.lblDistE.Text, [Is].EqualTo("Salem"))
         Assert.That(frmMain.lblFasli.Text, [Is].EqualTo("gryp : " & Fasli))
+        ' The status strip keeps its designed one-line height.
+        Assert.That(frmMain.RadStatusStrip1.Height, [Is].EqualTo(28))
         Assert.That(frmMain.MainMenu.Enabled And frmMain.TB1.Enabled And frmMain.Timer1.Enabled, [Is].True)
         Assert.That(DirectCast(Forms.frmWelcome, frmWelcome).lblTrial.Text, [Is].EqualTo("Trial Version"))
         Assert.That(blnLicensed, [Is].False)

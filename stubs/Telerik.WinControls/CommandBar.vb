@@ -59,8 +59,13 @@ Namespace Telerik.WinControls.UI
         Inherits StatusStrip
         Implements ISupportInitialize
 
+        ''' <summary>
+        ''' The strip keeps the height it is given: Mono's StatusStrip sizes itself in its Table layout
+        ''' as if its items stood one below the other, while it lays them out in one line.
+        ''' </summary>
         Public Sub New()
             Items = New RadItemOwnerCollection(MyBase.Items)
+            AutoSize = False
         End Sub
 
         Public Shadows ReadOnly Property Items As RadItemOwnerCollection

@@ -4,7 +4,7 @@ Imports System.ComponentModel
 
 Namespace Telerik.WinControls.UI
 
-    ''' <summary>How a split panel's length differs from an even share, as a fraction of that share.</summary>
+    ''' <summary>How a split panel's length differs from an even share, as a fraction of the length the panels share.</summary>
     Public Class SplitPanelSizeInfo
         Private ReadOnly _owner As SplitPanel
         Private _autoSizeScale As SizeF
@@ -50,8 +50,8 @@ Namespace Telerik.WinControls.UI
 
     ''' <summary>
     ''' Orientation Vertical (the default) puts the panels left to right, Horizontal top to bottom.
-    ''' Each visible panel gets an even share of the length times (1 + its AutoSizeScale); the last
-    ''' takes the rest. Dragging a gap moves share from one neighbour to the other.
+    ''' Each visible panel gets an even share of the length plus its AutoSizeScale times that length;
+    ''' the last takes the rest. Dragging a gap moves share from one neighbour to the other.
     ''' </summary>
     Public Class RadSplitContainer
         Inherits Panel
@@ -113,7 +113,7 @@ Namespace Telerik.WinControls.UI
             Dim pos As Integer = 0
             For i As Integer = 0 To ps.Count - 1
                 Dim scale As Single = If(IsVertical, ps(i).SizeInfo.AutoSizeScale.Width, ps(i).SizeInfo.AutoSizeScale.Height)
-                Dim len As Integer = If(i = ps.Count - 1, length - pos, CInt(even * (1 + scale)))
+                Dim len As Integer = If(i = ps.Count - 1, length - pos, CInt(even * (1 + scale * ps.Count)))
                 len = Math.Max(0, Math.Min(len, length - pos))
                 ps(i).Bounds = If(IsVertical, New Rectangle(pos, 0, len, across), New Rectangle(0, pos, across, len))
                 pos += len + _splitterWidth
@@ -144,7 +144,7 @@ Namespace Telerik.WinControls.UI
             If _dragIndex < 0 Then Return
             Dim ps As List(Of SplitPanel) = Panels()
             Dim at As Integer = If(IsVertical, e.X, e.Y)
-            Dim delta As Single = CSng((at - _dragFrom) / Share(ps.Count))
+            Dim delta As Single = CSng((at - _dragFrom) / (Share(ps.Count) * ps.Count))
             _dragFrom = at
             Shift(ps(_dragIndex), delta)
             Shift(ps(_dragIndex + 1), -delta)
