@@ -74,4 +74,11 @@ Public Class ClsIniTests
         Assert.AreEqual("", cIni.IniReadSection(sINI, "Village"))
     End Sub
 
+    <Test>
+    Public Sub IniSaveSection_ReplacesSectionWithEveryPair()
+        cIni.IniSave(sINI, "New", "old", "x")
+        cIni.IniSaveSection(sINI, "New", "a=1" & vbNullChar & "b=2" & vbNullChar)
+        Assert.AreEqual("a=1" & vbNullChar & "b=2", cIni.IniReadSection(sINI, "New"))
+    End Sub
+
 End Class

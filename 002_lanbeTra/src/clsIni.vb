@@ -21,9 +21,11 @@ Public Class clsINI
                               ByVal lpFileName As String) As Integer
 
 
+    ' The pairs go as bytes, encoded as the other strings go (UTF-8 under Mono): Mono hands a String to native code
+    ' only up to its first null character.
     Private Declare Ansi Function WritePrivateProfileSection Lib "kernel32" Alias "WritePrivateProfileSectionA" (
                               ByVal lpAppName As String,
-                              ByVal lpString As String,
+                              ByVal lpString() As Byte,
                               ByVal lpFileName As String) As Integer
 
     ' LPStr lets Nothing through as NULL under Mono too (its write-back of a VB ByVal String fails on Nothing).
@@ -78,7 +80,7 @@ Public Class clsINI
     ''' characters.
     ''' </summary>
     Public Sub IniSaveSection(sIniPath As String, Section As String, Value As String)
-        WritePrivateProfileSection(Section, Value, sIniPath)
+        WritePrivateProfileSection(Section, If(Type.GetType("Mono.Runtime") IsNot Nothing, System.Text.Encoding.UTF8, System.Text.Encoding.Default).GetBytes(Value & vbNullChar), sIniPath)
     End Sub
 
     Public Sub IniRemoveKey(sIniPath As String, Section As String, Key As String)
