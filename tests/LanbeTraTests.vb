@@ -117,4 +117,9 @@ Public Class LanbeTraTests
         Assert.That(blnValid, [Is].False)
     End Sub
 
+    <Test>
+    Public Sub FindsTheWindowsFolderThatHoldsSystem32()
+        Assert.That(IO.Directory.Exists(New clsGen().GetWinDir() & "System32"), [Is].True)
+    End Sub
+
 End Class

@@ -98,8 +98,9 @@ Public Class clsGen
 
     Public Function GetWinDir() As String
         Dim sDirectory As String
-        ' The parent of the system folder, e.g. C:\Windows\System32 gives C:\Windows\.
-        sDirectory = System.IO.Directory.GetParent(Environment.SystemDirectory).FullName
+        ' The parent of the system folder, e.g. C:\Windows\System32 gives C:\Windows\; under Mono, whose system folder
+        ' is "", that of GetWinSysDir's System32 folder beside the program, i.e. the program's folder.
+        sDirectory = System.IO.Directory.GetParent(If(Environment.SystemDirectory <> "", Environment.SystemDirectory, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "System32"))).FullName
         GetWinDir = AddSlash(sDirectory)
     End Function
 
