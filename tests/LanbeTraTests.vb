@@ -122,4 +122,17 @@ Public Class LanbeTraTests
         Assert.That(IO.Directory.Exists(New clsGen().GetWinDir() & "System32"), [Is].True)
     End Sub
 
+    <Test>
+    Public Sub ReadsTheHardwareIdsThatLinuxShows()
+        Dim cHard As New clsHardware, sBoard As String = "/sys/class/dmi/id/board_serial"
+        ' Each interface's MAC as Mono's network API gives it.
+        For Each bMAC In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) n.GetPhysicalAddress.GetAddressBytes).Where(Function(b) b.Any(Function(x) x <> 0))
+            Assert.That(New clsGen().GetMACAddress(), Does.Contain(BitConverter.ToString(bMAC).Replace("-", ":")))
+        Next
+        ' CPUID 1's EDX and EAX in hex, as WMI gives them, where Linux shows an x86 processor.
+        Assert.That(clsHardware.GetProcessorID(), Does.Match(If(IO.File.ReadAllText("/proc/cpuinfo").Contains("cpu family"), "^[0-9A-F]{16}$", "^$")))
+        Assert.That(cHard.GetMotherBoardID(), [Is].EqualTo(If(IO.File.Exists(sBoard), IO.File.ReadAllText(sBoard).Trim(), "")))
+        Assert.That(cHard.GetHardDiskModel(), [Is].EqualTo(If(IO.Directory.GetDirectories("/sys/block").OrderBy(Function(d) d).Select(Function(d) d & "/device/model").Where(AddressOf IO.File.Exists).Select(Function(f) IO.File.ReadAllText(f).Trim()).LastOrDefault(), "")))
+    End Sub
+
 End Class

@@ -532,6 +532,14 @@ Public Class clsGen
         Dim sMAC As String = ""
         Dim MacObj As ManagementObjectSearcher
         Dim Mac As ManagementObject
+        ' Mono has no WMI: there Linux shows each network interface's MAC in /sys/class/net/<name>/address (all
+        ' zeros where it has none, as the loopback).
+        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+            For Each sAddr As String In IO.Directory.GetDirectories("/sys/class/net").OrderBy(Function(s) s).Select(Function(s) IO.File.ReadAllText(s & "/address").Trim.ToUpper)
+                If sAddr.Trim("0"c, ":"c) <> "" Then sMAC = sMAC & " " & sAddr
+            Next
+            Return Trim(sMAC)
+        End If
         MacObj = New System.Management.ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapter")
         ' Every adapter that has a MAC is listed, separated by spaces. With none, the result is
         ' "".
