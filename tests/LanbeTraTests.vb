@@ -135,4 +135,14 @@ Public Class LanbeTraTests
         Assert.That(cHard.GetHardDiskModel(), [Is].EqualTo(If(IO.Directory.GetDirectories("/sys/block").OrderBy(Function(d) d).Select(Function(d) d & "/device/model").Where(AddressOf IO.File.Exists).Select(Function(f) IO.File.ReadAllText(f).Trim()).LastOrDefault(), "")))
     End Sub
 
+    <Test>
+    Public Sub RegDateSetsTheShortDateFormatThatWindowsReadsBack()
+        ' The kernel32 stand-in keeps the user's locale settings in the user's config folder: here the test's own.
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", sDir)
+        Assert.That(Answer(Sub() Call New clsGen().RegDate("dd-MM-yyyy")), [Is].Empty)
+        Dim oArgs() As Object = {0, 31, Space(80), 80}
+        Dim iLen As Integer = GetType(clsGen).GetMethod("GetLocaleInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, oArgs)
+        Assert.That(Left(oArgs(2), iLen - 1), [Is].EqualTo("dd-MM-yyyy"))
+    End Sub
+
 End Class

@@ -1,5 +1,6 @@
 /* Stand-in for kernel32's INI-file functions (GetPrivateProfileStringA, GetPrivateProfileSectionA,
-   WritePrivateProfileStringA, WritePrivateProfileSectionA) for Mono on Linux, in plain C. */
+   WritePrivateProfileStringA, WritePrivateProfileSectionA) and locale settings (GetSystemDefaultLCID,
+   SetLocaleInfoA, GetLocaleInfoA) for Mono on Linux, in plain C. */
 #define _GNU_SOURCE
 #include <ctype.h>
 #include <dirent.h>
@@ -294,4 +295,43 @@ int WritePrivateProfileSectionA(const char *app, const char *str, const char *fi
     ini_free(&ini);
     pthread_mutex_unlock(&lock);
     return ok;
+}
+
+/* Windows' locale settings, plainly: the items set (SetLocaleInfoA) are the user's, kept one key per LCType
+   in the INI file kernel32-locale.ini of the user's config folder ($XDG_CONFIG_HOME, else ~/.config),
+   whatever locale is named, and read back from there (GetLocaleInfoA). There is no table of the locales' own
+   values: an item never set is not found (0). */
+#define LOCALE_SYSTEM_DEFAULT 0x0800
+
+static void locale_file(char *path, size_t size)
+{
+    const char *dir = getenv("XDG_CONFIG_HOME");
+    if (dir && *dir) snprintf(path, size, "%s", dir);
+    else snprintf(path, size, "%s/.config", getenv("HOME") ? getenv("HOME") : "");
+    mkdir(path, 0700);
+    strncat(path, "/kernel32-locale.ini", size - strlen(path) - 1);
+}
+
+int GetSystemDefaultLCID(void) { return LOCALE_SYSTEM_DEFAULT; }
+
+int SetLocaleInfoA(unsigned lcid, unsigned type, const char *data)
+{
+    char path[4096], key[16];
+    locale_file(path, sizeof path);
+    snprintf(key, sizeof key, "%u", type);
+    return WritePrivateProfileStringA("Locale", key, data, path);
+}
+
+/* The count includes the closing NUL; with size 0 it is the size needed, and a buffer too small gets 0. */
+int GetLocaleInfoA(unsigned lcid, unsigned type, char *buf, int size)
+{
+    char path[4096], key[16], val[4096];
+    size_t len;
+    locale_file(path, sizeof path);
+    snprintf(key, sizeof key, "%u", type);
+    GetPrivateProfileStringA("Locale", key, "", val, sizeof val, path);
+    len = strlen(val);
+    if (len == 0 || (size && (size_t)size < len + 1)) return 0;
+    if (size) memcpy(buf, val, len + 1);
+    return chars(val, len) + 1;
 }
