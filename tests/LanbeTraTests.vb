@@ -117,4 +117,32 @@ Public Class LanbeTraTests
         Assert.That(blnValid, [Is].False)
     End Sub
 
+    <Test>
+    Public Sub FindsTheWindowsFolderThatHoldsSystem32()
+        Assert.That(IO.Directory.Exists(New clsGen().GetWinDir() & "System32"), [Is].True)
+    End Sub
+
+    <Test>
+    Public Sub ReadsTheHardwareIdsThatLinuxShows()
+        Dim cHard As New clsHardware, sBoard As String = "/sys/class/dmi/id/board_serial"
+        ' Each interface's MAC as Mono's network API gives it.
+        For Each bMAC In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces().Select(Function(n) n.GetPhysicalAddress.GetAddressBytes).Where(Function(b) b.Any(Function(x) x <> 0))
+            Assert.That(New clsGen().GetMACAddress(), Does.Contain(BitConverter.ToString(bMAC).Replace("-", ":")))
+        Next
+        ' CPUID 1's EDX and EAX in hex, as WMI gives them, where Linux shows an x86 processor.
+        Assert.That(clsHardware.GetProcessorID(), Does.Match(If(IO.File.ReadAllText("/proc/cpuinfo").Contains("cpu family"), "^[0-9A-F]{16}$", "^$")))
+        Assert.That(cHard.GetMotherBoardID(), [Is].EqualTo(If(IO.File.Exists(sBoard), IO.File.ReadAllText(sBoard).Trim(), "")))
+        Assert.That(cHard.GetHardDiskModel(), [Is].EqualTo(If(IO.Directory.GetDirectories("/sys/block").OrderBy(Function(d) d).Select(Function(d) d & "/device/model").Where(AddressOf IO.File.Exists).Select(Function(f) IO.File.ReadAllText(f).Trim()).LastOrDefault(), "")))
+    End Sub
+
+    <Test>
+    Public Sub RegDateSetsTheShortDateFormatThatWindowsReadsBack()
+        ' The kernel32 stand-in keeps the user's locale settings in the user's config folder: here the test's own.
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", sDir)
+        Assert.That(Answer(Sub() Call New clsGen().RegDate("dd-MM-yyyy")), [Is].Empty)
+        Dim oArgs() As Object = {0, 31, Space(80), 80}
+        Dim iLen As Integer = GetType(clsGen).GetMethod("GetLocaleInfo", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).Invoke(Nothing, oArgs)
+        Assert.That(Left(oArgs(2), iLen - 1), [Is].EqualTo("dd-MM-yyyy"))
+    End Sub
+
 End Class
