@@ -150,6 +150,25 @@ Public Class FrmAdangalViewTests
     End Sub
 
     <Test>
+    Public Sub EditOpensOnTheRowsLandTypeAndSavesItUnchanged()
+        Dim frm = OpenScreen("mnuAdangalList_Click")
+        Tick(Grid(frm), "21/1", "22")
+        Dim sShown As String = "", blnSource As Boolean = True
+        Drive(Sub() KeyDown(frm, Keys.F9),
+              Sub(dlg)
+                  Dim f = CType(dlg, FrmMulti)
+                  sShown = CStr(f.cboLType.SelectedValue)
+                  ' Punchai fields have no irrigation source to change.
+                  blnSource = f.chkSource.Enabled
+                  f.chkLandTyp.Checked = True
+                  f.cmdSave.PerformClick()
+                  f.cmdExit.PerformClick()
+              End Sub)
+        Assert.That({sShown, CStr(blnSource)}, [Is].EqualTo({"1", "False"}))
+        Assert.That(Value("Select Count(*) as N from Tbl_Adangal Where LType = 1"), [Is].EqualTo(2))
+    End Sub
+
+    <Test>
     Public Sub DeleteRemovesTheTickedRowEverywhere()
         Dim frm = OpenScreen("mnuAdangalList_Click")
         Dim grd = Grid(frm)

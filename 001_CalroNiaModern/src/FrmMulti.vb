@@ -26,16 +26,16 @@ Public Class FrmMulti
         End With
         If cboLType.Items.Count > 0 Then
             If blnPunchai = True Then
-                cboLType.SelectedIndex = 0
+                cboLType.SelectedValue = 1
             End If
             If blnNanchai = True Then
-                cboLType.SelectedIndex = 1
+                cboLType.SelectedValue = 2
             End If
             If blnPoromboke = True Then
-                cboLType.SelectedIndex = 2
+                cboLType.SelectedValue = 3
             End If
             If blnNatham = True Then
-                cboLType.SelectedIndex = 3
+                cboLType.SelectedValue = 9
             End If
         End If
         If cboUOM.Items.Count > 0 Then cboUOM.SelectedIndex = 0
@@ -126,7 +126,7 @@ Public Class FrmMulti
 
     Private Sub SetValue()
         Select Case cboLType.SelectedIndex
-            Case 0
+            Case 1
                 chkClass.Enabled = False
                 chkSource.Enabled = False
                 chkPatta.Enabled = True
@@ -136,7 +136,7 @@ Public Class FrmMulti
                 chkAgri.Enabled = True
                 chkLines.Enabled = True
 
-            Case 1
+            Case 2
                 chkClass.Enabled = False
                 chkSource.Enabled = True
                 chkPatta.Enabled = True
@@ -146,7 +146,7 @@ Public Class FrmMulti
                 chkAgri.Enabled = True
                 chkLines.Enabled = True
 
-            Case 2
+            Case 3
                 chkPatta.Enabled = False
                 chkClass.Enabled = True
                 chkSource.Enabled = False
