@@ -80,15 +80,15 @@ Public Class JobsEntryTests
     End Sub
 
     ''' <summary>
-    ''' The Adangal export options (the main window's Export): a Nanchai field without its source makes
-    ''' the Nanchai choice ask first (No takes it off); the page-number position goes to Config.ini and
-    ''' the chosen books to frmWait, which opens for the new export.
+    ''' The Adangal export options (Accounts > Adangal > Export, as the main window's Export): a Nanchai
+    ''' field without its source makes the Nanchai choice ask first (No takes it off); the page-number
+    ''' position goes to Config.ini and the chosen books to frmWait, which opens for the new export.
     ''' </summary>
     <Test>
     Public Sub AdangalExportOptionsAreSavedAndHandedToTheExport()
         Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, Theervai, PattaNo, SrcID, VillNo, OrdNo) Values (80, '80', '', '80', 2, 1, 3, '150', 0, 0, 1)")
         Dim oWait As frmWait = Nothing
-        Dim lTexts = Drive(Sub() Main.btnAdangal.PerformClick(), DialogResult.No,
+        Dim lTexts = Drive(Sub() Main.ExportToolStripMenuItem.PerformClick(), DialogResult.No,
                            Sub(frm)
                                Dim f = CType(frm, FrmAdangalExport)
                                f.txtX.Value = 500

@@ -395,7 +395,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ExportToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ExportToolStripMenuItem.Click
-        btnExport.PerformClick()
+        btnAdangal.PerformClick()
     End Sub
 
     Private Sub PreviewPDFToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PreviewPDFToolStripMenuItem.Click
