@@ -159,6 +159,10 @@ Public Class MissingFormsTests
         Assert.That(msgs, Has.None.Contains("Problem"))
         Assert.That(IO.File.Exists(sPDF), [Is].True, "Chitta PDF")
         Assert.That(New IO.FileInfo(sPDF).Length, [Is].GreaterThan(0))
+        ' The two owners of patta 12 are numbered 1 and 2 in column B, ahead of their names.
+        Using r As New iTextSharp.text.pdf.PdfReader(sPDF)
+            Assert.That(Text.Encoding.ASCII.GetString(r.GetPageContent(1)), Does.Match("\(1\)[^(]*\(Raman\)[^(]*\(2\)[^(]*\(Raman\)"))
+        End Using
     End Sub
 
     <Test>

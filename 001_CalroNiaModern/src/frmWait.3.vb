@@ -149,7 +149,7 @@ Partial Public Class frmWait
                     iStartRec = iStartRec + 4
 
                     For i = 0 To DTAdangal.Rows.Count - 1
-                        iCntr = 0
+                        iCntr = i
                         iStartRec = iStartRec + 1
                         ws.Cells("B" & iStartRec).Value = iCntr + 1
 
