@@ -162,6 +162,8 @@ Public Class FrmWaitExportTests
         Using r As New iTextSharp.text.pdf.PdfReader(sBook, Text.Encoding.ASCII.GetBytes("calronia"))
             ' Certificate and two white pages, then per sheet a blank set, its pages and three blank sets.
             Assert.That(r.NumberOfPages, [Is].GreaterThanOrEqualTo(3 + 2 * 5))
+            ' The numbered pages (odd, from the fifth) hold the default page-number position (530, 800).
+            Assert.That(Enumerable.Range(5, r.NumberOfPages - 4).Where(Function(i) i Mod 2 = 1).Select(Function(i) r.GetPageSizeWithRotation(i)).Where(Function(p) p.Width < 530 Or p.Height < 800), [Is].Empty)
         End Using
         Dim sText = PdfText(sBook, "calronia")
         Assert.That(sText, Does.Contain("CERTIFICATE").And.Contain("(21)").And.Contain("(36)"))

@@ -76,6 +76,9 @@ Public Class JobsEntryTests
             Assert.That(cells(4), [Is].EqualTo("g[d;ir,2,4,0.5,0"))
             Assert.That(cells(5), [Is].EqualTo("ed;ir,1.2,5.5,1,0.3"))
             Assert.That(cells(7), [Is].EqualTo("jP.V.jupR,3,0,0,0"))
+            ' The total rows, which the code leaves to the template, sum the rows they close.
+            Dim sums = Function(iRow As Integer) String.Join(",", Enumerable.Range(2, 4).Select(Function(c) Convert.ToDouble(ws.Cells(iRow, c).Value).ToString("0.##", Globalization.CultureInfo.InvariantCulture)))
+            Assert.That({sums(6), sums(12), sums(13)}, [Is].EqualTo({"3.2,9.5,1.5,0.3", "3,0,0,0", "6.2,9.5,1.5,0.3"}))
         End Using
     End Sub
 
