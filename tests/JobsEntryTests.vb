@@ -76,19 +76,22 @@ Public Class JobsEntryTests
             Assert.That(cells(4), [Is].EqualTo("g[d;ir,2,4,0.5,0"))
             Assert.That(cells(5), [Is].EqualTo("ed;ir,1.2,5.5,1,0.3"))
             Assert.That(cells(7), [Is].EqualTo("jP.V.jupR,3,0,0,0"))
+            ' The total rows, which the code leaves to the template, sum the rows they close.
+            Dim sums = Function(iRow As Integer) String.Join(",", Enumerable.Range(2, 4).Select(Function(c) Convert.ToDouble(ws.Cells(iRow, c).Value).ToString("0.##", Globalization.CultureInfo.InvariantCulture)))
+            Assert.That({sums(6), sums(12), sums(13)}, [Is].EqualTo({"3.2,9.5,1.5,0.3", "3,0,0,0", "6.2,9.5,1.5,0.3"}))
         End Using
     End Sub
 
     ''' <summary>
-    ''' The Adangal export options (the main window's Export): a Nanchai field without its source makes
-    ''' the Nanchai choice ask first (No takes it off); the page-number position goes to Config.ini and
-    ''' the chosen books to frmWait, which opens for the new export.
+    ''' The Adangal export options (Accounts > Adangal > Export, as the main window's Export): a Nanchai
+    ''' field without its source makes the Nanchai choice ask first (No takes it off); the page-number
+    ''' position goes to Config.ini and the chosen books to frmWait, which opens for the new export.
     ''' </summary>
     <Test>
     Public Sub AdangalExportOptionsAreSavedAndHandedToTheExport()
         Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, Theervai, PattaNo, SrcID, VillNo, OrdNo) Values (80, '80', '', '80', 2, 1, 3, '150', 0, 0, 1)")
         Dim oWait As frmWait = Nothing
-        Dim lTexts = Drive(Sub() Main.btnAdangal.PerformClick(), DialogResult.No,
+        Dim lTexts = Drive(Sub() Main.ExportToolStripMenuItem.PerformClick(), DialogResult.No,
                            Sub(frm)
                                Dim f = CType(frm, FrmAdangalExport)
                                f.txtX.Value = 500
