@@ -89,6 +89,36 @@ Public Class JobsMoreTests
         Assert.That(Launched(), Does.Contain("xdg-open " & sFile))
     End Sub
 
+    ''' <summary>
+    ''' 10 Part 2 with one patta more each time, until its grid needs the vertical scroll bar: the screen
+    ''' comes to rest each time (a grid that repainted for ever kept frmWait's DoEvents, and so the A-Reg
+    ''' import, from returning). Past 100 paints the grid is hidden, so that the test fails, not hangs.
+    ''' </summary>
+    <Test>
+    Public Sub TenPart2ComesToRestAtEveryRowCount()
+        Exec("Delete from Tbl_10Part2")
+        frmMain.btn10Part2.PerformClick()
+        Dim frm As frm10Part2 = Global.CalroNia.Modern.My.MyProject.Forms.frm10Part2
+        Dim grd As DataGridView = frm.grdChitta, iPaints = 0
+        AddHandler grd.Paint, Sub()
+                                  iPaints += 1
+                                  If iPaints > 100 Then grd.Visible = False
+                              End Sub
+        Try
+            For n = 1 To 40
+                Exec("Insert Into Tbl_10Part2 (Patta_No, PattaNo, OwnerName, TotalExt) Values (" & n & ", '" & n & "', 'Raman', 1)")
+                frm.btnRefresh.PerformClick()
+                iPaints = 0
+                Application.DoEvents()
+                Assert.That(iPaints, [Is].LessThan(100), n & " pattas")
+                If grd.Controls.OfType(Of VScrollBar).Single().Visible Then Exit Sub
+            Next
+            Assert.Fail("40 pattas need no scroll bar")
+        Finally
+            frm.Close()
+        End Try
+    End Sub
+
     <Test>
     Public Sub BackupZipsTheDatabaseTheSettingsAndTheUsers()
         Dim sDir = Folder & "Backup/Salem/101"

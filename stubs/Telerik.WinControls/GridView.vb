@@ -60,11 +60,13 @@ Namespace Telerik.WinControls.UI
             End Set
         End Property
 
+        ''' <summary>Filled columns fit the view: no horizontal scroll bar (Mono's fill rounds a few pixels past it).</summary>
         Friend Property BaseAutoSizeColumnsMode As DataGridViewAutoSizeColumnsMode
             Get
                 Return MyBase.AutoSizeColumnsMode
             End Get
             Set(value As DataGridViewAutoSizeColumnsMode)
+                ScrollBars = If(value = DataGridViewAutoSizeColumnsMode.Fill, ScrollBars.Vertical, ScrollBars.Both)
                 MyBase.AutoSizeColumnsMode = value
             End Set
         End Property
