@@ -201,10 +201,11 @@ Public Class JobsEntryTests
                                row.Cells("colSlNo").Value = 2
                                row.Cells("colOwner").Value = "uhkd;"
                                row.Cells("colRel").Value = 4
-                               Dim grd As DataGridView = f.grdName
-                               grd.CurrentCell = grd.Rows(0).Cells("colEdit")
-                               GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, {New DataGridViewCellEventArgs(grd.CurrentCell.ColumnIndex, 0)})
+                               ' Clicked as the mouse clicks: the ".." cell, then a name.
+                               ClickCell(f.grdName, 0, "colEdit")
                                Assert.That({f.grdName.Rows(0).Cells("coll1").Value, f.grdName.Rows(0).Cells("coll2").Value}, [Is].EqualTo({"46", 0.75}))
+                               ClickCell(f.grdName, 1, "colOwner")
+                               Assert.That(f.grdName.CurrentRow.Index, [Is].EqualTo(1))
                                f.cmdSave.PerformClick()
                            End Sub,
                            Sub(frm)
@@ -390,6 +391,14 @@ Public Class JobsEntryTests
 
     Private Sub DoubleClick(ByVal grd As DataGridView, ByVal iRow As Integer)
         GetType(DataGridView).GetMethod("OnCellDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, {New DataGridViewCellEventArgs(1, iRow)})
+    End Sub
+
+    ''' <summary>A left button pressed and let go in the middle of a grid cell.</summary>
+    Private Sub ClickCell(ByVal grd As DataGridView, ByVal iRow As Integer, ByVal sColumn As String)
+        Dim r = grd.GetCellDisplayRectangle(grd.Columns(sColumn).Index, iRow, False)
+        For Each sEvent In {"OnMouseDown", "OnMouseUp"}
+            GetType(DataGridView).GetMethod(sEvent, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(grd, {New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)})
+        Next
     End Sub
 
     Private Sub KeyDown(ByVal frm As Form, ByVal keyData As Keys)

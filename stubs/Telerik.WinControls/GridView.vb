@@ -102,6 +102,10 @@ Namespace Telerik.WinControls.UI
         Protected Overrides Sub OnColumnAdded(e As DataGridViewColumnEventArgs)
             MyBase.OnColumnAdded(e)
             ApplySortMode(Wrap(e.Column))
+            ' A column added later belongs to every row, the new row too (which Mono's grid leaves without its cell).
+            For Each r As DataGridViewRow In MyBase.Rows
+                If r.Cells.Count < MyBase.Columns.Count Then r.Cells.Insert(e.Column.Index, CType(e.Column.CellTemplate.Clone(), DataGridViewCell))
+            Next
         End Sub
 
         Protected Overrides Sub OnColumnRemoved(e As DataGridViewColumnEventArgs)
