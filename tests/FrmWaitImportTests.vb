@@ -122,8 +122,8 @@ Public Class FrmWaitImportTests
     <Test>
     Public Sub NathamARegisterFillsOnlineDataN()
         Dim sFile = SecuredFile("PUTHUR-ARegN-1", "AReg_New", {sARegHead,
-            New Object() {"101", "-", "101", "நத்தம்", "", "", "", "", "21", "கண்ணன்", 0.05, 0, 1, 9, ""},
-            New Object() {"102", "1", "102/1", "நத்தம்", "", "", "", "", "22", "சீதா", 0.04, 0, 2, 9, ""}})
+            New Object() {"102", "1", "102/1", "நத்தம்", "", "", "", "", "22", "சீதா", 0.04, 0, 2, 9, ""},
+            New Object() {"101", "-", "101", "நத்தம்", "", "", "", "", "21", "கண்ணன்", 0.05, 0, 1, 9, ""}})
 
         Dim msgs = RunImport("importadangalnatham", False, sFile)
 
@@ -133,6 +133,8 @@ Public Class FrmWaitImportTests
         Assert.That(dt.Rows(1)("E_SF_No"), [Is].EqualTo("102/1"))
         Assert.That(dt.Rows(1)("E_PattaName"), [Is].EqualTo("சீதா"))
         Assert.That(Convert.ToDouble(dt.Rows(0)("E_Ext")), [Is].EqualTo(0.05))
+        ' OnlineDataN (made by SELECT INTO from OnlineData) numbers its rows in the file's order, as the natham A-Register view lists them.
+        Assert.That(Rows("Select G_No & ':' & SF_No from QryARegN Order by G_No").Rows.Cast(Of DataRow).Select(Function(r) r(0)), [Is].EqualTo({"1:102/1", "2:101"}))
     End Sub
 
     <Test>
@@ -165,6 +167,7 @@ Public Class FrmWaitImportTests
         Assert.That(dt.Rows.Count, [Is].EqualTo(1))
         Assert.That(dt.Rows(0)("C_PattaNo"), [Is].EqualTo("21"))
         Assert.That(dt.Rows(0)("C_RelationName"), [Is].EqualTo("சேகர்"))
+        Assert.That(Rows("Select IDX from OnlineChittaN").Rows(0)(0), [Is].EqualTo(1))
     End Sub
 
     <Test>

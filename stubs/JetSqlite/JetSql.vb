@@ -187,8 +187,11 @@ Friend NotInheritable Class JetSql
             cmd.CommandText = sel
             Using rd = cmd.ExecuteReader()
                 Dim blnRow = rd.Read()
+                Dim schema = rd.GetSchemaTable()
                 For i = 0 To rd.FieldCount - 1
                     Dim sType = rd.GetDataTypeName(i)
+                    ' As Jet's make-table, the source's AutoNumber stays one.
+                    If Equals(schema.Rows(i)("IsAutoIncrement"), True) Then sType = "INTEGER PRIMARY KEY AUTOINCREMENT"
                     If Regex.IsMatch(sType, "^(TEXT|VARCHAR|CHAR)", RegexOptions.IgnoreCase) Then sType &= " COLLATE NOCASE"
                     If String.IsNullOrEmpty(sType) AndAlso blnRow Then
                         Select Case rd.GetValue(i).GetType().Name
