@@ -1,4 +1,5 @@
 Imports System.Reflection
+Imports System.Text.RegularExpressions
 Imports NUnit.Framework
 Imports CalroNia.Modern
 Imports Telerik.WinControls.UI
@@ -145,6 +146,7 @@ Public Class MissingFormsTests
         Assert.That(grd.Rows.Cast(Of GridViewRowInfo).Select(Function(r) CStr(r.Cells("PattaNo").Value)), [Is].EqualTo({"12", "12", "14"}))
 
         grd.Rows(0).Cells("select").Value = True
+        grd.Rows(2).Cells("select").Value = True
         Dim blnStarted As Boolean = False
         Dim msgs = RunDialog(Sub() GetType(FrmChittaDet).GetMethod("btnExport_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(fList, {Nothing, EventArgs.Empty}),
                              Sub(frm)
@@ -159,6 +161,10 @@ Public Class MissingFormsTests
         Assert.That(msgs, Has.None.Contains("Problem"))
         Assert.That(IO.File.Exists(sPDF), [Is].True, "Chitta PDF")
         Assert.That(New IO.FileInfo(sPDF).Length, [Is].GreaterThan(0))
+        ' Each patta's page shows the sheet's cells in the same columns: its number beside "Patta No :", the headings and totals.
+        Dim lPages = PdfCells(sPDF).Select(Function(l) String.Join(" | ", l.SkipWhile(Function(c) Not c.StartsWith("Patta No :@")).Where(Function(c) Not Regex.IsMatch(c, "^(1|Raman|Selvi|Kumar|\?+)@")))).ToList()
+        Assert.That(lPages(0), Does.Match("^Patta No :@[\d.]+ \| 12@"))
+        Assert.That(lPages(0), [Is].EqualTo(lPages(1).Replace(" | 14@", " | 12@")))
     End Sub
 
     <Test>
@@ -248,6 +254,13 @@ Public Class MissingFormsTests
             tmrForms.Dispose()
             tmrTamil.Dispose()
         End Try
+    End Function
+
+    ''' <summary>The texts each page of a PDF draws, as "text@x" (x where the text starts), in drawing order.</summary>
+    Private Function PdfCells(ByVal sFile As String) As List(Of List(Of String))
+        Using r As New iTextSharp.text.pdf.PdfReader(sFile)
+            Return Enumerable.Range(1, r.NumberOfPages).Select(Function(i) Regex.Matches(Text.Encoding.ASCII.GetString(r.GetPageContent(i)), "([\d.]+) [\d.]+ Tm\s+(?:/\S+ \S+ Tf\s+)?\(([^)]*)\)Tj").Cast(Of Match).Select(Function(m) m.Groups(2).Value & "@" & m.Groups(1).Value).ToList()).ToList()
+        End Using
     End Function
 
     ''' <summary>The program's own default instance of a form (My.Forms).</summary>

@@ -57,6 +57,8 @@ Namespace DevExpress.Spreadsheet
             Dim avail As Single = doc.PageSize.Width - 2 * Margin
             Dim scale As Single = Math.Min(1.0F, avail / widths.Sum())
 
+            ' The merged ranges as the sheet saves them: EPPlus's per-cell lookup (MergedCells(r, c)) points at other ranges once rows are deleted.
+            Dim merged As List(Of ExcelAddress) = ws.MergedCells.Where(Function(a) a IsNot Nothing).Select(Function(a) New ExcelAddress(a)).ToList()
             Dim table As PdfPTable = NewTable(widths, scale)
             For r As Integer = first.Row To last.Row
                 If r > first.Row AndAlso ws.Row(r - 1).PageBreak AndAlso table.Rows.Count > 0 Then
@@ -70,8 +72,8 @@ Namespace DevExpress.Spreadsheet
                     Dim cell As ExcelRange = ws.Cells(r, c)
                     Dim span As Integer = 1
                     Dim text As String = CellText(cell)
-                    If cell.Merge Then
-                        Dim m As New ExcelAddress(ws.MergedCells(r, c))
+                    Dim m As ExcelAddress = merged.FirstOrDefault(Function(a) a.Start.Row <= r AndAlso r <= a.End.Row AndAlso a.Start.Column <= c AndAlso c <= a.End.Column)
+                    If m IsNot Nothing Then
                         ' Cells covered by a merged block's first column are drawn by it.
                         If c > m.Start.Column AndAlso i > 0 AndAlso cols(i - 1) >= m.Start.Column Then Continue For
                         span = cols.Skip(i).Count(Function(x) x <= m.End.Column)
