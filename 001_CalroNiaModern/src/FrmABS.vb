@@ -7,6 +7,8 @@ Imports Telerik.WinControls.UI
 
 Public Class FrmABS
 
+    Private Shared ReadOnly diamondFnt As Font = New Font(New FontFamily("Diamond"), 9.0F, FontStyle.Regular)
+
     Public Sub New()
         InitializeComponent()
 
@@ -73,7 +75,7 @@ Public Class FrmABS
             ' 10.4 and 3.0 give 52 + 36 = 88.
             sqlQry = "Select Sum(TVal) as TotalVal from " &
                     " ( Select (ClassExt * 5) as TVal from Tbl_Abstract Where OrdNo = 1 " &
-                    " UNION Select (ClassExt * 12) as TVal from Tbl_Abstract Where OrdNo = 2 ) "
+                    " UNION ALL Select (ClassExt * 12) as TVal from Tbl_Abstract Where OrdNo = 2 ) "
 
             Dim iLRCal As Double = Val(cDB.GetValueAt(CN, sqlQry, ""))
 
@@ -117,7 +119,7 @@ Public Class FrmABS
 
         sqlQry = "Select Sum(TVal) as TotalVal from " &
                 " ( Select (ClassExt * 5) as TVal from Tbl_Abstract Where OrdNo = 1 " &
-                " UNION Select (ClassExt * 12) as TVal from Tbl_Abstract Where OrdNo = 2 ) "
+                " UNION ALL Select (ClassExt * 12) as TVal from Tbl_Abstract Where OrdNo = 2 ) "
 
 
         rDet = cDB.GetRowValueAt(sqlQry, CN)
@@ -356,6 +358,8 @@ Public Class FrmABS
             ' first season rule as Calc_Tharisu.
             For j As Integer = 2 To 1 Step -1
 
+                dVal = 0
+
                 sqlQry = "Select Sum(Tbl_Adangal_CropNew.CropExt) As CropExtt  " &
                             "From Tbl_Adangal_CropNew " &
                             "INNER Join QryAdangal On Tbl_Adangal_CropNew.SF_No = QryAdangal.SF_No  " &
@@ -413,9 +417,10 @@ Public Class FrmABS
 
             rDet = cDB.GetRowValueAt(sqlQry, CN)
 
-            If Not rDet Is Nothing Then
+            .Rows.AddNew()
+            .Rows(iRow).Cells(0).Value = strLandType
 
-                .Rows.AddNew()
+            If Not rDet Is Nothing Then
 
                 strLandType = cGen.TrimQ(rDet(0).ToString, False, True)
                 .Rows(iRow).Cells(0).Value = strLandType
@@ -483,7 +488,7 @@ Public Class FrmABS
 
     Private Sub grdDet_CellFormatting(ByVal sender As Object, ByVal e As CellFormattingEventArgs) Handles grdActual.CellFormatting, grdModify.CellFormatting
 
-        Dim thisFnt As Font = New Font(New FontFamily("Diamond"), 9.0F, FontStyle.Regular)
+        Dim thisFnt As Font = diamondFnt
         e.CellElement.Font = thisFnt
 
     End Sub
@@ -498,7 +503,7 @@ Public Class FrmABS
     End Sub
 
     Private Sub grdDet_ViewCellFormatting(ByVal sender As Object, ByVal e As CellFormattingEventArgs) Handles grdActual.ViewCellFormatting, grdModify.ViewCellFormatting
-        Dim thisFnt As Font = New Font(New FontFamily("Diamond"), 9.0F, FontStyle.Regular)
+        Dim thisFnt As Font = diamondFnt
 
         If TypeOf e.CellElement Is GridHeaderCellElement Or TypeOf e.CellElement Is GridGroupContentCellElement Or TypeOf e.CellElement Is GridGroupExpanderCellElement Or TypeOf e.CellElement Is GridBrowseCellElement Or TypeOf e.CellElement Is GridColumnGroupCellElement Or TypeOf e.CellElement Is GridFilterComboBoxCellElement Then
             e.CellElement.Font = thisFnt
@@ -734,6 +739,8 @@ Public Class FrmABS
             End If
 
         End If
+
+        wBook.Dispose()
 
     End Sub
 

@@ -72,6 +72,10 @@ Namespace DevExpress.Spreadsheet
             Package.Workbook.Calculate()
         End Sub
 
+        Public Sub Dispose()
+            Package.Dispose()
+        End Sub
+
         ''' <summary>Writes every visible sheet's used cells, calculated, as tables into a PDF.</summary>
         Public Sub ExportToPdf(ByVal fileName As String)
             PdfExport.Write(Me, fileName, Nothing)
