@@ -53,7 +53,7 @@ Public Class FrmAdangalExport
         If chkNanchai.Checked And Not chkMobile.Checked Then
             If cDB.RecFound("Select * from Tbl_Adangal Where G_No > 0 and LType = 2 and SrcID = 0", CN) Then
                 If MsgBox("Source has not been set for some Nanchai Survey Nos !" & vbCrLf & _
-                          "Do you wish to Continue ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, cGen.AppName) = MsgBoxResult.No Then
+                          "Do you wish to Continue ?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, cGen.AppName) = MsgBoxResult.No Then
                     chkNanchai.Checked = False
                     Exit Sub
                 End If
@@ -165,7 +165,7 @@ Public Class FrmAdangalExport
         Select Case e.KeyChar
             Case Convert.ToChar(Keys.Enter) ' Pass Enter key.
             Case Convert.ToChar(Keys.Back) ' Pass Backspace key.
-            Case Convert.ToChar(Keys.Delete) ' Pass Delete key.
+            Case ChrW(127) ' Pass Delete key.
             ' A paste is rejected whole if any clipboard character falls outside ValidChars. An
             ' empty clipboard passes.
             Case ChrW(22) ' Pass Control-V.
@@ -184,7 +184,7 @@ Public Class FrmAdangalExport
         Select Case e.KeyChar
             Case Convert.ToChar(Keys.Enter) ' Pass Enter key.
             Case Convert.ToChar(Keys.Back) ' Pass Backspace key.
-            Case Convert.ToChar(Keys.Delete) ' Pass Delete key.
+            Case ChrW(127) ' Pass Delete key.
             Case ChrW(22) ' Pass Control-V.
                 e.Handled = Not _
                  System.Windows.Forms.Clipboard.GetText().All(Function(c) ValidChars.Contains(c))
