@@ -298,7 +298,7 @@ Public Class FrmCert
     End Sub
 
     Private Sub grdDet_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.CellFormatting
-        Dim FF As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
+        Static FF As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
         Select Case e.CellElement.ColumnInfo.Name.Trim.ToLower
             Case "petitioner", "relname", "street", "place", "pname"
                 e.CellElement.Font = FF
@@ -311,7 +311,7 @@ Public Class FrmCert
     End Sub
 
     Private Sub grdDet_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.ViewCellFormatting
-        Dim FF As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
+        Static FF As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
         If TypeOf e.CellElement Is GridHeaderCellElement Or TypeOf e.CellElement Is GridGroupContentCellElement Or TypeOf e.CellElement Is GridGroupExpanderCellElement Or TypeOf e.CellElement Is GridBrowseCellElement Or TypeOf e.CellElement Is GridColumnGroupCellElement Or TypeOf e.CellElement Is GridFilterComboBoxCellElement Then e.CellElement.Font = FF
     End Sub
 
@@ -436,6 +436,7 @@ Public Class FrmCert
             If clsF.FileIsExists(FL) Then clsF.OpenFile(FL)
 
         Catch ex As Exception
+            If Document IsNot Nothing Then Document.Dispose()
             MsgErr(ex.Message, "")
         End Try
 

@@ -52,6 +52,11 @@ Namespace PdfFileWriter
                 doc.Close()
             End Using
         End Sub
+
+        ''' <summary>Frees the pages drawn so far; no file is open before CreateFile, which closes its own.</summary>
+        Public Sub Dispose()
+            Pages.Clear()
+        End Sub
     End Class
 
     ''' <summary>The document properties written into the PDF's info dictionary.</summary>
