@@ -19,7 +19,7 @@ Public Class FrmExec
     ''' <summary>
     ''' Keeps only the comma-separated entries that parse as Long and rewrites each in canonical
     ''' form. Anything else is dropped, so no raw text reaches the IN list. For example, " 12, 7x,
-    ''' 045" becomes "12,45".
+    ''' 045" becomes "12,45". If no entry is left, "NULL" is returned, so the IN list matches no row.
     ''' </summary>
     Private Function SafePattaList(ByVal sText As String) As String
         Dim parts As New List(Of String)
@@ -27,10 +27,11 @@ Public Class FrmExec
         For Each p As String In Split(Trim(sText), ",")
             If Long.TryParse(Trim(p), n) Then parts.Add(n.ToString())
         Next
+        If parts.Count = 0 Then Return "NULL"
         Return Join(parts.ToArray(), ",")
     End Function
     Private Sub grdChitta_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdChitta.CellFormatting
-        Dim mFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static mFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
         ' Telerik reuses cell elements while scrolling. The local font must be reset on the other
         ' columns, or a reused element keeps the Diamond font.
@@ -44,7 +45,7 @@ Public Class FrmExec
         Select Case e.CellElement.ColumnInfo.Name.ToLower
             Case "ext"
                 e.CellElement.ForeColor = Color.BlueViolet
-            Case "pattano"
+            Case "patta_no"
                 e.CellElement.ForeColor = Color.Red
             Case Else
                 e.CellElement.ResetValue(Telerik.WinControls.VisualElement.ForeColorProperty, Telerik.WinControls.ValueResetFlags.Local)
@@ -59,7 +60,7 @@ Public Class FrmExec
     End Sub
 
     Private Sub grdChitta_ViewCellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdChitta.ViewCellFormatting
-        Dim mFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static mFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         ' Header, group, filter and browse cells raise ViewCellFormatting, not CellFormatting, so
         ' their font is set here.
         If TypeOf e.CellElement Is Telerik.WinControls.UI.GridHeaderCellElement Or
@@ -84,7 +85,7 @@ Public Class FrmExec
         End If
     End Sub
     Private Sub ExportList()
-        Dim xls0 As New DevExpress.Spreadsheet.Workbook
+        Dim xls0 As DevExpress.Spreadsheet.Workbook
         Dim sh0 As DevExpress.Spreadsheet.Worksheet
 
         Dim newpath As String = cGen.AppPath & "Exported\" & VillCode & "\" & Fasli & "-PattaList.xlsx"
@@ -125,6 +126,7 @@ Public Class FrmExec
             Exit Sub
         End If
         MousePointer(1)
+        xls0 = New DevExpress.Spreadsheet.Workbook
         Try
             Dim ErrMsg As String = ""
             StatusMsg("Exporting PattaList Details.. Please wait ...")
@@ -178,6 +180,7 @@ Public Class FrmExec
             ' This save runs from Finally, so the file is written even after an exception or the
             ' early exit when no records are found.
             xls0.SaveDocument(newpath)
+            xls0.Dispose()
         End Try
 
         If fIO.FileIsExists(newpath) Then
