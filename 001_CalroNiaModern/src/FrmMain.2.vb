@@ -92,8 +92,10 @@ Partial Public Class FrmMain
                     ' Config.ini and admin.mdb are not part of this call.
                     z.ZipIT(dbPath & VillCode, sZipFile, sExtFile, "")
                 End If
+                If bMsg Then Msg("Backup created successfully !", False, "", True)
+            ElseIf bMsg Then
+                Msg("Backup Unsuccessful !", False, "", True)
             End If
-            If bMsg Then Msg("Backup created successfully !", False, "", True)
             ' Automatic runs never open the folder. Manual runs open it only when
             ' DB/ShowBackupFolder is above 0.
             If Not blnAutomatic Then
@@ -329,7 +331,7 @@ Partial Public Class FrmMain
         cFile.SetPermissionforDir(cGen.AppPath & "Adangal", "Everyone")
         cFile.SetPermissionforDir(cGen.AppPath & "Adangal\" & TalukE & "\" & VillCode, "Everyone")
         cFile.SetPermissionforDir(cGen.AppPath & "Certs", "Everyone")
-        cFile.SetPermissionforDir(cGen.AppPath & "Certs\" & VillCode, "Everyone")
+        cFile.SetPermissionforDir(cGen.AppPath & "Certs\" & TalukE & "\" & VillCode, "Everyone")
         cFile.SetPermissionforDir(sUpdateDir, "Everyone")
     End Sub
 
