@@ -62,7 +62,7 @@ Partial Public Class FrmMain
                 ' followed by the app name and " Software ?". Answering No cancels the close, and
                 ' FormClosed does not run.
                 If MsgBox("Are you sure to Exit ?".Replace("?", "") & cGen.AppName & " Software ?",
-                          MsgBoxStyle.Question + MsgBoxStyle.YesNo + MsgBoxStyle.Critical, cGen.AppName) = MsgBoxResult.No Then e.Cancel = True
+                          MsgBoxStyle.Question + MsgBoxStyle.YesNo, cGen.AppName) = MsgBoxResult.No Then e.Cancel = True
         End Select
 
     End Sub
