@@ -48,9 +48,11 @@ Public Class FrmMulti
         If e.ColumnIndex = grdStruct.Columns.Count - 1 Then CalcSTotal()
     End Sub
 
+    Private ftStruct As Font
+
     Private Sub grdStruct_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdStruct.CellFormatting
-        Dim ft = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
-        e.CellElement.Font = ft
+        If ftStruct Is Nothing Then ftStruct = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        e.CellElement.Font = ftStruct
     End Sub
 
     ''' <summary>
@@ -63,7 +65,7 @@ Public Class FrmMulti
     End Sub
 
     Private Sub grdMem_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdStruct.ViewCellFormatting
-        Dim ft = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static ft As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         If TypeOf (e.CellElement) Is GridHeaderCellElement Then
             e.CellElement.Font = ft
         End If
@@ -229,6 +231,7 @@ Public Class FrmMulti
 
     Private Sub FrmMulti_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
         Me.Dispose()
+        If ftStruct IsNot Nothing Then ftStruct.Dispose() : ftStruct = Nothing
     End Sub
     Private Function SaveValidate() As Boolean
         Dim strMsg As String = ""
