@@ -58,19 +58,19 @@ Public Class FrmMultiAgri
             If Trim(txtPattaNos.Text) <> "" Then
                 ct = Split(Trim(txtPattaNos.Text), ",")
                 Dim t() As String
-                Dim i As Integer, j As Integer
+                Dim i As Integer, j As Integer, nFrom As Integer, nTo As Integer
 
                 For i = 0 To ct.Length - 1
                     If Trim(ct(i)) <> "" Then
                         t = Split(ct(i), "-")
-                        If t.Length <= 1 Then
+                        If t.Length <= 1 OrElse Not Integer.TryParse(Trim(t(0)), nFrom) OrElse Not Integer.TryParse(Trim(t(1)), nTo) Then
                             ' Single entries go into a quoted SQL literal, so embedded quotes are
                             ' doubled here.
                             sSel = sSel & IIf(sSel = "", "", ",") & Replace(Trim(ct(i)), "'", "''")
                         Else
                             ' A range entry expands to each integer, so "9-12" adds 9,10,11,12;
                             ' "12-9" adds nothing, and any part after a second dash is ignored.
-                            For j = CInt(t(0)) To CInt(t(1))
+                            For j = nFrom To nTo
                                 sSel = sSel & IIf(sSel = "", "", ",") & j
                             Next
                         End If
