@@ -26,6 +26,7 @@ Public Class FrmMultiDelete
     End Sub
 
     Private Sub cmdSave_Click(sender As Object, e As EventArgs) Handles cmdSave.Click
+        If BG1.IsBusy Then Exit Sub
         BG1.RunWorkerAsync()
     End Sub
 
@@ -90,7 +91,10 @@ Public Class FrmMultiDelete
         If Not cDB.ExecuteQuery(StrQry1, CN) Then
             Exit Sub
         End If
-        If Not blnNatham Then AdangalDelete(False)
+        If Not blnNatham Then
+            AdangalDelete(False)
+            If Not blnAdangalDeleted Then Exit Sub
+        End If
         blnARegDeleted = True
         Invoke(Sub() TamilMsg("cA;fs; jfty; ePf;fg;gl;lJ ...", MessageBoxButtons.OK, ""))
     End Sub
@@ -115,6 +119,10 @@ Public Class FrmMultiDelete
     End Sub
 
     Private Sub BG1_RunWorkerCompleted(sender As Object, e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles BG1.RunWorkerCompleted
+        If e.Error IsNot Nothing Then
+            MsgErr(e.Error.Message, "")
+            Exit Sub
+        End If
         Me.Close()
     End Sub
 End Class
