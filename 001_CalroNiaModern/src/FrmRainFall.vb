@@ -37,6 +37,7 @@ Public Class FrmRainFall
                 txtDesc.Text = cGen.TrimQ(dr("RainDesc"), False, True)
             Else
                 txtRem.Text = ""
+                txtDesc.Text = ""
             End If
             dr = Nothing
         Catch ex As Exception
