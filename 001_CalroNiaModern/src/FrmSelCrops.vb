@@ -57,7 +57,7 @@ Public Class FrmSelCrops
             If sCropCodes <> "" Then
                 sSql &= " CropID > 0 and CropID IN (" & SafeIdList(sCropCodes) & ") "
             Else
-                sSql &= " CropID between 1 And 200 Order by CropOrd ASC "
+                sSql &= " CropID > 0 and CropID IN (" & SafeIdList(sCropCodes) & ") "
             End If
         End If
 
