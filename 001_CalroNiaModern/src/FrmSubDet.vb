@@ -87,9 +87,8 @@ Public Class FrmSubDet
             For intG As Byte = 0 To grdCrops.Rows.Count - 1
                 cCurrSFNo = Trim(grdCrops.Rows(intG).Cells(0).Value)
 
-                ' Writing stops at the first blank survey number, so rows below a blank one are
-                ' not saved.
-                If cCurrSFNo = "" Then Exit For
+                ' Rows with a blank survey number are skipped, so the pairs below them move up.
+                If cCurrSFNo = "" Then Continue For
                 .CurrentRow.Cells("coll" & intCurrCol).Value = cCurrSFNo
                 dblArea = Val(grdCrops.Rows(intG).Cells(1).Value)
                 .CurrentRow.Cells("coll" & (intCurrCol + 1)).Value = dblArea
