@@ -72,6 +72,7 @@ Partial Public Class frmWait
         End If
 
         blnAllThree = (blnPu And blnNa And blnPo)
+        Dim blnFailed As Boolean = False
         Try
             Dim strXL As String = ""
             Dim iFromRow As Long = 6
@@ -98,9 +99,9 @@ Partial Public Class frmWait
             dtAdangalType = cDB.FillData("Select * from Tbl_LType Where LIdx > 0 Order by SeqNo ASC", CN)
             blnMultVols = False
             If Trim(strPunchai) <> "" Then
-                ' This is set from the length of the text, and the Nanchai check overwrites the
-                ' Punchai result.
-                blnMultVols = (strPunchai.Length > 1)
+                ' This is set when the text holds more than one range, and the Nanchai check keeps
+                ' an earlier True result.
+                blnMultVols = (Split(strPunchai, ",").Length > 1)
                 sAdParts = Split(strPunchai, ",")
                 ' Each Punchai range reserves two sheets, while each Nanchai range and Poramboke
                 ' reserve one.
@@ -112,7 +113,7 @@ Partial Public Class frmWait
             End If
 
             If Trim(strNanchai) <> "" Then
-                blnMultVols = (strNanchai.Length > 1)
+                blnMultVols = blnMultVols Or (Split(strNanchai, ",").Length > 1)
                 sAdParts = Split(strNanchai, ",")
                 iSum += sAdParts.Length
             Else
@@ -221,6 +222,7 @@ Partial Public Class frmWait
                                     ' when no ranges were given, which selects all Manavari rows.
                                     AdangalExport_Procedure(xSh, 4, iFromPunchai, iToPunchai)
                                     xSh.Calculate()
+                                    iSno += 1
                                 End If
                             End If
 
@@ -230,6 +232,7 @@ Partial Public Class frmWait
                         If blnNa = True Then
                             If Trim(strNanchai) <> "" Then
                                 UpdateDialog("Processing Nanchai Adangal Volumes ...", PG.Maximum, 100)
+                                sAdParts = Split(strNanchai, ",")
                                 For pu As Integer = 0 To sAdParts.Length - 1
                                     MousePointer()
                                     arrPunchai = Split(sAdParts(pu), "-")
@@ -299,61 +302,66 @@ Partial Public Class frmWait
 
             MousePointer(0)
         Catch ex As Exception
+            blnFailed = True
             Msg(ex.Message)
         Finally
             MousePointer(0)
-            Dim sheetsToDelete As New List(Of String)
+            If Not blnFailed Then
+                Dim sheetsToDelete As New List(Of String)
 
-            ' Copies that received no data keep their "sh" name and are removed here. Filled
-            ' sheets were renamed to start with a number, so they never match.
-            For Each worksheet In xlBook.Worksheets
-                If worksheet.Name.ToLower.ToString Like "sh*" Then
-                    sheetsToDelete.Add(worksheet.Name)
-                End If
-            Next
-
-            If sheetsToDelete.Count > 0 Then
-                For cnt1 As Integer = 0 To sheetsToDelete.Count - 1
-                    xlBook.Worksheets.Remove(xlBook.Worksheets(sheetsToDelete.Item(cnt1)))
-                Next
-            End If
-
-            xlBook.SaveDocument(sNewExcelFile)
-
-            StatusMsg("Adangal Created Successfully !")
-            Msg("Adangal Created Successfully !")
-
-            If blnDataFound Then
-                StatusMsg("Exporting Adangal. Please wait ...")
-
-                ' These fields carry the page number and the write position from one
-                ' PrintPageWiseTotal call to the next.
-                iXPageNo = 4
-                iRow = 2
-                iASC = 65
-
-                For Each xSh In xlBook.Sheets
-                    If blnPageWiseTotal Then
-                        PrintPageWiseTotal(xSh, iXPageNo, xlBook.Sheets.Count, xSh.Index)
-                        ' PrintPageWiseTotal has already advanced the page number by ref. This
-                        ' then adds 9 more before the next sheet.
-                        iXPageNo += 9
+                ' Copies that received no data keep their "sh" name and are removed here. Filled
+                ' sheets were renamed to start with a number, so they never match.
+                For Each worksheet In xlBook.Worksheets
+                    If worksheet.Name.ToLower.ToString Like "sh*" Then
+                        sheetsToDelete.Add(worksheet.Name)
                     End If
                 Next
 
-                ' With blnEntireWB False, each sheet is written as its own PDF in the temporary
-                ' folder.
-                blnExported = Export_PDF(xlBook, sNewPDFFile, False, "AdangalExport_NewMethod")
+                If sheetsToDelete.Count > 0 Then
+                    For cnt1 As Integer = 0 To sheetsToDelete.Count - 1
+                        xlBook.Worksheets.Remove(xlBook.Worksheets(sheetsToDelete.Item(cnt1)))
+                    Next
+                End If
 
+                xlBook.SaveDocument(sNewExcelFile)
+
+                StatusMsg("Adangal Created Successfully !")
+                Msg("Adangal Created Successfully !")
+
+                If blnDataFound Then
+                    StatusMsg("Exporting Adangal. Please wait ...")
+
+                    ' These fields carry the page number and the write position from one
+                    ' PrintPageWiseTotal call to the next.
+                    iXPageNo = 4
+                    iRow = 2
+                    iASC = 65
+
+                    For Each xSh In xlBook.Sheets
+                        If blnPageWiseTotal Then
+                            PrintPageWiseTotal(xSh, iXPageNo, xlBook.Sheets.Count, xSh.Index)
+                            ' PrintPageWiseTotal has already advanced the page number by ref. This
+                            ' then adds 9 more before the next sheet.
+                            iXPageNo += 9
+                        End If
+                    Next
+
+                    ' With blnEntireWB False, each sheet is written as its own PDF in the temporary
+                    ' folder.
+                    blnExported = Export_PDF(xlBook, sNewPDFFile, False, "AdangalExport_NewMethod")
+
+                End If
+
+                SleepNow(250)
+
+                ' Combining only runs when at least one sheet PDF was written.
+                If blnExported Then Combine_Files()
+                SleepNow(250)
             End If
 
-            SleepNow(250)
-
-            ' Combining only runs when at least one sheet PDF was written.
-            If blnExported Then Combine_Files()
-            SleepNow(250)
-
         End Try
+
+        If blnFailed Then Exit Sub
 
         StatusMsg("Adangal Exported Successfully !")
         Msg("Adangal Exported Successfully !")
@@ -432,9 +440,9 @@ Partial Public Class frmWait
 
         MousePointer()
         Dim rc As Integer = 36
-        Dim iCurIdx As Integer = 0
+        Dim iCurIdx As Integer = (iRow - 2) \ rc
         Dim iCurRow As Integer = iRow
-        Dim iRemaining As Integer = iRow
+        Dim iRemaining As Integer = iRow - (rc * iCurIdx)
         ' Checks the row after each page of intNoOfLines lines, for example rows 25, 45, 65 when
         ' intNoOfLines is 20. intNoOfLines must be positive, because a Step of 0 never ends the
         ' loop.
