@@ -46,7 +46,8 @@ Partial Public Class frm1A
         ' rather than listed row by row.
         If sLType = "g[wk;Bghf;F" Then
             sSQL = "Select Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Sum(CropExt) as Crop_Ext, Std_Crops, GrpNo, CultMon, SrcIdx from Qry_1A
-                    Where LTName = 'g[wk;Bghf;F' and Monthh = " & intMon & " and Class_ID <> 2 and CropExt > 0 Group By Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Std_Crops, GrpNo, CultMon, SrcIdx "
+                    Where LTName = 'g[wk;Bghf;F' and Monthh = " & intMon & " and Class_ID <> 2 and CropExt > 0 Group By Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Std_Crops, GrpNo, CultMon, SrcIdx 
+                    Order by CropId, GrpNo "
 
         Else
             ' Single quotes are doubled so the land type stays inside the SQL string literal.
