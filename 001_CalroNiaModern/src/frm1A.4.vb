@@ -188,13 +188,13 @@ Public Partial Class frm1A
                             .Range("F" & lRow).Value = "GRAND TOTAL"
                             ' iRecs - 1 counts the rows since the last B/F row, which carries
                             ' earlier pages. The result is the total for the whole land type.
-                            .Range("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("H" & lRow).Font.Bold = True
-                            .Range("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("J" & lRow).Font.Bold = True
-                            .Range("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("L" & lRow).Font.Bold = True
-                            .Range("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("N" & lRow).Font.Bold = True
 
                             .HorizontalPageBreaks.Add(lRow)
@@ -288,13 +288,13 @@ Public Partial Class frm1A
                 ' grand total.
                 SetBorder(xlSheet, lRow)
                 .Cells("F" & lRow).Value = "GRAND TOTAL"
-                .Cells("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("H" & lRow).Font.Bold = True
-                .Cells("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("J" & lRow).Font.Bold = True
-                .Cells("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("L" & lRow).Font.Bold = True
-                .Cells("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("N" & lRow).Font.Bold = True
 
                 .HorizontalPageBreaks.Add(lRow)
