@@ -27,6 +27,17 @@ Partial Public Class frm1A
 		Return sFullCrop
 	End Function
 
+	Private Function GetCropIDs(ByVal strCropCodes As String) As String
+		Dim sFullCode As String = ""
+		Dim CropData As DataTable = Nothing
+		CropData = cDB.FillData("Select CropName,CropID from Tbl_Crop Where CropID > 0 and CropId IN (" & strCropCodes & ") Order by CropOrd ASC", CN, True)
+		For I As Integer = 0 To CropData.Rows.Count - 1
+			sFullCode = sFullCode & IIf(sFullCode = "", "", ",") & cGen.TrimQ(CropData.Rows(I).Item(1), False, True)
+		Next I
+		CropData.Clear()
+		Return sFullCode
+	End Function
+
 	Private Sub Create_Crop_Abs(ByRef xlSheet As Worksheet, ByVal sLTName As String, ByVal iMonth As Integer, Optional blnManavari As Boolean = False)
 		Dim TmpDT As New DataTable
 		Dim GrpNo As Integer = lRow
@@ -41,7 +52,7 @@ Partial Public Class frm1A
 		sAvailCropCodes = cDB.GetValueAt(CN, "Select Crops from Tbl_Mon Where Monthh = " & iMonth, "")
 		sAvailManavariCrops = GetCropNames(sAvailCropCodes)
 		Dim sFullCrops() As String = Split(sAvailManavariCrops, ",", , CompareMethod.Text)
-		Dim sFullCode() As String = Split(sAvailCropCodes, ",", , CompareMethod.Text)
+		Dim sFullCode() As String = Split(GetCropIDs(sAvailCropCodes), ",", , CompareMethod.Text)
 
 
 		Try
