@@ -7,6 +7,8 @@ Imports Telerik.WinControls.UI.Data
 Public Class frm1AMult
 
     Public sStrSFNos As String
+    Private ReadOnly famDiamond As New FontFamily("Diamond")
+    Private ReadOnly fntDiamond As New Font(famDiamond, 9, FontStyle.Regular)
     Public Sub New()
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -16,6 +18,8 @@ Public Class frm1AMult
     End Sub
 
     Private Sub frm1AMult_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        fntDiamond.Dispose()
+        famDiamond.Dispose()
     End Sub
 
     Private Sub frm1AMult_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
@@ -212,7 +216,7 @@ Public Class frm1AMult
 
 
     Private Sub grdCrops_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrops.CellFormatting
-        Dim myFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Dim myFont As Font = fntDiamond
         ' Columns 2 and 3 are colSrc and colCrops, whose item names need the Diamond font.
         If e.ColumnIndex = 2 Or e.ColumnIndex = 3 Then
             e.CellElement.Font = myFont
@@ -220,7 +224,7 @@ Public Class frm1AMult
     End Sub
 
     Private Sub grdCrops_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrops.ViewCellFormatting
-        Dim myFont As New Font(New FontFamily("Diamond"), 9, Drawing.FontStyle.Regular)
+        Dim myFont As Font = fntDiamond
         If TypeOf e.CellElement Is GridHeaderCellElement Then
             e.CellElement.Font = myFont
         End If
