@@ -59,6 +59,7 @@ Partial Public Class frmAdangalEdit
                     "Theervai = " & Val(txtValue.Value) & ", " &
                     "LClass = " & IIf(cboClass.Enabled = True, Val(cboClass.SelectedValue), 0) & ", " &
                     "EncNos = " & IIf(Val(cboLType.SelectedValue.ToString) = 3, txtNos.Value, 0) & ", " &
+                    "LinesAfter = " & IIf(Val(cboLType.SelectedValue.ToString) < 3, txtNos.Value, 0) & ", " &
                        " PattaNo = '" & modGen.cGen.TrimQ(txtPatta.Text, False, True) & "', " &
                     "WaterRes = '" & modGen.cGen.TrimQ(txtWaterRes.Text, False, True) & "', " &
                     "WaterResAres = " & Val(txtWaterAres.Value) & ", " &
