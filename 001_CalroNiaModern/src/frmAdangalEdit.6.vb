@@ -10,6 +10,19 @@ Imports System.Data.SqlClient
 Partial Public Class frmAdangalEdit
     Inherits Telerik.WinControls.UI.RadForm
 
+    Private mDiamondFont As Font
+    Private mUnicodeFont As Font
+
+    Private Function GetDiamondFont() As Font
+        If mDiamondFont Is Nothing Then mDiamondFont = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Return mDiamondFont
+    End Function
+
+    Private Function GetUnicodeFont() As Font
+        If mUnicodeFont Is Nothing Then mUnicodeFont = New Font(New FontFamily("Arial Unicode MS"), 10, FontStyle.Regular)
+        Return mUnicodeFont
+    End Function
+
 
     Private Sub ClearValues()
         ClearControls(fraPanel)
@@ -150,7 +163,7 @@ Partial Public Class frmAdangalEdit
     End Sub
 
     Private Sub grdOrder_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdOrder.CellFormatting
-        Dim LegacyMOHAN1 As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Dim LegacyMOHAN1 As Font = GetDiamondFont()
         If e.ColumnIndex > 1 Then
             e.CellElement.Font = LegacyMOHAN1
         Else
@@ -159,7 +172,7 @@ Partial Public Class frmAdangalEdit
     End Sub
 
     Private Sub grdOrder_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdOrder.ViewCellFormatting
-        Dim LegacyMOHAN1 As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Dim LegacyMOHAN1 As Font = GetDiamondFont()
         If TypeOf e.CellElement Is GridHeaderCellElement Then
             e.CellElement.Font = LegacyMOHAN1
         End If
@@ -348,8 +361,8 @@ Partial Public Class frmAdangalEdit
         SetFontText()
     End Sub
     Private Sub SetFontText()
-        Dim TamilFont1 As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
-        Dim TamilFont As New Font(New FontFamily("Arial Unicode MS"), 10, FontStyle.Regular)
+        Dim TamilFont1 As Font = GetDiamondFont()
+        Dim TamilFont As Font = GetUnicodeFont()
         txtName.Font = IIf(chkNameUni.Checked, TamilFont, TamilFont1)
         txtRem.Font = IIf(chkRemUni.Checked, TamilFont, TamilFont1)
     End Sub
