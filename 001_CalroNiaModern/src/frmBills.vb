@@ -15,6 +15,10 @@ Public Class frmBills
 
     Private columnGroupViewInfo As ViewDefinitionInfo
 
+    ' The grid fonts are created once and shared by every formatted cell.
+    Private myFont As Font
+    Private fntSum As Font
+
     Public Sub New()
 
         ' This call is required by the designer.
@@ -49,7 +53,7 @@ Public Class frmBills
     ''' their font, or the Diamond font would carry over into other columns.
     ''' </summary>
     Private Sub grdChitta_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdChitta.CellFormatting, grdDet.CellFormatting, grdBMem.CellFormatting, grdBill.CellFormatting, grdBills.CellFormatting
-        Dim myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        If myFont Is Nothing Then myFont = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
         Select Case e.Column.Name.ToLower
             ' These columns hold names, which are shown in the Diamond font.
@@ -76,9 +80,9 @@ Public Class frmBills
     End Sub
 
     Private Sub grdChitta_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdChitta.ViewCellFormatting, grdDet.ViewCellFormatting, grdBMem.ViewCellFormatting, grdBill.ViewCellFormatting, grdBills.ViewCellFormatting
-        Dim myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        If myFont Is Nothing Then myFont = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
-        Dim fntSum As Font = New Font(New FontFamily("Segoe UI"), 10, FontStyle.Bold)
+        If fntSum Is Nothing Then fntSum = New Font(New FontFamily("Segoe UI"), 10, FontStyle.Bold)
 
         If TypeOf e.CellElement Is GridHeaderCellElement Or
             TypeOf e.CellElement Is GridGroupContentCellElement Or
@@ -364,16 +368,20 @@ Public Class frmBills
         If grdChitta.CurrentRow.Index < 0 Then Exit Sub
 
         If grdChitta.ColumnCount > 0 Then
-            GetRecpDet(grdChitta.CurrentRow.Cells("PattaNo").Value)
+            GetRecpDetBy("Tbl_Thandal_Det.Patta_BMem_No", grdChitta.CurrentRow.Cells("PattaNo").Value)
         End If
     End Sub
 
     Private Sub GetRecpDet(sValue As String)
+        GetRecpDetBy("Recp_No", sValue)
+    End Sub
+
+    Private Sub GetRecpDetBy(sKeyCol As String, sValue As String)
         Dim sSQL As String = ""
 
         ' Detail rows saved with VillNo 0 are listed together with the current village's own rows.
         ' Quotes in the key are doubled before it goes into the SQL.
-        sSQL = "Select TDate, Recp_No, Recp_Date, Sum(Recp_Amt) as Recp_Tot from Tbl_Thandal_Mst INNER JOIN Tbl_Thandal_Det ON Tbl_Thandal_Mst.TNo = Tbl_Thandal_Det.T_No Where Recp_No = '" & Replace(sValue, "'", "''") & "' and (Tbl_Thandal_Det.VillNo = 0 OR Tbl_Thandal_Det.VillNo = " & VillNo & ") Group by TDate, Recp_No, Recp_Date "
+        sSQL = "Select TDate, Recp_No, Recp_Date, Sum(Recp_Amt) as Recp_Tot from Tbl_Thandal_Mst INNER JOIN Tbl_Thandal_Det ON Tbl_Thandal_Mst.TNo = Tbl_Thandal_Det.T_No Where " & sKeyCol & " = '" & Replace(sValue, "'", "''") & "' and (Tbl_Thandal_Det.VillNo = 0 OR Tbl_Thandal_Det.VillNo = " & VillNo & ") Group by TDate, Recp_No, Recp_Date "
         LoadDet(grdDet, sSQL, "nUrhy; Bjjp, nurPJ vz;, nurPJ Bjjp, nurPJ bjhif", "Recp_Tot", 100, True, True)
 
         If grdDet.Rows.Count > 0 Then
@@ -495,7 +503,7 @@ Public Class frmBills
     Private Sub grdBMem_SelectionChanged(sender As Object, e As EventArgs) Handles grdBMem.SelectionChanged
         If grdBMem.CurrentRow Is Nothing Then Exit Sub
 
-        GetRecpDet(grdBMem.CurrentRow.Cells("BMemNo").Value)
+        GetRecpDetBy("Tbl_Thandal_Det.Patta_BMem_No", grdBMem.CurrentRow.Cells("BMemNo").Value)
     End Sub
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.Close()
@@ -557,10 +565,11 @@ Public Class frmBills
 
         If SaveValidate() = False Then Exit Sub
 
-        ' A save always replaces: every detail row with this receipt number is deleted first, then
-        ' the grid is inserted again. This one path serves both new and edited receipts. If an
-        ' insert fails, the loop stops, and rows already deleted or inserted are left as they are.
-        sSQL = "Delete from Tbl_Thandal_Det Where Recp_No = '" & Trim(txtRecpNo.Text) & "' "
+        ' A save always replaces: every detail row of this village with this receipt number is
+        ' deleted first, then the grid is inserted again. This one path serves both new and edited
+        ' receipts. If an insert fails, the loop stops, and rows already deleted or inserted are left
+        ' as they are.
+        sSQL = "Delete from Tbl_Thandal_Det Where Recp_No = '" & Trim(txtRecpNo.Text) & "' and (VillNo = 0 or VillNo = " & VillNo & ") "
         If cDB.ExecuteQuery(sSQL, CN) = False Then Exit Sub
 
         With grdBill
@@ -761,8 +770,9 @@ Public Class frmBills
         ' DefaultButton2 makes No the default answer, so pressing Enter does not delete.
         If MsgBox("Are you sure to Delete ?" & vbCrLf & "Bill No - " & sRecpNo, MsgBoxStyle.YesNo + MsgBoxStyle.Exclamation + MsgBoxStyle.DefaultButton2, cGen.AppName) = vbNo Then Exit Sub
 
-        ' Every detail row with this receipt number is removed, whichever item it belongs to.
-        sSQL = "Delete from Tbl_Thandal_Det Where Recp_No = '" & sRecpNo & "' "
+        ' Every detail row of this village with this receipt number is removed, whichever item it
+        ' belongs to.
+        sSQL = "Delete from Tbl_Thandal_Det Where Recp_No = '" & sRecpNo & "' and (VillNo = 0 or VillNo = " & VillNo & ") "
 
         If cDB.ExecuteQuery(sSQL, CN) = False Then Exit Sub
 
