@@ -56,7 +56,7 @@ Public Class frmChittaa
     End Sub
 
     Private Sub grdName_CellFormatting(ByVal sender As System.Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdName.CellFormatting
-        Dim oFont As New Font(New FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
+        Static oFont As New Font(New FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
         e.CellElement.Font = oFont
     End Sub
 
@@ -211,6 +211,8 @@ Public Class frmChittaa
             Else
                 If cGen.TrimQ(grdName.Rows(0).Cells(0).Value, False, True) = "" Then
                     TamilMsg("gl;lhjhuh; bgaiu gjpt[ bra;at[k; ...", MessageBoxButtons.OK, cGen.AppName)
+                    grdName.Focus()
+                    Exit Function
                 End If
             End If
 
@@ -261,6 +263,9 @@ Public Class frmChittaa
         Dim intGender As Integer = 0
         Dim Mobile As String = ""
         Dim AadhaarNo As String = ""
+        Dim FirstName As String = ""
+        Dim FirstMobile As String = ""
+        Dim FirstAadhaar As String = ""
 
         Dim VillCode As Integer = Val(modGen.VillCode)
 
@@ -292,6 +297,7 @@ Public Class frmChittaa
 
                 Mobile = cGen.TrimQ(.Rows(i).Cells("colMobile").Value, False, True)
                 AadhaarNo = cGen.TrimQ(.Rows(i).Cells("colAadhaar").Value, False, True)
+                If i = 0 Then FirstName = Name : FirstMobile = Mobile : FirstAadhaar = AadhaarNo
                 VillCode = IIf(cboAgri.SelectedIndex = 2, txtVillCode.Value, Val(modGen.VillCode))
 
                 strSql = "Insert into Tbl_PattaNames (PattaNo,Patta_No,RelationName,OwnerName,RelCode,GenCode,CasteCode,SlNo,Patta_Uni,VillCode,Mobiles,AadhaarNo) Values ('" & Replace(Trim(txtPatta.Text), "'", "''") & "'," & intPattaNo & ",'" & Relation & "','" & Name & "'," & intRelation & "," & intGender & "," & Cast & "," & intSlNo & "," & IIf(cGen.IsUnicode(Name), 1, 0) & "," & VillCode & ",'" & Mobile & "','" & AadhaarNo & "') "
@@ -326,12 +332,14 @@ Public Class frmChittaa
                     End If
 
                     intCnt = intCnt + 2
-                Loop Until intCnt > 20
+                Loop Until intCnt > 100
 
                 If Trim(Name) <> "" Then ctr = ctr + 1
 
             Next
         End With
+
+        Name = FirstName : Mobile = FirstMobile : AadhaarNo = FirstAadhaar
 
         If ctr > 1 Then
             If cGen.IsUnicode(Name) Then
@@ -397,7 +405,7 @@ Public Class frmChittaa
 
 
     Private Sub grdChitta_ViewCellFormatting(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdChitta.ViewCellFormatting
-        Dim oFont As New Font(New FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
+        Static oFont As New Font(New FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
 
         If TypeOf (e.CellElement) Is GridHeaderCellElement Then
             e.CellElement.Font = oFont
@@ -406,7 +414,7 @@ Public Class frmChittaa
     End Sub
 
     Private Sub grdName_ViewCellFormatting(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdName.ViewCellFormatting
-        Dim oFont As New Font(New FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
+        Static oFont As New Font(New FontFamily("Diamond"), 9, System.Drawing.FontStyle.Regular)
 
         If TypeOf (e.CellElement) Is GridHeaderCellElement Or TypeOf (e.CellElement) Is GridGroupContentCellElement Or TypeOf (e.CellElement) Is GridGroupExpanderCellElement Or (TypeOf (e.CellElement) Is GridFilterCellElement AndAlso e.CellElement.ColumnInfo.Name.ToString.ToLower <> "sf_no") Or TypeOf (e.CellElement) Is GridBrowseCellElement Or TypeOf (e.CellElement) Is GridColumnGroupCellElement Then
             e.CellElement.Font = oFont
@@ -476,7 +484,7 @@ Public Class frmChittaa
 
     Private Sub grdName_CellClick(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.GridViewCellEventArgs) Handles grdName.CellClick
         If e.Column.Name.ToLower = "coledit" Then
-            FrmSubDet.txtName.Text = grdName.CurrentRow.Cells("colOwner").Value.ToString
+            FrmSubDet.txtName.Text = Convert.ToString(grdName.CurrentRow.Cells("colOwner").Value)
             FrmSubDet.txtName.Tag = Trim(txtPatta.Text)
             FrmSubDet.ShowDialog()
         ElseIf e.Column.Name.ToLower = "colproof" Then
@@ -525,11 +533,11 @@ Public Class frmChittaa
     Private Sub btnDel_Click(sender As Object, e As EventArgs) Handles btnDel.Click
         If Not DelValidate() Then Exit Sub
 
-        If Not cDB.ExecuteQuery("Delete from Tbl_Patta Where PattaNo = '" & Replace(Trim(txtPatta.Text), "'", "''") & "' ", CN) Then
+        If Not cDB.ExecuteQuery("Delete from Tbl_SubDet Where S_PattaNo = '" & Replace(Trim(txtPatta.Text), "'", "''") & "' ", CN) Then
             Exit Sub
         End If
 
-        If Not cDB.ExecuteQuery("Delete from Tbl_Patta Where PattaNo = '" & Replace(Trim(txtPatta.Text), "'", "''") & "' ", CN) Then
+        If Not cDB.ExecuteQuery("Delete from Tbl_PattaNames Where PattaNo = '" & Replace(Trim(txtPatta.Text), "'", "''") & "' ", CN) Then
             Exit Sub
         End If
 
