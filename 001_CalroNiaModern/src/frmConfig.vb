@@ -10,6 +10,7 @@ Imports FireSharp.Interfaces
 Public Class frmConfig
     Dim blnCheckRegistered As Boolean = False
     Dim client As IFirebaseClient
+    Dim diamondFont As Font = Nothing
     ''' <summary>
     ''' Used once, in CheckFireDB, to build the client that every licence lookup and write goes
     ''' through.
@@ -364,7 +365,8 @@ Public Class frmConfig
             sDist = Trim(grdDet.Rows(x - 1).Cells(4).Value)
             sData &= sDist & "|"
             ' The stored Tamil village name carries the village's PrefT suffix from the INI.
-            sVillT = Trim(grdDet.Rows(x - 1).Cells(5).Value) & sPreT
+            sVillT = Trim(grdDet.Rows(x - 1).Cells(5).Value)
+            If Not sVillT.EndsWith(sPreT) Then sVillT &= sPreT
             sData &= sVillT & "|"
             sTalukT = Trim(grdDet.Rows(x - 1).Cells(6).Value)
             sData &= sTalukT & "|"
@@ -441,7 +443,8 @@ Public Class frmConfig
             sData &= sTaluk & "|"
             sDist = Trim(grdDet.Rows(x - 1).Cells(4).Value)
             sData &= sDist & "|"
-            sVillT = Convert_Uni2Diamond_Font(Trim(grdDet.Rows(x - 1).Cells(5).Value)) & sPreT
+            sVillT = Convert_Uni2Diamond_Font(Trim(grdDet.Rows(x - 1).Cells(5).Value))
+            If Not sVillT.EndsWith(sPreT) Then sVillT &= sPreT
             sData &= sVillT & "|"
             sTalukT = Convert_Uni2Diamond_Font(Trim(grdDet.Rows(x - 1).Cells(6).Value))
             sData &= sTalukT & "|"
@@ -622,7 +625,7 @@ Public Class frmConfig
     ''' throws while the worker is busy; the error lands in the Catch.
     ''' </summary>
     Private Sub ProceedEntry()
-        If grdDet.CurrentRow.Index < 0 Then Exit Sub
+        If grdDet.CurrentRow Is Nothing OrElse grdDet.CurrentRow.Index < 0 Then Exit Sub
         MousePointer(1)
         Try
             VillCode = cGen.TrimQ(grdDet.CurrentRow.Cells(0).Value)
@@ -840,7 +843,8 @@ Public Class frmConfig
     ''' font too.
     ''' </summary>
     Private Sub grdDet_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.ViewCellFormatting
-        Dim hFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        If diamondFont Is Nothing Then diamondFont = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Dim hFont As Font = diamondFont
 
         If e.Column.Index > 4 Then
             If TypeOf e.CellElement Is GridHeaderCellElement Then
@@ -855,7 +859,8 @@ Public Class frmConfig
     ''' columns. Otherwise a recycled Diamond-font element would show English text in that font.
     ''' </summary>
     Private Sub grdDet_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.CellFormatting
-        Dim hFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        If diamondFont Is Nothing Then diamondFont = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Dim hFont As Font = diamondFont
 
         If e.Column.Index > 4 Then
             e.CellElement.Font = hFont
@@ -882,7 +887,7 @@ Public Class frmConfig
     ''' </summary>
     Private Sub frmConfig_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         If btnSave.Visible Then
-            If MsgBox("Are you sure to Exit ?", MsgBoxStyle.Critical + vbYesNo + vbQuestion, cGen.AppName) = MsgBoxResult.No Then
+            If MsgBox("Are you sure to Exit ?", vbYesNo + vbQuestion, cGen.AppName) = MsgBoxResult.No Then
                 e.Cancel = True
                 Exit Sub
             End If
@@ -899,7 +904,7 @@ Public Class frmConfig
         Dim sSQL As String = ""
 
         Try
-            dbFile = dbPath & TalukE & "\" & Val(VillCode) & "\" & IIf(VillNo <= 0, "", VillNo & "\") & Fasli & "_VillAccts" & "." & sDBExt
+            dbFile = dbPath & TalukE & "\" & VillCode & "\" & IIf(VillNo <= 0, "", VillNo & "\") & Fasli & "_VillAccts" & "." & sDBExt
             StatusMsg("Creating " & VillNameE & IIf(VillNo <= 0, "", "-" & VillNo) & " Village Details. Please wait ...")
 
             dbFileI = dbPath & TalukE & "\" & VillCode & "\" & IIf(VillNo <= 0, "", VillNo & "\") & Val(Fasli) - 1 & "_VillAccts" & "." & sDBExt
@@ -938,6 +943,9 @@ Public Class frmConfig
                 StatusMsg("")
                 MsgErr("Database Configuration Failed !" & vbNewLine & vbNewLine &
                         "Please contact System Administrator !!!")
+                MousePointer(0)
+                frmWorkingOn.Hide()
+                Me.Show()
                 Exit Sub
             End If
 
@@ -950,6 +958,9 @@ Public Class frmConfig
             If DBConnect() Then
                 StatusMsg("Database Connected Successfully !!!")
             Else
+                MousePointer(0)
+                frmWorkingOn.Hide()
+                Me.Show()
                 Exit Sub
             End If
 
