@@ -19,6 +19,8 @@ Public Class frmEncDet
     ''' </summary>
     Private iColStructSt As Integer = 72
     Private iColStructEnd As Integer = 81
+    ' One Diamond font shared by all cell formatting handlers.
+    Private fntDiamond As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
     Public Sub New()
 
         ' This call is required for the Windows Form Designer.
@@ -80,7 +82,7 @@ Public Class frmEncDet
         End With
     End Sub
     Private Sub grdCrops_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrops.CellFormatting
-        Dim font As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
+        Dim font As Font = fntDiamond
         ' Source and crop (columns 2 and 3) show lookup names and are drawn in the Diamond font,
         ' like the headers.
         If e.ColumnIndex = 2 Or e.ColumnIndex = 3 Then
@@ -88,19 +90,19 @@ Public Class frmEncDet
         End If
     End Sub
     Private Sub grdCrops_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrops.ViewCellFormatting
-        Dim font As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
+        Dim font As Font = fntDiamond
         If TypeOf e.CellElement Is GridHeaderCellElement Then
             e.CellElement.Font = font
         End If
     End Sub
     Private Sub grdEnc_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdEnc.CellFormatting
-        Dim font As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
+        Dim font As Font = fntDiamond
         If e.ColumnIndex = 0 Then
             e.CellElement.Font = font
         End If
     End Sub
     Private Sub grdEnc_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdEnc.ViewCellFormatting
-        Dim font As New Font(New FontFamily("Diamond"), 9.0!, FontStyle.Regular)
+        Dim font As Font = fntDiamond
         If TypeOf e.CellElement Is GridHeaderCellElement Then
             e.CellElement.Font = font
         End If
