@@ -5,6 +5,19 @@ Imports Telerik.WinControls
 
 Public Class frmMultiLines
     Public sStrSFNos As String
+    Private fntDiamond As Font
+
+    Private Function GetDiamondFont() As Font
+        If fntDiamond Is Nothing Then fntDiamond = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Return fntDiamond
+    End Function
+
+    Private Sub frmMultiLines_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
+        If fntDiamond IsNot Nothing Then
+            fntDiamond.Dispose()
+            fntDiamond = Nothing
+        End If
+    End Sub
 
     Sub New()
 
@@ -87,10 +100,9 @@ Public Class frmMultiLines
 
     Private Sub grdDet_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdDet.CellFormatting
 
-        Dim fnt As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         Select Case e.CellElement.ColumnInfo.Name.Trim.ToLower
             Case "colltypename", "collclass"
-                e.CellElement.Font = fnt
+                e.CellElement.Font = GetDiamondFont()
             Case Else
                 e.CellElement.ResetValue(VisualElement.FontProperty, ValueResetFlags.Local)
         End Select
@@ -99,7 +111,6 @@ Public Class frmMultiLines
 
     Private Sub grdDet_ViewCellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdDet.ViewCellFormatting
 
-        Dim fnt As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         If TypeOf (e.CellElement) Is GridHeaderCellElement Or
             TypeOf (e.CellElement) Is GridGroupContentCellElement Or
             TypeOf (e.CellElement) Is GridGroupExpanderCellElement Or
@@ -107,7 +118,7 @@ Public Class frmMultiLines
             TypeOf (e.CellElement) Is GridBrowseCellElement Or
             TypeOf (e.CellElement) Is GridColumnGroupCellElement Then
 
-            e.CellElement.Font = fnt
+            e.CellElement.Font = GetDiamondFont()
         End If
 
     End Sub
