@@ -177,19 +177,23 @@ Partial Public Class frmSettings
         End With
     End Sub
 
-    Private Sub grdRec_CellFormatting(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdRec.CellFormatting
-        Dim oFt As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+    Private oDiamondFont As Font = Nothing
 
-        e.CellElement.Font = oFt
+    Private Function DiamondFont() As Font
+        If oDiamondFont Is Nothing Then oDiamondFont = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Return oDiamondFont
+    End Function
+
+    Private Sub grdRec_CellFormatting(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdRec.CellFormatting
+        e.CellElement.Font = DiamondFont()
     End Sub
 
     Private Sub grdRec_ViewCellFormatting(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdRec.ViewCellFormatting
-        Dim oFt As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
         ' Only header, group, browse, column group and filter cells get the font here. Data cells
         ' get it in grdRec_CellFormatting.
         If TypeOf e.CellElement Is GridHeaderCellElement Or TypeOf e.CellElement Is GridGroupContentCellElement Or TypeOf e.CellElement Is GridGroupExpanderCellElement Or TypeOf e.CellElement Is GridBrowseCellElement Or TypeOf e.CellElement Is GridColumnGroupCellElement Or TypeOf e.CellElement Is GridFilterComboBoxCellElement Then
-            e.CellElement.Font = oFt
+            e.CellElement.Font = DiamondFont()
         End If
     End Sub
 
@@ -267,7 +271,7 @@ Partial Public Class frmSettings
         Dim sSQL As String = "", fMnt As Integer = 0, eMnt As Integer, Yr As Integer, mIdx As Integer
 
         fMnt = CInt(Val(Me.cboMonthh.SelectedValue))
-        eMnt = IIf(fMnt = 1, 12, fMnt - 1)
+        eMnt = fMnt - 1
         mIdx = 1
 
         ' Yr is Fasli plus 590, so Fasli 1433 gives 2023 for the months from the start month

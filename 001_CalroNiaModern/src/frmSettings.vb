@@ -26,6 +26,7 @@ Partial Public Class frmSettings
     ''' callers must create a new frmSettings each time.
     ''' </summary>
     Private Sub frmSettings_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If Not oDiamondFont Is Nothing Then oDiamondFont.Dispose()
         Me.Dispose()
     End Sub
 End Class
