@@ -71,7 +71,8 @@ Partial Public Class frmSettings
                     txtBMA.Value & "," & _
                     txtBMP.Value & "," & _
                     IIf(chkExec.Checked = True, 1, 0) & "," & _
-                    IIf(chkSource.Checked = True, 1, 0) & ",0," & _
+                    IIf(chkSource.Checked = True, 1, 0) & "," & _
+                    IIf(Val(cboMonthh.SelectedValue) = 7, "True", "False") & "," & _
                     IIf(chkClassTitle.Checked = True, 1, 0) & "," & _
                     txtPages.Value & "," & _
                     IIf(chkPageBreak.Checked = True, 1, 0) & "," & _
