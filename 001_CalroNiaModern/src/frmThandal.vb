@@ -38,7 +38,7 @@ Public Class frmThandal
 
     End Sub
     Private Sub grdDet_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.CellFormatting
-        Dim SmallFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static SmallFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
         Select Case e.Column.Name.ToLower
             Case "colowner", "colpayer"
@@ -198,7 +198,7 @@ Public Class frmThandal
     End Sub
     Private Sub grdDet_ViewCellFormatting(ByVal sender As System.Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdDet.ViewCellFormatting
 
-        Dim SmallFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static SmallFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
         ' CellFormatting reaches only data cells, so header cells get the smaller font here.
         If TypeOf e.CellElement Is GridHeaderCellElement Then
