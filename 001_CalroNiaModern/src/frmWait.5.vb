@@ -33,7 +33,11 @@ Partial Public Class frmWait
             oleCon.Open()
             Dim oleAdp As System.Data.Common.DbCommand = oleCon.CreateCommand() : oleAdp.CommandText = "Select * FROM [AReg_New$] "
 
-            dt.Load(oleAdp.ExecuteReader())
+            Try
+                dt.Load(oleAdp.ExecuteReader())
+            Finally
+                oleCon.Close()
+            End Try
             CopyToAccess(dt, "OnlineData")
 
             If cDB.RecordCount("Select * from ONLINEDATA", CN) > 0 Then
@@ -246,7 +250,7 @@ Partial Public Class frmWait
                         sTmp1 = System.Text.RegularExpressions.Regex.Replace(sGNo, "[^a-zA-Z0-9]", " ")
                         intGNo = Val(cGen.OnlyInteger(sTmp1))
 
-                        strQry = "Update Tbl_Adangal Set G_No = " & intGNo & " Where SF_No = '" & sGNo & "' "
+                        strQry = "Update Tbl_Adangal Set G_No = " & intGNo & " Where SFNo = '" & sGNo & "' "
                         cDB.ExecuteQuery(strQry, CN)
                     Next
                 End If
