@@ -642,6 +642,7 @@ Partial Public Class frmWait
                                 xlSheet.Range("E" & intErow).Formula = "=SUM(R[-" & (intNoOfLines - 1) & "]C:R[-1]C)"
                                 xlSheet.Calculate()
                                 If Val(xlSheet.Range("D" & intErow).Value.ToString) <= 0 Then
+                                    xlSheet.Range("B" & intErow & ":" & "E" & intErow).ClearContents()
                                 Else
                                     xlSheet.Range("A" & intErow & ":" & "E" & intErow).Font.Bold = True
                                     xlSheet.Range("A" & intErow & ":" & "E" & intErow).Font.Italic = True
