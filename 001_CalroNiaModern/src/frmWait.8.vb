@@ -251,6 +251,7 @@ Partial Public Class frmWait
 								strHead1 = "-Punchai-Maanavari-"
 							End If
 
+							bytPgDiff = 0
 							If intBRow > intNoOfLines Then
 								If blnShowTot Then
 									' intBRow has run past the page end. Stepping back by the
@@ -401,7 +402,6 @@ Partial Public Class frmWait
 						' The heading takes a page line of its own, so the record is written one
 						' row lower.
 						If blnShowRecHead Then
-							xlSheet.Range("B" & intRowIdx).Font.Name = "Diamond"
 							xlSheet.Range("B" & intRowIdx).Font.Size = 12
 							xlSheet.Range("B" & intRowIdx).Font.Bold = True
 							xlSheet.Range("B" & intRowIdx).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Left
@@ -547,7 +547,6 @@ Partial Public Class frmWait
 								' at the top of the new page with a continuation marker.
 								If intBRow = intNoOfLines * intExEnd + 1 Then
 									If blnShowRecHead Then
-										xlSheet.Range("B" & intRowIdx).Font.Name = "Diamond"
 										xlSheet.Range("B" & intRowIdx).Font.Size = 12
 										xlSheet.Range("B" & intRowIdx).Font.Bold = True
 										xlSheet.Range("B" & intRowIdx).Font.Italic = True
