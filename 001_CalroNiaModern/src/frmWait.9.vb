@@ -239,7 +239,7 @@ Partial Public Class frmWait
                                 ' intLinesEmpty is the number of rows to the start of the next
                                 ' page. With 20 lines and 15 used it is 6, and the total goes 5
                                 ' rows down.
-                                If intSpaces > 0 Then intLinesEmpty = intNoOfLines - intSpaces + 1
+                                If intSpaces > 0 Then intLinesEmpty = intNoOfLines - intSpaces + 1 Else intLinesEmpty = 0
                             End If
 
                             If intLinesEmpty > 0 Then
@@ -618,12 +618,12 @@ Partial Public Class frmWait
 
                                                 If blnClsTitle And lstClass.Item(intGroups) <> 0 Then
                                                     xlSheet.Range("U" & intCurRow - 1).Value = Strings.Left(strExtentchange, 50)
-                                                    xlSheet.Range("U" & intCurRow - 1).Font.Name = "Diamond"
+                                                    If Not cGen.IsUnicode(strExtentchange) And Not blnNRem Then xlSheet.Range("U" & intCurRow - 1).Font.Name = "Diamond"
                                                 Else
                                                     xlSheet.Range("U" & intCurRow - 1).Value = Strings.Left(strClassName, 50)
                                                     If Not cGen.IsUnicode(strClassName) Then xlSheet.Range("U" & intCurRow - 1).Font.Name = "Diamond"
                                                     xlSheet.Range("U" & intCurRow).Value = Strings.Left(strExtentchange, 50)
-                                                    xlSheet.Range("U" & intCurRow).Font.Name = "Diamond"
+                                                    If Not cGen.IsUnicode(strExtentchange) And Not blnNRem Then xlSheet.Range("U" & intCurRow).Font.Name = "Diamond"
                                                 End If
 
                                                 intRowDiplay2 += 1
@@ -701,6 +701,7 @@ Partial Public Class frmWait
                                 xlSheet.Range("E" & prRowTot).Formula = "=SUM(R[-" & intNoOfLines - 1 & "]C:R[-1]C)"
 
                                 If Val(xlSheet.Range("D" & prRowTot).Value.ToString) <= 0 Then
+                                    xlSheet.Range("B" & prRowTot & ":" & "E" & prRowTot).ClearContents()
                                 Else
                                     xlSheet.Range("A" & prRowTot & ":" & "E" & prRowTot).Font.Bold = True
                                     xlSheet.Range("A" & prRowTot & ":" & "E" & prRowTot).Font.Italic = True
@@ -741,6 +742,7 @@ Partial Public Class frmWait
 
                     ' With group breaks on, the rest of the page is padded after each group so the
                     ' next group starts on a fresh page.
+                    If intSpaces > 0 Then intLinesEmpty = intNoOfLines - intSpaces + 1 Else intLinesEmpty = 0
                     If intLinesEmpty > 0 And blnGrpBreak Then
                         If blnTots Then
                             prRowTot = intCurRow + intLinesEmpty - 1
