@@ -276,9 +276,11 @@ Partial Public Class frmWait
             Next i
             DoEvents()
 
-            UpdateDialog(IIf(iD_Adangal = 2, "Nanchai & Poromboke ", "") & "Adangal Created Successfully !", PG.Maximum)
+            If Not blnExit Then
+                UpdateDialog(IIf(iD_Adangal = 2, "Nanchai & Poromboke ", "") & "Adangal Created Successfully !", PG.Maximum)
 
-            Msg(IIf(iD_Adangal = 2, "Nanchai & Poromboke ", "") & "Adangal Created Successfully !", False, "", True)
+                Msg(IIf(iD_Adangal = 2, "Nanchai & Poromboke ", "") & "Adangal Created Successfully !", False, "", True)
+            End If
 
         Catch oExp As Exception
             MessageBox.Show(oExp.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -394,6 +396,8 @@ Partial Public Class frmWait
                 oPdf_Con.AddTemplate(page, 1.0F, 0, 0, 1.0F, 0, 0)
             End If
         End While
+        oPdfWriter.FreeReader(oPdfRead)
+        oPdfRead.Close()
     End Sub
 
     Private Shared Function ConvertBytesToMegabytes(ByVal bytes As Long) As Double
