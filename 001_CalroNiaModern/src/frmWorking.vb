@@ -46,6 +46,10 @@ Public Class frmWorking
         Dim updateLink As String = modGen.ReadSetting("downloads_link", "")
         Dim sTmp As String = ""
         Try
+            If BackgroundWorker1.CancellationPending Then
+                e.Cancel = True
+                Return
+            End If
             If blnInternet Then
                 'Pang check muna dito if may updated value sa fireDB before check updates from a link
                 If client IsNot Nothing Then
@@ -85,12 +89,16 @@ Public Class frmWorking
                 'You can get the error through the event arg in CheckForUpdateEventHandler when the UpdateInfo.Error property is not null
                 'Normally when ReportErrors is false, AutoUpdater will ignore the errors as the method will only show a message box when the update is available and ignore when no update is available
                 AutoUpdater.ReportErrors = True
-                downloadPath = (cGen.AddSlash(cFile.GetTempDir, "\")) & "Templ"
+                If downloadPath.Trim = "" Then downloadPath = (cGen.AddSlash(cFile.GetTempDir, "\")) & "Templ"
                 If cFile.FolderIsExists(downloadPath) = False Then
                     cFile.CreateDirectory(downloadPath, False)
                 End If
 
                 AutoUpdater.DownloadPath = downloadPath
+                If BackgroundWorker1.CancellationPending Then
+                    e.Cancel = True
+                    Return
+                End If
                 AutoUpdater.Start(updateLink, Nothing)
             Else
                 MsgErr("Please check Internet Connection !!!", "")
