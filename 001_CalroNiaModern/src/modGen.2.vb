@@ -61,24 +61,29 @@ Partial Module modGen
         Dim cLic As New clsLic
         If Not cLic.Encrypt_Decrypt_File(sFile, sTempFile, False) Then
             MsgBox(sMsg, MsgBoxStyle.Critical, cGen.AppName)
+            If File.Exists(sTempFile) Then File.Delete(sTempFile)
             Exit Sub
         End If
-        sAppName = cIni.IniRead(sTempFile, "Pref", "AppName", "")
-        If sAppName.Trim.ToString.ToLower <> cGen.AppName.ToString.Trim.ToLower Then
-            If bMsg Then MsgBox(sMsg, MsgBoxStyle.Critical, cGen.AppName)
-        Else
-            nLines = CInt(cIni.IniRead(sTempFile, "Pref", "Lines", CStr(1)))
-            For i As Integer = 1 To nLines
-                sCmd = cIni.IniRead(sTempFile, "Pref", "Line" & i, "")
-                If Left(Trim(sCmd), 1) = "'" Then
-                    'Skipping comment commands 
-                    Continue For
-                ElseIf Trim(sCmd) <> "" Then
-                    cDB.UpdateDB(sCmd, CN, True)
-                End If
-            Next
-            If bMsg Then MsgBox("Preference File Updated Successfully !", MsgBoxStyle.Information, cGen.AppName)
-        End If
+        Try
+            sAppName = cIni.IniRead(sTempFile, "Pref", "AppName", "")
+            If sAppName.Trim.ToString.ToLower <> cGen.AppName.ToString.Trim.ToLower Then
+                If bMsg Then MsgBox(sMsg, MsgBoxStyle.Critical, cGen.AppName)
+            Else
+                nLines = CInt(cIni.IniRead(sTempFile, "Pref", "Lines", CStr(1)))
+                For i As Integer = 1 To nLines
+                    sCmd = cIni.IniRead(sTempFile, "Pref", "Line" & i, "")
+                    If Left(Trim(sCmd), 1) = "'" Then
+                        'Skipping comment commands 
+                        Continue For
+                    ElseIf Trim(sCmd) <> "" Then
+                        cDB.UpdateDB(sCmd, CN, True)
+                    End If
+                Next
+                If bMsg Then MsgBox("Preference File Updated Successfully !", MsgBoxStyle.Information, cGen.AppName)
+            End If
+        Finally
+            If File.Exists(sTempFile) Then File.Delete(sTempFile)
+        End Try
 
 
     End Sub
