@@ -171,10 +171,10 @@ Partial Module modGen
         ' 'S' marks structure rows and 'C' marks crop rows. Nulls become 0 because Null + n is
         ' Null and would wipe out the sums built on StExtt + CropExtt. BMemNo reads '0/' & Sl_No,
         ' e.g. 7 gives "0/7". Qry14_BMemo and QryBMemo_14 match it against Patta_BMem_No. UNION
-        ' drops rows that are equal in every column.
+        ' ALL keeps rows that are equal in every column.
         sSQL = "Select 'S' as Code, EncNo, Sl_No, '0/' & Sl_No as BMemNo, BMemo_No, SF_No, SF_Code, 0 as CropMonth, ClassName, Ext, " &
                "A_Tharam, A_Theervai, EncName, EncName_Uni, BName as Encroach, IIF(ISNULL(StExt),0,StExt) as StExtt, 0 as CropExtt from qryBMemo_Struct " &
-               " UNION Select 'C' as Code, EncNo, Sl_No, '0/' & Sl_No as BMemNo, BMemo_No, SF_No, SF_Code, CropMonth, ClassName, Ext, " &
+               " UNION ALL Select 'C' as Code, EncNo, Sl_No, '0/' & Sl_No as BMemNo, BMemo_No, SF_No, SF_Code, CropMonth, ClassName, Ext, " &
                "A_Tharam, A_Theervai, EncName, EncName_Uni, CropName as Encroach, 0 as StExtt, IIF(ISNULL(CropExt),0,CropExt) as CropExtt from qryBMemo_Crop ;"
         cDB.CreateProc("QryBMemo_Det", sSQL, CN)
 
@@ -322,16 +322,16 @@ Partial Module modGen
                "Tbl_Class.Grp_IDX, QryAdangal.LClass, Tbl_Class.Class_ID, Tbl_Class.ClassName, Tbl_Class.Sys, QryAdangal.OrdNo, Tbl_Enc_Det.Grp_No ; "
         cDB.CreateProc("QryEncName", sSQL, CN)
 
-        ' The joins on survey number alone repeat rows for every matching detail and Tbl_Enc_Det
+        ' The join to qryEncName on survey number alone repeats rows for every matching group
         ' row. GROUP BY folds those repeats back into one row.
         sSQL = "SELECT qryEncName.Grp_No, qryEncName.G_No, QryBMemo_Mst.SF_No, QryBMemo_Mst.ClassName, " &
                "QryBMemo_Mst.Ext, QryBMemo_Mst.EncName, QryBMemo_Mst.Enc_Ext, " &
                "QryBMemo_Det.StExtt AS St_Ext, QryBMemo_Det.CropExtt AS Crop_Ext, qryEncName.Grp_IDX, qryEncName.Sys, Tbl_Enc_Det.BMemo_No " &
-               " FROM (qryEncName INNER JOIN (QryBMemo_Mst INNER JOIN QryBMemo_Det ON QryBMemo_Mst.SF_No = QryBMemo_Det.SF_No) " &
-               "ON qryEncName.SF_N = QryBMemo_Mst.SF_No) INNER JOIN Tbl_Enc_Det ON QryBMemo_Det.SF_No = Tbl_Enc_Det.SF_N " &
+               " FROM (qryEncName INNER JOIN (QryBMemo_Mst INNER JOIN QryBMemo_Det ON (QryBMemo_Mst.SF_No = QryBMemo_Det.SF_No) AND (QryBMemo_Mst.EncName = QryBMemo_Det.EncName)) " &
+               "ON qryEncName.SF_N = QryBMemo_Mst.SF_No) INNER JOIN Tbl_Enc_Det ON (QryBMemo_Det.SF_No = Tbl_Enc_Det.SF_N) AND (QryBMemo_Det.EncNo = Tbl_Enc_Det.SlNo) " &
                " WHERE (StExtt + CropExtt) > 0 GROUP BY qryEncName.Grp_No, qryEncName.G_No, QryBMemo_Mst.SF_No, " &
                 "QryBMemo_Mst.ClassName, QryBMemo_Mst.Ext, " &
-               "QryBMemo_Mst.EncName, QryBMemo_Mst.Enc_Ext, qryEncName.Grp_IDX, qryEncName.Sys, Tbl_Enc_Det.BMemo_No ; "
+               "QryBMemo_Mst.EncName, QryBMemo_Mst.Enc_Ext, qryEncName.Grp_IDX, qryEncName.Sys, Tbl_Enc_Det.BMemo_No, QryBMemo_Det.StExtt, QryBMemo_Det.CropExtt ; "
         cDB.CreateProc("QryBMemo_List", sSQL, CN)
 
         ' PattaNo & '' drops Null and empty patta numbers in one test. As with every PIVOT here,
