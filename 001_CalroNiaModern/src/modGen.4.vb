@@ -151,10 +151,10 @@ Partial Module modGen
         ' 3 therefore lose Std_Crops in the same run.
         cDB.UpdateDB("Update Tbl_Crop Set Std_Crops = False Where Class_ID > 1", CN, True)
 
-        S = "Create Table Tbl_Thandal_Mst (TNo Byte, TDate Date, Remitted Bit, Tot_Amt Double) "
+        S = "Create Table Tbl_Thandal_Mst (TNo Byte, TDate Date, Remitted Bit, Tot_Amt Double, VillNo Byte) "
         cDB.UpdateDB(S, CN, True)
 
-        S = "Create Table Tbl_Thandal_Det (T_No Byte, Patta_BMem_No Text(6), Ben_Name Text(100), Recp_No Text(25), Recp_Date Date, Recp_Amt Double) "
+        S = "Create Table Tbl_Thandal_Det (T_No Byte, Patta_BMem_No Text(6), Ben_Name Text(100), Recp_No Text(25), Recp_Date Date, Recp_Amt Double, VillNo Byte) "
         cDB.UpdateDB(S, CN, True)
 
         S = "Create Table Tbl_Agri (AIdx Byte, ADesc Text(10))"
@@ -193,11 +193,12 @@ Partial Module modGen
         cDB.UpdateDB("Insert Into Tbl_Castte Values (3, 'kw;wtu;')", CN, True)
         cDB.UpdateDB("Insert Into Tbl_Castte Values (9, 'epWtdk;')", CN, True)
 
-        ' A newly created table gets no rows on this call. Its extent ranges are written only when
-        ' the table already existed, so they appear from the next call onward.
+        ' A newly created table is filled on the same call. Its extent ranges are rewritten on
+        ' every call.
         If cDB.TableExists(CN, "Tbl_SubRoutine") = False Then
             cDB.UpdateDB("Create Table Tbl_SubRoutine (Idx Byte, FromVal Double, ToVal Double)", CN, True)
-        Else
+        End If
+        If cDB.TableExists(CN, "Tbl_SubRoutine") Then
             cDB.UpdateDB("Delete From Tbl_SubRoutine", CN, True)
             ' Several ranges overlap, and rows 4 and 5 are identical. Row 3 spans rows 1 and 2,
             ' row 12 spans rows 9 to 11, and row 16 spans everything up to 1000. An extent of 0.75
