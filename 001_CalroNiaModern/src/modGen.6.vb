@@ -33,7 +33,7 @@ Module modGen
         If iFmon <= 0 Then iFmon = 7
         ' iTemp is the month before the start month. With FromMon 7, months 7-12 get MIdx 1-6 in
         ' the base year, and months 1-6 get MIdx 7-12 in the next year.
-        Dim iTemp As Integer = IIf(iFmon = 1, 12, iFmon - 1)
+        Dim iTemp As Integer = iFmon - 1
         Dim iIdx As Integer = 1
         Dim iYr As Integer = Fasli + 590
         For i As Integer = iFmon To 12
@@ -90,7 +90,7 @@ Module modGen
                         sVal = cGen.TrimQ(arrPaths(arrPaths.Length - 1), False, True)
                         If IsNumeric(sVal) Then
 
-                            sPath = Replace(Trim(arrWW(i1)), sVal, "")
+                            sPath = Trim(Left(Trim(arrWW(i1)), Len(Trim(arrWW(i1))) - Len(arrPaths(arrPaths.Length - 1))))
                             sVal = Val(sVal)
                         Else
                             sVal = 0
@@ -103,7 +103,7 @@ Module modGen
                     ' above 0. Unmatched names are dropped silently.
                     If sPath <> "" And Val(sMemo) > 0 Then
                         sQry = "Insert Into Tbl_Struct_Det (SF_N, SlNo, OrdNo, St_ID, St_Ext) " &
-                               "Values ('" & Replace(sSfN, "'", "''") & "',1," & (i + 1) & "," & Val(sMemo) & "," & Val(sVal) & ") "
+                               "Values ('" & Replace(sSfN, "'", "''") & "',1," & (i1 + 1) & "," & Val(sMemo) & "," & Val(sVal) & ") "
                         If Not cDB.ExecuteQuery(sQry, CN) Then Exit Sub
                     End If
                 Next
@@ -254,18 +254,20 @@ Module modGen
 
     End Sub
     Public Function ValidText(ByVal sText As String, ByVal txtBox As TextBoxX, Optional ByVal blnSelectText As Boolean = False) As Boolean
-        ' A blank box shows a prompt. When the box is enabled, Exit Function returns the default
-        ' False after focusing it.
+        ' A blank box shows a prompt. Exit Function returns the default False, after focusing
+        ' the box when it is enabled.
         If txtBox.Text.Trim = "" Then
             cGen.Msg(IIf(blnSelectText, "Select ", "Enter ") & sText & " to Proceed !", False, False, "")
-            If txtBox.Enabled Then txtBox.Focus() : Exit Function
+            If txtBox.Enabled Then txtBox.Focus()
+            Exit Function
         End If
         Return True
     End Function
     Public Function ValidText(ByVal sText As String, ByVal txtBox As TextBoxItem, Optional ByVal blnSelectText As Boolean = False) As Boolean
         If txtBox.Text.Trim = "" Then
             cGen.Msg(IIf(blnSelectText, "Select ", "Enter ") & sText & " to Proceed !", False, False, "")
-            If txtBox.Enabled Then txtBox.Focus() : Exit Function
+            If txtBox.Enabled Then txtBox.Focus()
+            Exit Function
         End If
         Return True
     End Function
@@ -317,7 +319,7 @@ L1:     If Err.Number = 9 Then Resume L0
 
         ' The message text must contain the phrase, or equal "Connection failure", for the app to
         ' end. End terminates the process without returning.
-        If Err.Number = -2147467259 And ((InStr(ErrMsg, "General network error", vbTextCompare) > 1) Or (ErrMsg = "Connection failure")) Then
+        If Err.Number = -2147467259 And ((InStr(ErrMsg, "General network error", vbTextCompare) > 0) Or (ErrMsg = "Connection failure")) Then
             Msg("The connection with the server has been lost, " & cGen.AppName & " will close now, please log on to continue.", , , True)
             End
         Else
