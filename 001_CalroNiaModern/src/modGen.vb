@@ -69,9 +69,9 @@ Partial Module modGen
                 If strFitColName <> "" Then
                     For iCI As Integer = 0 To gRd.Columns.Count - 1
                         If gRd.Columns(iCI).Name.Trim.ToLower.ToString = strFitColName.Trim.ToLower.ToString Then
-                            ' The name comparison ignores case and spaces, but the lookup itself
-                            ' uses strFitColName as passed.
-                            gRd.Columns(strFitColName).Width = iFitColWidth
+                            ' The name comparison ignores case and spaces, and the width is set
+                            ' on the matched column.
+                            gRd.Columns(iCI).Width = iFitColWidth
                             Exit For
                         End If
                     Next
@@ -171,10 +171,10 @@ Partial Module modGen
             .DataSource = Nothing
             .Rows.Clear()
             .RowCount = iRows
-            For iRI As Integer = 1 To .SummaryRowsTop.Count - 1
+            For iRI As Integer = .SummaryRowsTop.Count - 1 To 1 Step -1
                 .SummaryRowsTop.RemoveAt(iRI)
             Next
-            For iRI As Integer = 1 To .SummaryRowsBottom.Count - 1
+            For iRI As Integer = .SummaryRowsBottom.Count - 1 To 1 Step -1
                 .SummaryRowsBottom.RemoveAt(iRI)
             Next
             If .Rows.Count > 0 Then
@@ -272,7 +272,7 @@ Partial Module modGen
 
 
     Function TamilMsg(strTamilMsg As String, mButtons As MessageBoxButtons, Optional strTitle As String = "") As DialogResult
-        Dim frmInput As New FrmMsgbox
+        Using frmInput As New FrmMsgbox
         With frmInput
             .Msg.Text = strTamilMsg
             Select Case mButtons
@@ -302,6 +302,7 @@ Partial Module modGen
             .ShowDialog()
             Return .DialogResult
         End With
+        End Using
 
     End Function
 
