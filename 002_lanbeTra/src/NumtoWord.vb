@@ -87,13 +87,14 @@ Public Class NumtoWord
         Return retval.ToString
     End Function
     Public Function GetNumberWords(ByVal number As Decimal) As String
-        If number > MAX_DECIMAL_VALUE Then
+        If number > MAX_DECIMAL_VALUE OrElse number < -MAX_DECIMAL_VALUE Then
             Return "Overflow"
         End If
         Dim retval As New Text.StringBuilder
         ' Example: 12.50 splits into "12" and "50". The trailing zero is trimmed, giving "twelve
         ' point five". At most 9 fractional digits are kept.
-        Dim parts As String() = number.ToString.Split(New String() {DecimalSeparator}, StringSplitOptions.None)
+        Dim parts As String() = System.Math.Abs(number).ToString.Split(New String() {DecimalSeparator}, StringSplitOptions.None)
+        If number < 0 Then retval.Append(NegativeString) : retval.Append(SpaceString)
         retval.Append(GetNumberWords(CInt(parts(0))))
         If parts.Length > 1 AndAlso parts(1).TrimEnd(New Char() {"0"c}).Length > 0 Then 'Has a decimal part
             retval.Append(SpaceString)
