@@ -29,21 +29,24 @@ Public Class RegistryUtilities
     ''' <returns>True on success</returns>
     Public Function CopyKey(parentKey As RegistryKey, keyNameToCopy As String, newKeyName As String) As Boolean
 
-        'Create new key
-        Dim destinationKey As RegistryKey = parentKey.CreateSubKey(newKeyName)
-
         'Open the sourceKey we are copying from
-        Dim sourceKey As RegistryKey = parentKey.OpenSubKey(keyNameToCopy)
-        ' If keyNameToCopy does not exist, sourceKey is Nothing and this call fails after the
-        ' destination key has already been created.
-        RecurseCopyKey(sourceKey, destinationKey)
+        Using sourceKey As RegistryKey = parentKey.OpenSubKey(keyNameToCopy)
+            ' If keyNameToCopy does not exist, sourceKey is Nothing and this call fails before the
+            ' destination key is created.
+            If sourceKey Is Nothing Then Throw New ArgumentException("Key does not exist: " & keyNameToCopy, "keyNameToCopy")
+
+            'Create new key
+            Using destinationKey As RegistryKey = parentKey.CreateSubKey(newKeyName)
+                RecurseCopyKey(sourceKey, destinationKey)
+            End Using
+        End Using
         Return True
     End Function
 
     Private Sub RecurseCopyKey(sourceKey As RegistryKey, destinationKey As RegistryKey)
         'copy values
         For Each valueName As String In sourceKey.GetValueNames
-            Dim objValue As Object = sourceKey.GetValue(valueName)
+            Dim objValue As Object = sourceKey.GetValue(valueName, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames)
             ' The original value kind is carried over, so DWord, Binary and MultiString values
             ' keep their registry type.
             Dim valKind As RegistryValueKind = sourceKey.GetValueKind(valueName)
@@ -52,9 +55,11 @@ Public Class RegistryUtilities
 
         'copy sub keys
         For Each sourceSubKeyName As String In sourceKey.GetSubKeyNames
-            Dim sourceSubKey As RegistryKey = sourceKey.OpenSubKey(sourceSubKeyName)
-            Dim destSubKey As RegistryKey = destinationKey.CreateSubKey(sourceSubKeyName)
-            RecurseCopyKey(sourceSubKey, destSubKey)
+            Using sourceSubKey As RegistryKey = sourceKey.OpenSubKey(sourceSubKeyName)
+                Using destSubKey As RegistryKey = destinationKey.CreateSubKey(sourceSubKeyName)
+                    RecurseCopyKey(sourceSubKey, destSubKey)
+                End Using
+            End Using
         Next
     End Sub
 
