@@ -1074,8 +1074,8 @@ Public Class clsDB
         Dim dTable As New DataTable
         dTable = FillData(sSQL, sConn, False)
 
-        ctr = dTable.Rows.Count
-        dTable.Dispose()
+        If dTable IsNot Nothing Then ctr = dTable.Rows.Count
+        If dTable IsNot Nothing Then dTable.Dispose()
         dTable = Nothing
 
         Return ctr
@@ -1369,7 +1369,7 @@ Public Class clsDB
     End Sub
 
     Public Sub CreateProc(sProcName As String, sSQL As String, ByVal sConn As SqlConnection)
-        DropTable_Query(sConn, sProcName)
+        UpdateDB("Drop Procedure " & sProcName, sConn, False)
         UpdateDB("Create Procedure " & sProcName & " AS " & sSQL, sConn)
     End Sub
 
