@@ -201,9 +201,9 @@ Public Class clsGen
     End Function
 
     ''' <summary>
-    ''' Builds a SQL fragment. Blank or unparseable input gives the bare keyword NULL. The date text
-    ''' follows the current culture's short date order, which must match style 101 (mm/dd/yyyy) on
-    ''' SQL Server.
+    ''' Builds a SQL fragment. Blank or unparseable input gives the bare keyword NULL. For SQL Server
+    ''' the date text is written as mm/dd/yyyy to match style 101; otherwise it follows the current
+    ''' culture's short date order.
     ''' </summary>
     Public Function TrimD(ByVal sDate As String, Optional ByVal blnUseDateIfEmpty As Boolean = False, Optional blnSQLServer As Boolean = False) As String
         'Returns Date Parse which will work globally for all Regions
@@ -213,7 +213,7 @@ Public Class clsGen
             Case ""
                 If blnUseDateIfEmpty Then
                     If blnSQLServer = True Then
-                        TrimD = " Convert(DateTime,'" & Date.Today & "',101) "
+                        TrimD = " Convert(DateTime,'" & Date.Today.ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',101) "
                     Else
                         ' DateValue is read by the Access database engine, not by SQL Server.
                         TrimD = " DateValue('" & Date.Today & "') "
@@ -226,7 +226,7 @@ Public Class clsGen
                     TrimD = "NULL"
                 Else
                     If blnSQLServer = True Then
-                        TrimD = " Convert(DateTime,'" & CDate(sDate) & "',101) "
+                        TrimD = " Convert(DateTime,'" & CDate(sDate).ToString("MM/dd/yyyy", System.Globalization.CultureInfo.InvariantCulture) & "',101) "
                     Else
                         TrimD = " DateValue('" & CDate(sDate) & "') "
                     End If
@@ -356,11 +356,11 @@ Public Class clsGen
                 End If
             End If
 
-            If ThisPart >= 99 Then
+            If ThisPart > 99 Then
                 'Hundreds
                 ThisPart = CInt(Right(MyNumber, 3))
                 Text = GetHundreds(ThisPart)
-            ElseIf ThisPart < 99 And ThisPart > 9 Then
+            ElseIf ThisPart <= 99 And ThisPart > 9 Then
                 'Tens
                 ThisPart = CInt(Right(MyNumber, 2))
                 Text = GetTens(ThisPart)
@@ -621,11 +621,11 @@ Public Class clsGen
     End Sub
 
     Public Function SaveConfirm() As Boolean
-        ' Question (32) Or Critical (16) gives 48, the exclamation icon. Only Yes returns True.
-        SaveConfirm = (MsgBox(saveCon, MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, AppName) = MsgBoxResult.Yes)
+        ' Only Yes returns True.
+        SaveConfirm = (MsgBox(saveCon, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, AppName) = MsgBoxResult.Yes)
     End Function
     Public Function DelConfirm() As Boolean
-        DelConfirm = (MsgBox(delCon, MsgBoxStyle.Question Or MsgBoxStyle.YesNo Or MsgBoxStyle.Critical, AppName) = MsgBoxResult.Yes)
+        DelConfirm = (MsgBox(delCon, MsgBoxStyle.Question Or MsgBoxStyle.YesNo, AppName) = MsgBoxResult.Yes)
     End Function
 
     'Validations
@@ -638,10 +638,11 @@ Public Class clsGen
         intLength = Len(strCardNo)
         Dim myMod As Integer = intLength Mod 2
         ' Luhn check. myMod makes the doubling start at the second digit from the right.
-        ' "79927398713" sums to 70 and passes. An empty string sums to 0 and passes. Non-digits
-        ' give -1 from GetNumericValue and are still added.
+        ' "79927398713" sums to 70 and passes. An empty string or any non-digit fails.
+        If intLength = 0 Then Return False
         For i = 0 To intLength - 1 Step 1
             c = strCardNo.Chars(i)
+            If Not Char.IsDigit(c) Then Return False
             numericValue = CInt(Char.GetNumericValue(c))
             If (i Mod 2) = myMod Then numericValue = numericValue * 2
             If numericValue > 9 Then numericValue = numericValue - 9
@@ -650,9 +651,9 @@ Public Class clsGen
         Return (intSum Mod 10) = 0
     End Function
     Public Function ValidateEmail(ByVal emailAddress) As Boolean
-        ' The pattern is not anchored, so any text that contains an address anywhere passes. The
+        ' The pattern is anchored, so the whole text must be a single address. The
         ' top-level domain must be 2 to 7 letters.
-        Dim pattern As New System.Text.RegularExpressions.Regex("([\w-+]+(?:\.[\w-+]+)*@(?:[\w-]+\.)+[a-zA-Z]{2,7})")
+        Dim pattern As New System.Text.RegularExpressions.Regex("^([\w-+]+(?:\.[\w-+]+)*@(?:[\w-]+\.)+[a-zA-Z]{2,7})$")
         ValidateEmail = pattern.IsMatch(emailAddress)
     End Function
 
