@@ -22,11 +22,11 @@ Public Class clsZip
             ' The password is set before AddFiles so that DotNetZip applies it to the entries
             ' added next.
             zipArchive.Password = sZipPassword
+            If blnEncryption Then zipArchive.Encryption = Ionic.Zip.EncryptionAlgorithm.WinZipAes256
             ' With False, subfolder paths are dropped and every file lands directly under
             ' sFolderName. Same-named files from different subfolders therefore map to the same
             ' entry name.
             zipArchive.AddFiles(Directory.GetFiles(sFolderAdd2Zip, sFilePattern, SearchOption.AllDirectories), False, sFolderName)
-            If blnEncryption Then zipArchive.Encryption = Ionic.Zip.EncryptionAlgorithm.WinZipAes256
             zipArchive.Save(sZipFileName)
         End Using
     End Sub
@@ -94,7 +94,7 @@ Public Class clsZip
     ''' </summary>
     Public Sub ZipIT(sSourceDir As String, sZipFileName As String, Optional srchPattern As String = "", Optional sZipPassword As String = "")
         'Zip Folder With Files Based on Search Pattern, 
-        Dim astrFiles As String() = Directory.GetFiles(sSourceDir, srchPattern)
+        Dim astrFiles As String() = Directory.GetFiles(sSourceDir, If(srchPattern = "", "*", srchPattern))
         Dim strmZipOutputStream As ZipOutputStream
 
         'Create Zip File
@@ -145,39 +145,44 @@ Public Class clsZip
         Dim strDirectory As String
         Dim intSize As Integer
         Dim abyBuffer(2048) As Byte
+        Dim strmWriter As FileStream = Nothing
 
         strmZipInputStream = New ZipInputStream(File.OpenRead(sFileName))
+        Try
 
-        Dim objZipEntry As ZipEntry = strmZipInputStream.GetNextEntry
+            Dim objZipEntry As ZipEntry = strmZipInputStream.GetNextEntry
 
-        While IsNothing(objZipEntry) = False
-            strDirectory = Path.GetDirectoryName(objZipEntry.Name)
-            strFile = Path.GetFileName(objZipEntry.Name)
-            'CREATE DIRECTORY
-            Directory.CreateDirectory(sDirName)
-            If strFile <> String.Empty Then
-                ' sDirName is joined by plain concatenation, so it must end with a path separator.
-                Dim strmWriter As FileStream = File.Create(sDirName & strFile)
+            While IsNothing(objZipEntry) = False
+                strDirectory = Path.GetDirectoryName(objZipEntry.Name)
+                strFile = Path.GetFileName(objZipEntry.Name)
+                'CREATE DIRECTORY
+                Directory.CreateDirectory(sDirName)
+                If strFile <> String.Empty Then
+                    ' sDirName is joined by plain concatenation, so it must end with a path separator.
+                    strmWriter = File.Create(sDirName & strFile)
 
-                intSize = 2048
+                    intSize = 2048
 
-                Do
-                    ' Read returns 0 at the end of the current entry, not the whole archive, so
-                    ' the loop ends once per entry.
-                    intSize = strmZipInputStream.Read(abyBuffer, 0, abyBuffer.Length)
-                    If intSize > 0 Then
-                        strmWriter.Write(abyBuffer, 0, intSize)
-                    Else
-                        Exit Do
-                    End If
-                Loop
+                    Do
+                        ' Read returns 0 at the end of the current entry, not the whole archive, so
+                        ' the loop ends once per entry.
+                        intSize = strmZipInputStream.Read(abyBuffer, 0, abyBuffer.Length)
+                        If intSize > 0 Then
+                            strmWriter.Write(abyBuffer, 0, intSize)
+                        Else
+                            Exit Do
+                        End If
+                    Loop
 
-                strmWriter.Close()
-            End If
-            objZipEntry = strmZipInputStream.GetNextEntry
-        End While
+                    strmWriter.Close()
+                End If
+                objZipEntry = strmZipInputStream.GetNextEntry
+            End While
 
-        strmZipInputStream.Close()
+        Finally
+            If strmWriter IsNot Nothing Then strmWriter.Close()
+            strmZipInputStream.Close()
+        End Try
     End Sub
 
 End Class
