@@ -96,7 +96,7 @@ Partial Class frmLic
         Me.tbKey.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.tbKey.Size = New System.Drawing.Size(474, 26)
         Me.tbKey.TabIndex = 3
-        Me.tbKey.Text = "Mary Had A Little Lamb"
+        Me.tbKey.Text = ""
         '
         'btnExecute
         '
@@ -308,7 +308,7 @@ Partial Class frmLic
         Me.tbKeyFile.PasswordChar = Global.Microsoft.VisualBasic.ChrW(42)
         Me.tbKeyFile.Size = New System.Drawing.Size(474, 26)
         Me.tbKeyFile.TabIndex = 19
-        Me.tbKeyFile.Text = "Mary Had A Little Lamb"
+        Me.tbKeyFile.Text = ""
         '
         'btnFileExecute
         '
