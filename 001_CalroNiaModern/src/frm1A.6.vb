@@ -137,7 +137,7 @@ Partial Public Class frm1A
     ''' their font, or the Diamond font would carry over into other columns.
     ''' </summary>
     Private Sub grdCrop_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrop.CellFormatting, grdSumm.CellFormatting, grdIrr.CellFormatting, grdAbs.CellFormatting
-        Dim myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
         Select Case e.Column.Name.ToLower
             ' These columns hold text written for the Diamond font.
@@ -150,9 +150,9 @@ Partial Public Class frm1A
     End Sub
 
     Private Sub grdCrop_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdCrop.ViewCellFormatting, grdSumm.ViewCellFormatting, grdIrr.ViewCellFormatting, grdAbs.ViewCellFormatting
-        Dim myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static myFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
 
-        Dim fntSum As Font = New Font(New FontFamily("Segoe UI"), 10, FontStyle.Bold)
+        Static fntSum As Font = New Font(New FontFamily("Segoe UI"), 10, FontStyle.Bold)
 
         ' The captions given in LoadCrops and getABS are written for the Diamond font.
         If TypeOf e.CellElement Is GridHeaderCellElement Or
