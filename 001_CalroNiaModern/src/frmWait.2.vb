@@ -315,7 +315,11 @@ Partial Public Class frmWait
             cDB.UpdateDB("Delete from OnlineDataN", CN, True)
 
             Dim cmdExcel As System.Data.Common.DbCommand = cnExcel.CreateCommand() : cmdExcel.CommandText = "Select * FROM [AReg_New$] "
-            dt.Load(cmdExcel.ExecuteReader())
+            Try
+                dt.Load(cmdExcel.ExecuteReader())
+            Finally
+                cnExcel.Close()
+            End Try
 
             CopyToAccess(dt, "OnlineDataN")
 
@@ -359,7 +363,11 @@ Partial Public Class frmWait
             Dim dtExcel As New DataTable
 
             Dim cmdExcel As System.Data.Common.DbCommand = cnExcel.CreateCommand() : cmdExcel.CommandText = "Select * FROM [Chitta_New$] "
-            dt.Load(cmdExcel.ExecuteReader())
+            Try
+                dt.Load(cmdExcel.ExecuteReader())
+            Finally
+                cnExcel.Close()
+            End Try
             CopyToAccess(dt, "OnlineChittaN")
 
             ' After import, a generation code of 0 is stored as 2.
