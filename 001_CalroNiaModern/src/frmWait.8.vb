@@ -708,6 +708,7 @@ Partial Public Class frmWait
 
 								xlSheet.Calculate()
 								If Val(xlSheet.Range("D" & lngADCount).Value.ToString) <= 0 Then
+									xlSheet.Range("B" & lngADCount & ":E" & lngADCount).ClearContents()
 								Else
 									xlSheet.Range("A" & lngADCount & ":E" & lngADCount).Font.Bold = True
 									xlSheet.Range("A" & lngADCount & ":E" & lngADCount).Font.Italic = True
