@@ -755,6 +755,7 @@ Partial Public Class frmWait
 					' With group breaks on, a group's partly used page is closed with a total and
 					' the cursor moves to the next page start. The next group then never shares a
 					' page.
+					If intBRow > 0 Then bytPgDiff = intNoOfLines - intBRow + 1 Else bytPgDiff = 0
 					If bytPgDiff > 0 And blnCls_Grp_BrCheck Then
 						If blnShowTot Then
 							bytPgDiff = intNoOfLines - intBRow + 1
