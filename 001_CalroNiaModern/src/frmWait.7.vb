@@ -334,7 +334,7 @@ Partial Public Class frmWait
                         ' The title takes a line of its own, so the survey row moves one row
                         ' down.
                         If AddExtra = True Then
-                            xlSheet.Range("B" & R).Font.Name = "Diamond" : xlSheet.Range("B" & R).Font.Size = 12 : xlSheet.Range("B" & R).Font.Bold = True
+                            xlSheet.Range("B" & R).Font.Size = 12 : xlSheet.Range("B" & R).Font.Bold = True
                             xlSheet.Range("B" & R).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Left : xlSheet.Range("B" & R).Alignment.Vertical = SpreadsheetVerticalAlignment.Center
                             xlSheet.Range("B" & R).Value = IIf(iLType = 2, strPatName, strClassName).ToString
                             ' Text that is not Unicode keeps the Diamond font.
@@ -475,7 +475,6 @@ Partial Public Class frmWait
                                 ' pages.
                                 If UsedLines = intNoOfLines * BLK_CNTR + 1 Then
                                     If AddExtra = True Then
-                                        xlSheet.Range("B" & R).Font.Name = "Diamond"
                                         xlSheet.Range("B" & R).Font.Size = 12
                                         xlSheet.Range("B" & R).Font.Bold = True
                                         xlSheet.Range("B" & R).Font.Italic = True
@@ -688,6 +687,7 @@ Partial Public Class frmWait
 
                     ' With group breaks the rest of the page is skipped, so the next group
                     ' starts on a new page.
+                    If UsedLines > 0 Then storeLirstNo = intNoOfLines - UsedLines + 1 Else storeLirstNo = 0
                     If storeLirstNo > 0 And blnGrpBreak = True Then
                         If blnShowTotal = True Then
                             storeLirstNo = intNoOfLines - UsedLines + 1
