@@ -380,7 +380,7 @@ Partial Public Class frmWait
                         'Class Title show.. the Class Name...
                         If blnNeedRowTheer Then
                             'Sourcename caption based on prefession group by...
-                            xlSheet.Range("B" & intCurRow).Font.Name = "Diamond" : xlSheet.Range("B" & intCurRow).Font.Size = 12 : xlSheet.Range("B" & intCurRow).Font.Bold = True
+                            xlSheet.Range("B" & intCurRow).Font.Size = 12 : xlSheet.Range("B" & intCurRow).Font.Bold = True
                             ' The heading takes one row of the page. For land type 2 it is the
                             ' source name with the Bogam suffix; otherwise it is the class name.
                             xlSheet.Range("B" & intCurRow).Value = IIf(iLType = 2, prSrcRem, strClass).ToString
@@ -534,7 +534,7 @@ Partial Public Class frmWait
                                 If intSpaces = intNoOfLines * intRowDiplay + 1 Then
 
                                     If blnNeedRowTheer Then
-                                        xlSheet.Range("B" & intCurRow).Font.Name = "Diamond" : xlSheet.Range("B" & intCurRow).Font.Size = 12 : xlSheet.Range("B" & intCurRow).Font.Bold = True : xlSheet.Range("B" & intCurRow).Font.Italic = True
+                                        xlSheet.Range("B" & intCurRow).Font.Size = 12 : xlSheet.Range("B" & intCurRow).Font.Bold = True : xlSheet.Range("B" & intCurRow).Font.Italic = True
                                         xlSheet.Range("B" & intCurRow).Value = IIf(iLType = 2, prSrcRem, strClass).ToString
                                         If Not cGen.IsUnicode(IIf(iLType = 2, prSrcRem, strClass)) Then xlSheet.Range("B" & intCurRow).Font.Name = "Diamond"
 
