@@ -361,7 +361,7 @@ Partial Public Class frmWait
 
         End Try
 
-        If blnFailed Then Exit Sub
+        If blnFailed Or blnExit Then Exit Sub
 
         StatusMsg("Adangal Exported Successfully !")
         Msg("Adangal Exported Successfully !")
