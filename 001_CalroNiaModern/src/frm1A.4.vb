@@ -43,7 +43,8 @@ Public Partial Class frm1A
         ' types take rows as stored.
         If sLType = "g[wk;Bghf;F" Then
             sSQL = "Select Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Sum(CropExt) as Crop_Ext, Std_Crops, GrpNo, CultMon, SrcIdx from Qry_1A
-                    Where LTName = 'g[wk;Bghf;F' and Monthh = " & intMon & " and Std_Crops = TRUE Group By Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Std_Crops, GrpNo, CultMon, SrcIdx "
+                    Where LTName = 'g[wk;Bghf;F' and Monthh = " & intMon & " and Std_Crops = TRUE Group By Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Std_Crops, GrpNo, CultMon, SrcIdx 
+                    Order by CropId, GrpNo "
 
         Else
             ' Quotes are doubled so the land type name can sit inside the SQL literal.
