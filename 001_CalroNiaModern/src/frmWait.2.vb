@@ -166,10 +166,12 @@ Partial Public Class frmWait
 
             PG.Value1 = PG.Maximum
 
-            lblStatus.Text = sType & " Adangal Book Created Successfully !"
+            If Not Me.blnExit Then
+                lblStatus.Text = sType & " Adangal Book Created Successfully !"
 
-            If blnMsg = True Then
-                Msg(sType & " Adangal Book Created Successfully !", False, "", True)
+                If blnMsg = True Then
+                    Msg(sType & " Adangal Book Created Successfully !", False, "", True)
+                End If
             End If
 
         Catch ex As Exception
