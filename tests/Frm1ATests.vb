@@ -289,4 +289,32 @@ Public Class Frm1ATests
 
 #End Region
 
+    <Test>
+    Public Sub Account1GrandTotalCountsAFullPageOnce()
+        ' 23 more paddy fields fill Punchai's first page to its 24 rows and its page TOTAL.
+        For g = 41 To 63
+            Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, PattaNo, VillNo, OrdNo) Values (" & g & ", '" & g & "', '', '" & g & "', 1, 1, '12', 1, " & g & ")")
+            Exec("Insert Into Tbl_Adangal_CropNew (SF_No, Bogam, CropMonth, SrcIdx, CropIdx, CropExt, RowNo) Values ('" & g & "', 1, 8, 0, 1, 0.25, 1)")
+        Next
+        Dim ws = Account("cmdAcct1", "1-1436-Acct1-8.xlsx", {"ACCT1"})("ACCT1")
+        Dim rTotal = RowOf(ws, "F", "TOTAL")
+        Assert.That(ws.Cells("H" & rTotal).GetValue(Of Double), [Is].EqualTo(6.25))
+        Assert.That(ws.Cells("F" & (rTotal + 1)).Text, [Is].EqualTo("GRAND TOTAL"))
+        Assert.That(ws.Cells("H" & (rTotal + 1)).GetValue(Of Double), [Is].EqualTo(6.25))
+    End Sub
+
+    <Test>
+    Public Sub Account1HeadsEachManavariColumnWithItsCrop()
+        ' The month's crops as typed in the settings, not in crop order.
+        Exec("Update Tbl_Mon Set Crops = '21,20' Where Monthh = 8")
+        Try
+            Dim ws = Account("cmdAcct1", "1-1436-Acct1-8.xlsx", {"ACCT1"})("ACCT1")
+            Dim r40 = RowOf(ws, "F", "40")
+            Assert.That(ws.Cells("H" & (r40 - 1)).Text, [Is].EqualTo("Brhsk;"))
+            Assert.That(ws.Cells("H" & r40).GetValue(Of Double), [Is].EqualTo(0.75))
+        Finally
+            Exec("Update Tbl_Mon Set Crops = '20,21,22,23,24,25,26,28' Where Monthh = 8")
+        End Try
+    End Sub
+
 End Class
