@@ -263,4 +263,15 @@ Public Class FrmWaitImportTests
         Return CDate(Rows("Select " & sField & " from Tbl_Vill Where VillCode = '101'").Rows(0)(0)).Date
     End Function
 
+    <Test>
+    Public Sub AdangalImportNumbersASurveyNumberThatStartsWithALetter()
+        Dim sFile = SecuredFile("PUTHUR-ARegR-4", "AReg_New", {sARegHead,
+            New Object() {"A12", "1", "A12/1", "புன்செய்", "", "", "", "", "7", "முருகன்", 1.25, 3.5, 1, 1, ""}})
+
+        Dim msgs = RunImport("importadangal", True, sFile)
+
+        Assert.That(msgs, Has.Some.Contains("Adangal Imported Successfully"))
+        Assert.That(Convert.ToInt32(Rows("Select G_No from Tbl_Adangal Where SF_No = 'A12/1'").Rows(0)(0)), [Is].EqualTo(12))
+    End Sub
+
 End Class
