@@ -277,6 +277,15 @@ Public Class FrmAdangalViewTests
         Assert.That(SheetColumn(IO.Path.Combine(sOut, "1-1436-BMemoNotice.xlsx"), "ru;Bt vz;", 2), [Is].EqualTo({"5/1"}))
     End Sub
 
+    ''' <summary>A second house of the same extent adds to the encroacher's extent in the B-Memo list.</summary>
+    <Test>
+    Public Sub BMemoListCountsEqualHousesOfOneEncroacher()
+        Exec("Insert Into Tbl_Struct_Det (SF_N, SlNo, OrdNo, St_ID, St_Ext) Values ('5/1', 1, 2, 1, 0.25)")
+        Dim frmB = OpenScreen("btnBMemo_Click")
+        Export(Sub() MenuItem(frmB, "mnuBMemoList").PerformClick())
+        Assert.That(SheetColumn(IO.Path.Combine(sOut, "1-1436-BMemoList.xlsx"), "Mf;ukzg;gug;g[", 2), [Is].EqualTo({"0.5"}))
+    End Sub
+
 #Region "Helpers"
 
     ''' <summary>Opens a screen with the main window's command and returns it.</summary>

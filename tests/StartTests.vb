@@ -105,4 +105,30 @@ Public Class StartTests
         Assert.That(frmMain.Visible And Not frmMain.IsDisposed, [Is].True)
     End Sub
 
+    ''' <summary>The Tamil names typed in Unicode are saved in the codes of the Diamond font, letter for letter.</summary>
+    <Test>
+    Public Sub TamilNamesAreSavedInTheDiamondFontCodes()
+        Start()
+        Make("101", "Lebbaikudikadu", "Jayankondam", "Thiruvur", sNameT:="லெப்பைக்குடிக்காடு", sTalukT:="ஜெயங்கொண்டம்", sDistrictT:="திருவூர்")
+        Assert.That(Value("Select Village & '|' & Taluk & '|' & District from Tbl_Vill Where VillCode = '101'"), [Is].EqualTo("byg;igf;Fof;fhL|b$aA;bfhz;lk;|jpUt{u;"))
+    End Sub
+
+    ''' <summary>
+    ''' The first opening of a village whose year starts in January and whose poromboke field holds its structures
+    ''' as text: the months are numbered 1-12 in one year, and each structure becomes a row in its own place.
+    ''' </summary>
+    <Test>
+    Public Sub FirstOpenNumbersTheMonthsAndRestoresTheStructures()
+        Start()
+        Make("101", "Puthur", "Salem", "Salem")
+        Exec("Update Tbl_Pref Set FromMon = 1")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, LClass, PattaNo, VillNo, WaterRes) Values (5, '5', '1', '5/1', 3, 0.5, 1, '', 0, 'fl;olk; 0.050, bfhl;lif 0.100')")
+        Open("101")
+        Dim sYr = CStr(Val(Fasli) + 590)
+        Assert.That(Value("Select MIdx & ',' & Yr from Tbl_Mon Where Monthh = 1"), [Is].EqualTo("1," & sYr))
+        Assert.That(Value("Select MIdx & ',' & Yr from Tbl_Mon Where Monthh = 12"), [Is].EqualTo("12," & sYr))
+        Dim dt = cDB.FillData("Select St_ID & ',' & OrdNo & ',' & St_Ext from Tbl_Struct_Det Where SF_N = '5/1' Order by OrdNo", CN)
+        Assert.That(dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))), [Is].EqualTo({"2,6,0.05", "7,7,0.1"}))
+    End Sub
+
 End Class
