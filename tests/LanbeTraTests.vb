@@ -145,4 +145,14 @@ Public Class LanbeTraTests
         Assert.That(Left(oArgs(2), iLen - 1), [Is].EqualTo("dd-MM-yyyy"))
     End Sub
 
+    <Test>
+    Public Sub SpellsAThousandsGroupOfNinetyNine()
+        Assert.That(New clsGen().SpellNumber("199000"), Does.StartWith(" Rupees One Lakhs Ninety Nine Thousand").And.Not.Contain("Hundred"))
+    End Sub
+
+    <Test>
+    Public Sub KeepsTheSignOfANegativeFraction()
+        Assert.That(New NumtoWord().GetNumberWords(-0.5D), [Is].EqualTo("negative zero point five"))
+    End Sub
+
 End Class
