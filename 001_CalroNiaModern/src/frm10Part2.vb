@@ -33,7 +33,7 @@ Public Class frm10Part2
     End Sub
     Private Sub grdChitta_CellFormatting(sender As Object, e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdChitta.CellFormatting
 
-        Dim fntChitta As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static fntChitta As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         ' These columns hold text written for the Diamond font and need it to render; names are
         ' compared in lower case, so the list must stay lower case.
         Select Case e.Column.Name.ToLower
@@ -62,8 +62,8 @@ Public Class frm10Part2
         End If
     End Sub
     Private Sub grdChitta_ViewCellFormatting(ByVal sender As Object, ByVal e As Telerik.WinControls.UI.CellFormattingEventArgs) Handles grdChitta.ViewCellFormatting
-        Dim tempFont As Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
-        Dim tempFont1 As Font = New Font(New FontFamily("Segoe UI"), 10, FontStyle.Bold)
+        Static tempFont As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+        Static tempFont1 As New Font(New FontFamily("Segoe UI"), 10, FontStyle.Bold)
         ' Header, group, filter and column-group cells also take Diamond because the captions
         ' passed at refresh are written for that font.
         If TypeOf e.CellElement Is GridHeaderCellElement _
