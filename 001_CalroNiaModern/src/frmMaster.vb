@@ -135,17 +135,19 @@ Public Class frmMaster
     End Sub
 
     Private Sub grdDet_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.CellFormatting
+        Static fntName As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         ' Names are in the Diamond font; a reused cell element drops it in the other columns.
         If e.Column.Name = sName Then
-            e.CellElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+            e.CellElement.Font = fntName
         Else
             e.CellElement.ResetValue(VisualElement.FontProperty, ValueResetFlags.Local)
         End If
     End Sub
 
     Private Sub grdDet_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdDet.ViewCellFormatting
+        Static fntName As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         If TypeOf e.CellElement Is GridHeaderCellElement AndAlso e.Column.Name = sName Then
-            e.CellElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+            e.CellElement.Font = fntName
         End If
     End Sub
 
