@@ -98,19 +98,21 @@ Public Class FrmChittaDet
     End Sub
 
     Private Sub grdChitta_CellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdChitta.CellFormatting
+        Static fntName As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         ' Names kept in the legacy encoding are shown in the Diamond font, Unicode names as they are.
         If e.Column.Name = "OwnerNames" AndAlso Not cGen.IsUnicode(e.CellElement.Text) Then
-            e.CellElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+            e.CellElement.Font = fntName
         Else
             e.CellElement.ResetValue(VisualElement.FontProperty, ValueResetFlags.Local)
         End If
     End Sub
 
     Private Sub grdChitta_ViewCellFormatting(sender As Object, e As CellFormattingEventArgs) Handles grdChitta.ViewCellFormatting
+        Static fntName As New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
         If TypeOf e.CellElement Is GridHeaderCellElement Then
             Select Case e.Column.Name
                 Case "Patta_No", "OwnerNames", "Tot_Ext"
-                    e.CellElement.Font = New Font(New FontFamily("Diamond"), 9, FontStyle.Regular)
+                    e.CellElement.Font = fntName
             End Select
         End If
     End Sub
