@@ -27,7 +27,7 @@ Partial Public Class frmAdangalEdit
         If blnAdangalSaved Then
             Me.Close()
         Else
-            Dim iSvChanges As Integer = MsgBox("Do you want to Save Changes ?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel + MsgBoxStyle.Critical, cGen.AppName)
+            Dim iSvChanges As Integer = MsgBox("Do you want to Save Changes ?", MsgBoxStyle.Question + MsgBoxStyle.YesNoCancel, cGen.AppName)
             If iSvChanges = MsgBoxResult.No Then
                 Me.Close()
             ElseIf iSvChanges = MsgBoxResult.Yes Then
@@ -55,7 +55,7 @@ Partial Public Class frmAdangalEdit
         ' The exit prompt is shown only while cmdNew is visible and the close reason is
         ' UserClosing. Other close reasons pass without asking.
         If cmdNew.Visible And e.CloseReason = CloseReason.UserClosing Then
-            Dim intRes As MsgBoxResult = MsgBox("Are you sure to Exit ?", vbQuestion + vbYesNo + vbCritical, cGen.AppName)
+            Dim intRes As MsgBoxResult = MsgBox("Are you sure to Exit ?", vbQuestion + vbYesNo, cGen.AppName)
             If intRes = vbNo Then
                 e.Cancel = True
                 txtSFNo.Focus()
