@@ -505,6 +505,7 @@ Partial Public Class frmAdangalView
         sh.Range("A2:" & sLast & "2").Font.Bold = True
         sh.Range("A2:" & sLast & (iR - 1)).AutoFitColumns()
         xls.SaveDocument(FilePath)
+        xls.Dispose()
         MousePointer(0)
         StatusMsg("")
         If cF.FileIsExists(FilePath) Then
