@@ -459,4 +459,62 @@ Public Class JobsEntryTests
         Return texts
     End Function
 
+    ''' <summary>
+    ''' The Adangal abstract of a village without Punchai land, whose poromboke has a second-season crop
+    ''' only, and whose saved Punchai and Nanchai give the same land revenue (2.4 x 5 = 1 x 12): the rows
+    ''' keep their places, the poromboke's balance is its extent less the first season, both amounts count.
+    ''' </summary>
+    <Test>
+    Public Sub AdangalAbstractOfAVillageWithoutPunchai()
+        For Each sTbl In {"Tbl_Adangal", "Tbl_Adangal_CropNew", "Tbl_Abstract"}
+            Exec("Delete from " & sTbl)
+        Next
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, LClass, Ext, Theervai, PattaNo, VillNo, OrdNo) Values " &
+             "(71, '71', '', '71', 2, 0, 1.2, 5.5, '140', 0, 1), (72, '72', '', '72', 3, 1, 3, 0, '', 0, 1)")
+        Exec("Insert Into Tbl_Adangal_CropNew (SF_No, Bogam, CropMonth, SrcIdx, CropIdx, CropExt, CultMon, OrdNo, RowNo, SF_Code) Values ('72', 2, 1, 1, 21, 0.5, 4, 1, 1, '72/1')")
+        Exec("Insert Into Tbl_Abstract (OrdNo, ClassDesc, ClassExt) Values (1, 'g[d;ir', 2.4), (2, 'ed;ir', 1)")
+        Exec("Update Tbl_Pref Set LR_Amt = 0")
+        Main.mnuAbs.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of FrmABS)().Single()
+        Dim lRows = f.grdActual.Rows.Select(Function(r) String.Join(",", Enumerable.Range(0, 6).Select(Function(c) If(c = 0, CStr(r.Cells(c).Value), Val(r.Cells(c).Value).ToString("0.##", Globalization.CultureInfo.InvariantCulture))))).ToList()
+        Dim iLR = Find(Of DevComponents.Editors.IntegerInput)(f, "txtLR").Value
+        f.Close()
+        Assert.That(lRows.Take(4), [Is].EqualTo({",0,0,0,0,0", "ed;ir,1.2,5.5,0,0,1.2", "Mf,1.2,5.5,0,0,1.2", "jP.V.jupR,3,0,0,0.5,3"}))
+        ' 12 + 12, rounded, plus one.
+        Assert.That(iLR, [Is].EqualTo(25))
+    End Sub
+
+    ''' <summary>
+    ''' An owner's survey numbers (FrmSubDet, from the Chitta's ".." cell) of which the first is cleared:
+    ''' the one below it is saved.
+    ''' </summary>
+    <Test>
+    Public Sub ChittaKeepsTheSubDivisionBelowAClearedOne()
+        For Each sTbl In {"Tbl_Patta Where PattaNo", "Tbl_PattaNames Where PattaNo", "Tbl_SubDet Where S_PattaNo", "Tbl_Adangal Where PattaNo"}
+            Exec("Delete from " & sTbl & " = '137'")
+        Next
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('137', 137, 'Kj;J')")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, PattaNo, VillNo) Values (47, '47', '', '47', 1, 0.5, '137', 1), (48, '48', '', '48', 2, 0.25, '137', 1)")
+        Exec("Insert Into Tbl_SubDet (S_MemNo, S_PattaNo, S_Patta_No, S_SF_No, S_Ext, S_G_No) Values (1, '137', 137, '47', 0.5, 47), (1, '137', 137, '48', 0.25, 48)")
+        Dim fChitta = Global.CalroNia.Modern.My.MyProject.Forms.frmChittaa
+        fChitta.txtPatta.Text = "137"
+        Dim lTexts = Drive(Sub()
+                               fChitta.GetDet()
+                               fChitta.ShowDialog()
+                           End Sub, DialogResult.OK,
+                           Sub(frm)
+                               Dim f = CType(frm, frmChittaa)
+                               ClickCell(f.grdName, 0, "colEdit")
+                               f.cmdSave.PerformClick()
+                           End Sub,
+                           Sub(frm)
+                               Dim f = CType(frm, FrmSubDet)
+                               Assert.That({f.grdCrops.Rows(0).Cells(0).Value, f.grdCrops.Rows(1).Cells(0).Value}, [Is].EqualTo({"47", "48"}))
+                               f.grdCrops.Rows(0).Cells(0).Value = ""
+                               f.cmdOK.PerformClick()
+                           End Sub)
+        Assert.That(lTexts, [Is].EqualTo({"cA;fs; jfty; gjpag;gl;Ls;sJ. ed;wp ..."}))
+        Assert.That(Value("Select S_SF_No & ',' & S_Ext from Tbl_SubDet Where S_PattaNo = '137'"), [Is].EqualTo("48,0.25"))
+    End Sub
+
 End Class
