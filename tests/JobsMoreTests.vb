@@ -392,4 +392,34 @@ Public Class JobsMoreTests
                End Sub
     End Function
 
+    ''' <summary>A day without an entry, chosen after a day with a description, shows no description to be saved under it.</summary>
+    <Test>
+    Public Sub RainEntryShowsNoDescriptionForADayWithoutEntry()
+        Dim dDay As New Date(Now.Year, Now.Month, 25)
+        Dim sDesc As String = Nothing
+        Reply(Sub() frmMain.mnuRainEntry.PerformClick(),
+              Sub(frm As FrmRainFall)
+                  frm.dtMonth.SelectedDate = dDay
+                  frm.txtRem.Text = "12 mm"
+                  frm.txtDesc.Text = "Normal"
+                  frm.cmdSave.PerformClick()
+                  frm.dtMonth.SelectedDate = dDay.AddDays(1)
+                  sDesc = frm.txtDesc.Text
+                  frm.cmdExit.PerformClick()
+              End Sub)
+        Assert.That(sDesc, [Is].EqualTo(""))
+    End Sub
+
+    ''' <summary>A backup while the village's database file is missing writes no archive and says so.</summary>
+    <Test>
+    Public Sub BackupOfAMissingDatabaseIsReportedUnsuccessful()
+        Dim sDB = dbFile
+        dbFile = Folder & "Missing.mdb"
+        Try
+            Assert.That(Answer(Sub() GetType(FrmMain).GetMethod("Backup", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frmMain, {True, True, True})), [Is].EqualTo({"Backup Unsuccessful !"}))
+        Finally
+            dbFile = sDB
+        End Try
+    End Sub
+
 End Class
