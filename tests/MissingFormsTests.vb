@@ -293,4 +293,45 @@ Public Class MissingFormsTests
         Return CType(GetGlobal("cGen"), lanbeTra.clsGen).TrimD(d.ToShortDateString())
     End Function
 
+    ''' <summary>
+    ''' The Agri Census details of the Chitta list's ticked patta (FrmMultiAgri), with more patta numbers
+    ''' typed, among them a range whose ends carry letters: the ticked patta is updated.
+    ''' </summary>
+    <Test>
+    Public Sub AgriCensusTakesTypedPattaNumbersWithLetters()
+        Exec("Insert Into OnlineChitta (C_PattaNo, C_OrdNo, C_RelationName, C_OwnerName, C_RelCode, C_GenCode, C_SeqNo) Values ('21', 1, '', 'Murugan', 0, 1, 9)")
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('21', 21, 'Murugan')")
+        Try
+            Dim oMain = DefaultForm("FrmMain")
+            Answer(Sub() GetType(FrmMain).GetMethod("btnChitta_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oMain, {Nothing, EventArgs.Empty}))
+            Dim fList = CType(DefaultForm("FrmChittaDet"), FrmChittaDet)
+            Answer(Sub() fList.btnRefresh.PerformClick())
+            fList.grdChitta.Rows.Cast(Of GridViewRowInfo).Single(Function(r) CStr(r.Cells("PattaNo").Value) = "21").Cells("select").Value = True
+            Dim oError As Exception = Nothing, blnDone As Boolean = False
+            RunDialog(Sub() fList.btnAgri.PerformClick(),
+                      Sub(frm)
+                          If blnDone OrElse Not TypeOf frm Is FrmMultiAgri Then Exit Sub
+                          blnDone = True
+                          Dim f = CType(frm, FrmMultiAgri)
+                          Try
+                              f.chkAgri.Checked = True
+                              f.cboAgri.SelectedIndex = 1
+                              f.chkPatta.Checked = True
+                              f.txtPattaNos.Text = "21A-21C"
+                              f.cmdSave.PerformClick()
+                          Catch ex As Exception
+                              oError = ex
+                          End Try
+                          f.Close()
+                      End Sub)
+            fList.Close()
+            Assert.That(blnDone, [Is].True)
+            Assert.That(oError, [Is].Null)
+            Assert.That(Convert.ToInt32(Scalar("Select AgriCode from Tbl_Patta Where PattaNo = '21'")), [Is].EqualTo(1))
+        Finally
+            Exec("Delete from OnlineChitta Where C_PattaNo = '21'")
+            Exec("Delete from Tbl_Patta Where PattaNo = '21'")
+        End Try
+    End Sub
+
 End Class
