@@ -71,6 +71,7 @@ Partial Public Class frmWait
             wb.SaveDocument(sFile)
 
             Export_PDF(wb, Replace(sFile, ".xlsx", ".pdf"), True, "Create_New_Blank_AdangalSet")
+            wb.Dispose()
         End Try
     End Sub
 
