@@ -270,6 +270,7 @@ Partial Public Class frmWait
                     SleepNow(500)
 
                 End If
+                wbook.Dispose()
 
 
             Catch ex As Exception
