@@ -238,6 +238,7 @@ Partial Public Class frmWait
         Finally
             ' The save runs even after an error, so a partly filled file is still opened below.
             oWB.SaveDocument(sNewFile)
+            oWB.Dispose()
 
         End Try
 
