@@ -58,6 +58,7 @@ Partial Public Class frmWait
         Finally
             MousePointer(0)
             oWB.SaveDocument(sNewFile)
+            oWB.Dispose()
         End Try
 
         OpenExported(sNewFile)
@@ -115,6 +116,7 @@ Partial Public Class frmWait
         Finally
             MousePointer(0)
             oWB.SaveDocument(sNewFile)
+            oWB.Dispose()
         End Try
 
         OpenExported(sNewFile)
@@ -171,6 +173,7 @@ Partial Public Class frmWait
         Finally
             MousePointer(0)
             oWB.SaveDocument(sNewFile)
+            oWB.Dispose()
         End Try
 
         OpenExported(sNewFile)
@@ -305,6 +308,7 @@ Partial Public Class frmWait
             Next
             xlBook.SaveDocument(sTempPath & sName & ".xlsx")
             If Not blnExit Then Export_PDF(xlBook, sPDF, True, "AdangalExport_Mobile")
+            xlBook.Dispose()
         Catch ex As Exception
             Msg(ex.Message, False, "", True)
         Finally
