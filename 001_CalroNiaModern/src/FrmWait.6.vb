@@ -360,6 +360,7 @@ Partial Public Class frmWait
             End If
 
         End Try
+        xlBook.Dispose()
 
         If blnFailed Or blnExit Then Exit Sub
 
@@ -484,6 +485,7 @@ Partial Public Class frmWait
         SetBorder(xSh1, "A", "I", rc + 1, xSh1.GetUsedRange.RowCount, False, True)
 
         xlBook.SaveDocument(sNewExcelFile)
+        xlBook.Dispose()
 
         ' Only after the last sheet is the finished total workbook copied to the village folder.
         ' The timestamp in the name keeps each run as a separate file.
