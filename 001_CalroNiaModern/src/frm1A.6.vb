@@ -289,6 +289,7 @@ Partial Public Class frm1A
 
             xlBook.Worksheets.ActiveWorksheet = xlBook.Worksheets(0)
             xlBook.SaveDocument(sNewFile)
+            xlBook.Dispose()
 
             MousePointer(0)
             lblStatus.Text = ""
