@@ -517,4 +517,79 @@ Public Class JobsEntryTests
         Assert.That(Value("Select S_SF_No & ',' & S_Ext from Tbl_SubDet Where S_PattaNo = '137'"), [Is].EqualTo("48,0.25"))
     End Sub
 
+    ''' <summary>
+    ''' A Punchai field read back in the Adangal entry (its survey number typed in New Entry): the blank
+    ''' lines after it, changed there, are saved.
+    ''' </summary>
+    <Test>
+    Public Sub AdangalEntrySavesTheChangedLinesAfterAField()
+        Exec("Delete from Tbl_Patta Where PattaNo = '122'")
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('122', 122, 'uhkd;')")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, Theervai, PattaNo, VillNo, OrdNo, LinesAfter) Values (47, '47', '', '47', 1, 0.5, 2, '122', 0, 1, 1)")
+        Dim lTexts = Drive(Sub() KeyDown(Main, Keys.F5), DialogResult.OK,
+                           Sub(frm)
+                               Dim f = CType(frm, frmAdangalEdit)
+                               f.txtSFNo.Text = "47"
+                               LostFocus(f.txtSubDiv)
+                               Assert.That(f.txtNos.Value, [Is].EqualTo(1))
+                               f.txtNos.Value = 3
+                               f.cmdSave.PerformClick()
+                               f.cmdExit.PerformClick()
+                           End Sub)
+        Assert.That(lTexts, [Is].EqualTo({"cA;fs; jfty; gjpag;gl;Ls;sJ. ed;wp ...", "Are you sure to Exit ?"}))
+        Assert.That(Value("Select LinesAfter from Tbl_Adangal Where SF_No = '47'"), [Is].EqualTo("3"))
+    End Sub
+
+    ''' <summary>
+    ''' Bills: the row of a patta lists the receipts paid for it; deleting one leaves the receipt of the
+    ''' same number that another village of the database holds.
+    ''' </summary>
+    <Test>
+    Public Sub BillsListAPattasReceiptsAndDeleteOnlyThisVillagesReceipt()
+        Exec("Delete from Tbl_10Part2 Where PattaNo = '160'")
+        Exec("Insert Into Tbl_10Part2 (Patta_No, PattaNo, OwnerName, TotalValue, Roundedd) Values (160, '160', 'Kj;J', 15, 15)")
+        Exec("Insert Into Tbl_Thandal_Det (BookNo, VillNo, T_No, Patta_BMem_No, Ben_Name, Recp_No, Recp_Date, Bill_Amt, Recp_Amt, OrdNo, T_Date) Values " &
+             "(1, 0, 1, '160', 'Kj;J', '301', '2026-07-31 00:00:00', 15, 15, 1, '2026-07-31 00:00:00'), " &
+             "(1, 2, 1, '7', 'uhkd;', '301', '2026-07-31 00:00:00', 12, 12, 1, '2026-07-31 00:00:00')")
+        Main.btnBills.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of frmBills)().Single()
+        Dim grd As DataGridView = f.grdChitta
+        Dim iRow = f.grdChitta.Rows.Cast(Of GridViewRowInfo).Single(Function(r) CStr(r.Cells("PattaNo").Value) = "160").Index
+        grd.CurrentCell = grd.Rows(iRow).Cells(1)
+        Assert.That(f.grdDet.Rows.Select(Function(r) CStr(r.Cells("Recp_No").Value)), [Is].EqualTo({"301"}))
+
+        Dim lTexts = Drive(Sub() f.btnDel.PerformClick(), DialogResult.Yes)
+        f.Close()
+        Assert.That(lTexts, [Is].EqualTo({"Are you sure to Delete ?" & vbCrLf & "Bill No - 301", "Bill No - '301' Deleted Successfully !"}))
+        Assert.That(Value("Select VillNo & ',' & Patta_BMem_No from Tbl_Thandal_Det Where Recp_No = '301'"), [Is].EqualTo("2,7"))
+        Assert.That(Value("Select Count(*) from Tbl_Thandal_Det Where Recp_No = '301'"), [Is].EqualTo("1"))
+    End Sub
+
+    ''' <summary>
+    ''' The Chitta of a patta with two owners, the first holding twelve sub-divisions, saved again from the
+    ''' Adangal entry's Chitta button: every sub-division stays, and the patta takes the first owner's name.
+    ''' </summary>
+    <Test>
+    Public Sub ChittaKeepsEverySubDivisionAndNamesThePattaAfterTheFirstOwner()
+        Exec("Delete from Tbl_Patta Where PattaNo = '170'")
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('170', 170, 'Kj;J')")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, PattaNo, VillNo) Values (201, '201', '', '201', 1, 1.2, '170', 0), (202, '202', '', '202', 2, 0.8, '170', 0)")
+        Exec("Insert Into Tbl_PattaNames (PattaNo, Patta_No, SlNo, RelationName, OwnerName, RelCode, GenCode, CasteCode, VillCode) Values " &
+             "('170', 170, 1, '', 'Kj;J', 4, 1, 0, 101), ('170', 170, 2, '', 'uhkd;', 4, 1, 0, 101)")
+        For i As Integer = 201 To 212
+            Exec("Insert Into Tbl_SubDet (S_MemNo, S_PattaNo, S_Patta_No, S_SF_No, S_Ext, S_G_No) Values (1, '170', 170, '" & i & "', 0.1, " & i & ")")
+        Next
+        Dim lTexts = Drive(Sub() KeyDown(Main, Keys.F5), DialogResult.OK,
+                           Sub(frm)
+                               Dim f = CType(frm, frmAdangalEdit)
+                               f.txtPatta.Text = "170"
+                               f.btnChitta.PerformClick()
+                               f.Close()
+                           End Sub,
+                           Sub(frm) CType(frm, frmChittaa).cmdSave.PerformClick())
+        Assert.That(lTexts, [Is].EqualTo({"cA;fs; jfty; gjpag;gl;Ls;sJ. ed;wp ...", "Are you sure to Exit ?"}))
+        Assert.That(Value("Select Count(*) from Tbl_SubDet Where S_PattaNo = '170' and S_MemNo = 1"), [Is].EqualTo("12"))
+        Assert.That(Value("Select OwnerName from Tbl_Patta Where PattaNo = '170'"), [Is].EqualTo("Kj;J (t)"))
+    End Sub
+
 End Class
