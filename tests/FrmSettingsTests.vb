@@ -211,4 +211,23 @@ Public Class FrmSettingsTests
         End Try
     End Function
 
+    ''' <summary>January chosen as the first month of the year: the months are numbered 1 to 12, all in the Fasli's year.</summary>
+    <Test>
+    Public Sub JanuaryFirstNumbersTheMonthsOnceInOneYear()
+        Dim sMonths = Function() String.Join(",", Enumerable.Range(1, 12).Select(Function(m) Value("Select MIdx & '/' & Yr from Tbl_Mon Where Monthh = " & m)))
+        Dim iFrom = CInt(Val(Value("Select FromMon from Tbl_Pref Where PIdx = 1")))
+        Dim lTexts = InSettings(Sub(f)
+                                    f.cboMonthh.SelectedValue = 1
+                                    f.cmdOK.PerformClick()
+                                End Sub)
+        Dim sSaved = sMonths()
+        ' Back to the first month it had.
+        InSettings(Sub(f)
+                       f.cboMonthh.SelectedValue = If(iFrom > 0, iFrom, 7)
+                       f.cmdOK.PerformClick()
+                   End Sub)
+        Assert.That(lTexts, [Is].EqualTo({"Settings Saved Successfully !"}))
+        Assert.That(sSaved, [Is].EqualTo(String.Join(",", Enumerable.Range(1, 12).Select(Function(m) m & "/" & (Val(Fasli) + 590)))))
+    End Sub
+
 End Class
