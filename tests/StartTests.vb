@@ -131,4 +131,19 @@ Public Class StartTests
         Assert.That(dt.Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))), [Is].EqualTo({"2,6,0.05", "7,7,0.1"}))
     End Sub
 
+    ''' <summary>
+    ''' A village whose Tamil name takes a suffix (PrefT in its own section of Config.ini), saved again
+    ''' when a second village is added: its name keeps the one suffix, in Config.ini and in its database.
+    ''' </summary>
+    <Test>
+    Public Sub SavingTheVillagesAgainKeepsOneSuffixOnTheTamilName()
+        Start()
+        cIni.IniSave(sINI, "101", "PrefT", "-2")
+        Make("101", "Puthur", "Salem", "Salem")
+        Make("102", "Kovilur", "Salem", "Salem")
+        Assert.That(cIni.IniRead(sINI, "Village", "Vill1", ""), [Is].EqualTo("101|Puthur|Salem|Salem|Puthur-2|Salem|Salem|0|1"))
+        Open("101")
+        Assert.That(Value("Select Village from Tbl_Vill Where VillCode = '101'"), [Is].EqualTo("Puthur-2"))
+    End Sub
+
 End Class
