@@ -459,4 +459,137 @@ Public Class JobsEntryTests
         Return texts
     End Function
 
+    ''' <summary>
+    ''' The Adangal abstract of a village without Punchai land, whose poromboke has a second-season crop
+    ''' only, and whose saved Punchai and Nanchai give the same land revenue (2.4 x 5 = 1 x 12): the rows
+    ''' keep their places, the poromboke's balance is its extent less the first season, both amounts count.
+    ''' </summary>
+    <Test>
+    Public Sub AdangalAbstractOfAVillageWithoutPunchai()
+        For Each sTbl In {"Tbl_Adangal", "Tbl_Adangal_CropNew", "Tbl_Abstract"}
+            Exec("Delete from " & sTbl)
+        Next
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, LClass, Ext, Theervai, PattaNo, VillNo, OrdNo) Values " &
+             "(71, '71', '', '71', 2, 0, 1.2, 5.5, '140', 0, 1), (72, '72', '', '72', 3, 1, 3, 0, '', 0, 1)")
+        Exec("Insert Into Tbl_Adangal_CropNew (SF_No, Bogam, CropMonth, SrcIdx, CropIdx, CropExt, CultMon, OrdNo, RowNo, SF_Code) Values ('72', 2, 1, 1, 21, 0.5, 4, 1, 1, '72/1')")
+        Exec("Insert Into Tbl_Abstract (OrdNo, ClassDesc, ClassExt) Values (1, 'g[d;ir', 2.4), (2, 'ed;ir', 1)")
+        Exec("Update Tbl_Pref Set LR_Amt = 0")
+        Main.mnuAbs.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of FrmABS)().Single()
+        Dim lRows = f.grdActual.Rows.Select(Function(r) String.Join(",", Enumerable.Range(0, 6).Select(Function(c) If(c = 0, CStr(r.Cells(c).Value), Val(r.Cells(c).Value).ToString("0.##", Globalization.CultureInfo.InvariantCulture))))).ToList()
+        Dim iLR = Find(Of DevComponents.Editors.IntegerInput)(f, "txtLR").Value
+        f.Close()
+        Assert.That(lRows.Take(4), [Is].EqualTo({",0,0,0,0,0", "ed;ir,1.2,5.5,0,0,1.2", "Mf,1.2,5.5,0,0,1.2", "jP.V.jupR,3,0,0,0.5,3"}))
+        ' 12 + 12, rounded, plus one.
+        Assert.That(iLR, [Is].EqualTo(25))
+    End Sub
+
+    ''' <summary>
+    ''' An owner's survey numbers (FrmSubDet, from the Chitta's ".." cell) of which the first is cleared:
+    ''' the one below it is saved.
+    ''' </summary>
+    <Test>
+    Public Sub ChittaKeepsTheSubDivisionBelowAClearedOne()
+        For Each sTbl In {"Tbl_Patta Where PattaNo", "Tbl_PattaNames Where PattaNo", "Tbl_SubDet Where S_PattaNo", "Tbl_Adangal Where PattaNo"}
+            Exec("Delete from " & sTbl & " = '137'")
+        Next
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('137', 137, 'Kj;J')")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, PattaNo, VillNo) Values (47, '47', '', '47', 1, 0.5, '137', 1), (48, '48', '', '48', 2, 0.25, '137', 1)")
+        Exec("Insert Into Tbl_SubDet (S_MemNo, S_PattaNo, S_Patta_No, S_SF_No, S_Ext, S_G_No) Values (1, '137', 137, '47', 0.5, 47), (1, '137', 137, '48', 0.25, 48)")
+        Dim fChitta = Global.CalroNia.Modern.My.MyProject.Forms.frmChittaa
+        fChitta.txtPatta.Text = "137"
+        Dim lTexts = Drive(Sub()
+                               fChitta.GetDet()
+                               fChitta.ShowDialog()
+                           End Sub, DialogResult.OK,
+                           Sub(frm)
+                               Dim f = CType(frm, frmChittaa)
+                               ClickCell(f.grdName, 0, "colEdit")
+                               f.cmdSave.PerformClick()
+                           End Sub,
+                           Sub(frm)
+                               Dim f = CType(frm, FrmSubDet)
+                               Assert.That({f.grdCrops.Rows(0).Cells(0).Value, f.grdCrops.Rows(1).Cells(0).Value}, [Is].EqualTo({"47", "48"}))
+                               f.grdCrops.Rows(0).Cells(0).Value = ""
+                               f.cmdOK.PerformClick()
+                           End Sub)
+        Assert.That(lTexts, [Is].EqualTo({"cA;fs; jfty; gjpag;gl;Ls;sJ. ed;wp ..."}))
+        Assert.That(Value("Select S_SF_No & ',' & S_Ext from Tbl_SubDet Where S_PattaNo = '137'"), [Is].EqualTo("48,0.25"))
+    End Sub
+
+    ''' <summary>
+    ''' A Punchai field read back in the Adangal entry (its survey number typed in New Entry): the blank
+    ''' lines after it, changed there, are saved.
+    ''' </summary>
+    <Test>
+    Public Sub AdangalEntrySavesTheChangedLinesAfterAField()
+        Exec("Delete from Tbl_Patta Where PattaNo = '122'")
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('122', 122, 'uhkd;')")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, Theervai, PattaNo, VillNo, OrdNo, LinesAfter) Values (47, '47', '', '47', 1, 0.5, 2, '122', 0, 1, 1)")
+        Dim lTexts = Drive(Sub() KeyDown(Main, Keys.F5), DialogResult.OK,
+                           Sub(frm)
+                               Dim f = CType(frm, frmAdangalEdit)
+                               f.txtSFNo.Text = "47"
+                               LostFocus(f.txtSubDiv)
+                               Assert.That(f.txtNos.Value, [Is].EqualTo(1))
+                               f.txtNos.Value = 3
+                               f.cmdSave.PerformClick()
+                               f.cmdExit.PerformClick()
+                           End Sub)
+        Assert.That(lTexts, [Is].EqualTo({"cA;fs; jfty; gjpag;gl;Ls;sJ. ed;wp ...", "Are you sure to Exit ?"}))
+        Assert.That(Value("Select LinesAfter from Tbl_Adangal Where SF_No = '47'"), [Is].EqualTo("3"))
+    End Sub
+
+    ''' <summary>
+    ''' Bills: the row of a patta lists the receipts paid for it; deleting one leaves the receipt of the
+    ''' same number that another village of the database holds.
+    ''' </summary>
+    <Test>
+    Public Sub BillsListAPattasReceiptsAndDeleteOnlyThisVillagesReceipt()
+        Exec("Delete from Tbl_10Part2 Where PattaNo = '160'")
+        Exec("Insert Into Tbl_10Part2 (Patta_No, PattaNo, OwnerName, TotalValue, Roundedd) Values (160, '160', 'Kj;J', 15, 15)")
+        Exec("Insert Into Tbl_Thandal_Det (BookNo, VillNo, T_No, Patta_BMem_No, Ben_Name, Recp_No, Recp_Date, Bill_Amt, Recp_Amt, OrdNo, T_Date) Values " &
+             "(1, 0, 1, '160', 'Kj;J', '301', '2026-07-31 00:00:00', 15, 15, 1, '2026-07-31 00:00:00'), " &
+             "(1, 2, 1, '7', 'uhkd;', '301', '2026-07-31 00:00:00', 12, 12, 1, '2026-07-31 00:00:00')")
+        Main.btnBills.PerformClick()
+        Dim f = Application.OpenForms.OfType(Of frmBills)().Single()
+        Dim grd As DataGridView = f.grdChitta
+        Dim iRow = f.grdChitta.Rows.Cast(Of GridViewRowInfo).Single(Function(r) CStr(r.Cells("PattaNo").Value) = "160").Index
+        grd.CurrentCell = grd.Rows(iRow).Cells(1)
+        Assert.That(f.grdDet.Rows.Select(Function(r) CStr(r.Cells("Recp_No").Value)), [Is].EqualTo({"301"}))
+
+        Dim lTexts = Drive(Sub() f.btnDel.PerformClick(), DialogResult.Yes)
+        f.Close()
+        Assert.That(lTexts, [Is].EqualTo({"Are you sure to Delete ?" & vbCrLf & "Bill No - 301", "Bill No - '301' Deleted Successfully !"}))
+        Assert.That(Value("Select VillNo & ',' & Patta_BMem_No from Tbl_Thandal_Det Where Recp_No = '301'"), [Is].EqualTo("2,7"))
+        Assert.That(Value("Select Count(*) from Tbl_Thandal_Det Where Recp_No = '301'"), [Is].EqualTo("1"))
+    End Sub
+
+    ''' <summary>
+    ''' The Chitta of a patta with two owners, the first holding twelve sub-divisions, saved again from the
+    ''' Adangal entry's Chitta button: every sub-division stays, and the patta takes the first owner's name.
+    ''' </summary>
+    <Test>
+    Public Sub ChittaKeepsEverySubDivisionAndNamesThePattaAfterTheFirstOwner()
+        Exec("Delete from Tbl_Patta Where PattaNo = '170'")
+        Exec("Insert Into Tbl_Patta (PattaNo, Patta_No, OwnerName) Values ('170', 170, 'Kj;J')")
+        Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, PattaNo, VillNo) Values (201, '201', '', '201', 1, 1.2, '170', 0), (202, '202', '', '202', 2, 0.8, '170', 0)")
+        Exec("Insert Into Tbl_PattaNames (PattaNo, Patta_No, SlNo, RelationName, OwnerName, RelCode, GenCode, CasteCode, VillCode) Values " &
+             "('170', 170, 1, '', 'Kj;J', 4, 1, 0, 101), ('170', 170, 2, '', 'uhkd;', 4, 1, 0, 101)")
+        For i As Integer = 201 To 212
+            Exec("Insert Into Tbl_SubDet (S_MemNo, S_PattaNo, S_Patta_No, S_SF_No, S_Ext, S_G_No) Values (1, '170', 170, '" & i & "', 0.1, " & i & ")")
+        Next
+        Dim lTexts = Drive(Sub() KeyDown(Main, Keys.F5), DialogResult.OK,
+                           Sub(frm)
+                               Dim f = CType(frm, frmAdangalEdit)
+                               f.txtPatta.Text = "170"
+                               f.btnChitta.PerformClick()
+                               f.Close()
+                           End Sub,
+                           Sub(frm) CType(frm, frmChittaa).cmdSave.PerformClick())
+        Assert.That(lTexts, [Is].EqualTo({"cA;fs; jfty; gjpag;gl;Ls;sJ. ed;wp ...", "Are you sure to Exit ?"}))
+        Assert.That(Value("Select Count(*) from Tbl_SubDet Where S_PattaNo = '170' and S_MemNo = 1"), [Is].EqualTo("12"))
+        Assert.That(Value("Select OwnerName from Tbl_Patta Where PattaNo = '170'"), [Is].EqualTo("Kj;J (t)"))
+    End Sub
+
 End Class

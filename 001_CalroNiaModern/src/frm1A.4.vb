@@ -43,7 +43,8 @@ Public Partial Class frm1A
         ' types take rows as stored.
         If sLType = "g[wk;Bghf;F" Then
             sSQL = "Select Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Sum(CropExt) as Crop_Ext, Std_Crops, GrpNo, CultMon, SrcIdx from Qry_1A
-                    Where LTName = 'g[wk;Bghf;F' and Monthh = " & intMon & " and Std_Crops = TRUE Group By Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Std_Crops, GrpNo, CultMon, SrcIdx "
+                    Where LTName = 'g[wk;Bghf;F' and Monthh = " & intMon & " and Std_Crops = TRUE Group By Monthh, TamMon, LTName, PattaNo, CropId, CropName, SF_No, Bogam, Std_Crops, GrpNo, CultMon, SrcIdx 
+                    Order by CropId, GrpNo "
 
         Else
             ' Quotes are doubled so the land type name can sit inside the SQL literal.
@@ -188,13 +189,13 @@ Public Partial Class frm1A
                             .Range("F" & lRow).Value = "GRAND TOTAL"
                             ' iRecs - 1 counts the rows since the last B/F row, which carries
                             ' earlier pages. The result is the total for the whole land type.
-                            .Range("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("H" & lRow).Font.Bold = True
-                            .Range("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("J" & lRow).Font.Bold = True
-                            .Range("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("L" & lRow).Font.Bold = True
-                            .Range("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                            .Range("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                             .Range("N" & lRow).Font.Bold = True
 
                             .HorizontalPageBreaks.Add(lRow)
@@ -288,13 +289,13 @@ Public Partial Class frm1A
                 ' grand total.
                 SetBorder(xlSheet, lRow)
                 .Cells("F" & lRow).Value = "GRAND TOTAL"
-                .Cells("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("H" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("H" & lRow).Font.Bold = True
-                .Cells("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("J" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("J" & lRow).Font.Bold = True
-                .Cells("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("L" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("L" & lRow).Font.Bold = True
-                .Cells("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-1]C)"
+                .Cells("N" & lRow).Formula = "=SUM(R[-" & iRecs - 1 & "]C:R[-" & If(iRecs = 26, 2, 1) & "]C)"
                 .Range("N" & lRow).Font.Bold = True
 
                 .HorizontalPageBreaks.Add(lRow)

@@ -71,6 +71,7 @@ Partial Public Class frmWait
             wb.SaveDocument(sFile)
 
             Export_PDF(wb, Replace(sFile, ".xlsx", ".pdf"), True, "Create_New_Blank_AdangalSet")
+            wb.Dispose()
         End Try
     End Sub
 
@@ -166,10 +167,12 @@ Partial Public Class frmWait
 
             PG.Value1 = PG.Maximum
 
-            lblStatus.Text = sType & " Adangal Book Created Successfully !"
+            If Not Me.blnExit Then
+                lblStatus.Text = sType & " Adangal Book Created Successfully !"
 
-            If blnMsg = True Then
-                Msg(sType & " Adangal Book Created Successfully !", False, "", True)
+                If blnMsg = True Then
+                    Msg(sType & " Adangal Book Created Successfully !", False, "", True)
+                End If
             End If
 
         Catch ex As Exception
@@ -315,7 +318,11 @@ Partial Public Class frmWait
             cDB.UpdateDB("Delete from OnlineDataN", CN, True)
 
             Dim cmdExcel As System.Data.Common.DbCommand = cnExcel.CreateCommand() : cmdExcel.CommandText = "Select * FROM [AReg_New$] "
-            dt.Load(cmdExcel.ExecuteReader())
+            Try
+                dt.Load(cmdExcel.ExecuteReader())
+            Finally
+                cnExcel.Close()
+            End Try
 
             CopyToAccess(dt, "OnlineDataN")
 
@@ -359,7 +366,11 @@ Partial Public Class frmWait
             Dim dtExcel As New DataTable
 
             Dim cmdExcel As System.Data.Common.DbCommand = cnExcel.CreateCommand() : cmdExcel.CommandText = "Select * FROM [Chitta_New$] "
-            dt.Load(cmdExcel.ExecuteReader())
+            Try
+                dt.Load(cmdExcel.ExecuteReader())
+            Finally
+                cnExcel.Close()
+            End Try
             CopyToAccess(dt, "OnlineChittaN")
 
             ' After import, a generation code of 0 is stored as 2.

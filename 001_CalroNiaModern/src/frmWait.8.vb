@@ -251,6 +251,7 @@ Partial Public Class frmWait
 								strHead1 = "-Punchai-Maanavari-"
 							End If
 
+							bytPgDiff = 0
 							If intBRow > intNoOfLines Then
 								If blnShowTot Then
 									' intBRow has run past the page end. Stepping back by the
@@ -401,7 +402,6 @@ Partial Public Class frmWait
 						' The heading takes a page line of its own, so the record is written one
 						' row lower.
 						If blnShowRecHead Then
-							xlSheet.Range("B" & intRowIdx).Font.Name = "Diamond"
 							xlSheet.Range("B" & intRowIdx).Font.Size = 12
 							xlSheet.Range("B" & intRowIdx).Font.Bold = True
 							xlSheet.Range("B" & intRowIdx).Alignment.Horizontal = SpreadsheetHorizontalAlignment.Left
@@ -547,7 +547,6 @@ Partial Public Class frmWait
 								' at the top of the new page with a continuation marker.
 								If intBRow = intNoOfLines * intExEnd + 1 Then
 									If blnShowRecHead Then
-										xlSheet.Range("B" & intRowIdx).Font.Name = "Diamond"
 										xlSheet.Range("B" & intRowIdx).Font.Size = 12
 										xlSheet.Range("B" & intRowIdx).Font.Bold = True
 										xlSheet.Range("B" & intRowIdx).Font.Italic = True
@@ -709,6 +708,7 @@ Partial Public Class frmWait
 
 								xlSheet.Calculate()
 								If Val(xlSheet.Range("D" & lngADCount).Value.ToString) <= 0 Then
+									xlSheet.Range("B" & lngADCount & ":E" & lngADCount).ClearContents()
 								Else
 									xlSheet.Range("A" & lngADCount & ":E" & lngADCount).Font.Bold = True
 									xlSheet.Range("A" & lngADCount & ":E" & lngADCount).Font.Italic = True
@@ -755,6 +755,7 @@ Partial Public Class frmWait
 					' With group breaks on, a group's partly used page is closed with a total and
 					' the cursor moves to the next page start. The next group then never shares a
 					' page.
+					If intBRow > 0 Then bytPgDiff = intNoOfLines - intBRow + 1 Else bytPgDiff = 0
 					If bytPgDiff > 0 And blnCls_Grp_BrCheck Then
 						If blnShowTot Then
 							bytPgDiff = intNoOfLines - intBRow + 1
