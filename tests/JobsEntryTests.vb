@@ -3,7 +3,7 @@ Imports NUnit.Framework
 Imports Telerik.WinControls.UI
 Imports CalroNia.Modern
 
-' Jobs 1-5 of issue 14 (Adangal entry, certificates, bills, Adangal abstract, Adangal export options), each
+' The entry jobs (Adangal entry, certificates, bills, Adangal abstract, Adangal export options), each
 ' started from the main window as a user starts it, on a village made and opened through the village set-up.
 <TestFixture>
 Public Class JobsEntryTests

@@ -4,7 +4,7 @@ Imports NUnit.Framework
 Imports CalroNia.Modern
 Imports Telerik.WinControls.UI
 
-' The forms issue 9 adds (master lists, irusal dates, Chitta list, licence window, Tamil keyboard),
+' The master and side forms (master lists, irusal dates, Chitta list, licence window, Tamil keyboard),
 ' each opened from its caller in the program as a user opens it, on a village database made from the
 ' shipped schema. Every message box is answered; the steps inside a dialog run from a timer.
 <TestFixture>
