@@ -122,9 +122,9 @@ Partial Public Class frmWait
 
             pdfWrt = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New IO.FileStream(sFileName, IO.FileMode.Create))
 
-            ' Encryption has to be set before doc.Open(). The same password is used for user and
-            ' owner, and False selects the 40-bit key.
-            pdfWrt.SetEncryption(False, "calronia", "calronia", 16)
+            ' Encryption has to be set before doc.Open(). The same password, the pdf_password
+            ' setting, is used for user and owner, and True selects the 128-bit key.
+            pdfWrt.SetEncryption(True, ReadSetting("pdf_password", ""), ReadSetting("pdf_password", ""), 16)
 
             doc.Open()
 

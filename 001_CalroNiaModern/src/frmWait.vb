@@ -259,8 +259,9 @@ Partial Public Class frmWait
             ' FileMode.Create overwrites any earlier output of the same name.
             oWriter = PdfWriter.GetInstance(oPDF, New FileStream(sOutPDF, FileMode.Create))
             ' Only copying is permitted. AddPdf and AddPageNumber open their sources with the same
-            ' password, so the generated PDFs must be protected with it.
-            oWriter.SetEncryption(False, "calronia", "calronia", PdfWriter.AllowCopy)
+            ' password (the pdf_password setting), so the generated PDFs must be protected with it.
+            ' True selects the 128-bit key.
+            oWriter.SetEncryption(True, ReadSetting("pdf_password", ""), ReadSetting("pdf_password", ""), PdfWriter.AllowCopy)
             oPDF.Open()
 
             ' The progress value is a file count, not a percentage. For example, with 12 files the
@@ -323,7 +324,7 @@ Partial Public Class frmWait
             Dim fY As Single = cIni.IniRead(sINI, "Print", "Y", "800")
             Dim filebytes = File.ReadAllBytes(strSourcePDF)
 
-            Dim Pdfbytes = System.Text.Encoding.ASCII.GetBytes("calronia")
+            Dim Pdfbytes = System.Text.Encoding.ASCII.GetBytes(ReadSetting("pdf_password", ""))
 
             Dim fontBlack = FontFactory.GetFont("Arial", 12, iTextSharp.text.Font.BOLD, BaseColor.BLACK)
             Dim fontWhitw = FontFactory.GetFont("Arial", 120, iTextSharp.text.Font.NORMAL, BaseColor.YELLOW)
@@ -373,7 +374,7 @@ Partial Public Class frmWait
     ''' page's size.
     ''' </summary>
     Private Sub AddPdf(ByVal sInFilePath As String, ByRef oPdfDoc As Document, ByRef oPdfWriter As PdfWriter, Optional ByVal blnMerging As Boolean = False)
-        Dim Pdfbytes = System.Text.Encoding.ASCII.GetBytes("calronia")
+        Dim Pdfbytes = System.Text.Encoding.ASCII.GetBytes(ReadSetting("pdf_password", ""))
         Dim oPdf_Con As PdfContentByte = oPdfWriter.DirectContent
         Dim oPdfRead As New PdfReader(sInFilePath, Pdfbytes)
         Dim n As Integer
