@@ -189,6 +189,10 @@ Public Class Frm1ATests
         Assert.That(wa.Cells("K" & rPaddy).GetValue(Of Double), [Is].EqualTo(0.5))
         Assert.That(wa.Cells("H" & RowOf(wa, "D", "fUk;g[")).GetValue(Of Double), [Is].EqualTo(0.25))
         Assert.That(wa.Cells("K" & RowOf(wa, "F", "TOTAL")).GetValue(Of Double), [Is].EqualTo(1.5))
+        ' The year-to-date season block: paddy's August first Bogam in H, its July second Bogam in J.
+        Dim rAsOn = RowOf(wa, "D", "bey;", RowOf(wa, "D", "ehsJ tiu rhFgo bjhFg;g[ tptuk;"))
+        Assert.That(wa.Cells("H" & rAsOn).GetValue(Of Double), [Is].EqualTo(0.5))
+        Assert.That(wa.Cells("J" & rAsOn).GetValue(Of Double), [Is].EqualTo(0.125))
     End Sub
 
 #Region "Helpers"

@@ -346,7 +346,8 @@ Partial Public Class frm1A
 						If cDB.FieldExists(BogamData, "1Src") Then .Range("H" & lRow).SetValueFromText(cGen.TrimQ(BogamData.Rows(RI).Item("1Src"), False, True))
 						'2 nd Season
 						If cDB.FieldExists(BogamData, "2Src") Then .Range("J" & lRow).SetValueFromText(cGen.TrimQ(BogamData.Rows(RI).Item("2Src"), False, True))
-						.Range("H" & lRow).SetValueFromText(cGen.TrimQ(BogamData.Rows(RI).Item("CropTot"), False, True))
+						' The crop total stands in H only when the crosstab has no season column.
+						If SumFields = "" Then .Range("H" & lRow).SetValueFromText(cGen.TrimQ(BogamData.Rows(RI).Item("CropTot"), False, True))
 
 						SrcSQl = "Select CropID, CropName, " & SumFields & " SrcIdx, Sum(Crop_Ext_Total) As CropTot From Qry_1A_Crop_Bogam_Src_CrossTab " &
 							 "Where CropID > 0 "
