@@ -107,7 +107,7 @@ Public Class frmThandal
             smRow = New GridViewSummaryRowItem
             ' N2 shows two decimals and N0 rounds to whole numbers. Under en-US culture, 1234.5
             ' shows as "  1,234.50" and "  1,235".
-            smRow.Add(New GridViewSummaryItem("colTheervai", "  {0:N2}", GridAggregateFunction.Sum))
+            smRow.Add(New GridViewSummaryItem("colAmt", "  {0:N2}", GridAggregateFunction.Sum))
             smRow.Add(New GridViewSummaryItem("colTFine", "  {0:N2}", GridAggregateFunction.Sum))
             smRow.Add(New GridViewSummaryItem("colRounded", "  {0:N0}", GridAggregateFunction.Sum))
             .SummaryRowsBottom.Add(smRow)
@@ -141,7 +141,7 @@ Public Class frmThandal
         Me.Close()
     End Sub
     ''' <summary>
-    ''' True only when every numbered row has a nonzero colTheervai. Only the first failing row is
+    ''' True only when every numbered row has a nonzero colAmt. Only the first failing row is
     ''' reported.
     ''' </summary>
     Private Function SaveValidate() As Boolean
@@ -151,10 +151,10 @@ Public Class frmThandal
                 ' Val gives 0 for blank or non-numeric text, so rows without a serial number are
                 ' never checked. "12abc" counts as 12.
                 If Val(.Rows(I).Cells(0).Value) > 0 Then
-                    If Val(.Rows(I).Cells("colTheervai").Value) = 0 Then
+                    If Val(.Rows(I).Cells("colAmt").Value) = 0 Then
                         TamilMsg("jPh;it msit Fwpg;gplt[k;", MessageBoxButtons.OK, cGen.AppName)
                         ' Making the failing row current takes the user straight to the missing
-                        ' assessment.
+                        ' amount.
                         .Rows(I).IsCurrent = True
                         ' Exit Function returns the Boolean default, False, so the save is
                         ' stopped.
