@@ -169,6 +169,24 @@ Public Class MissingFormsTests
         Dim lPages = PdfCells(sPDF).Select(Function(l) String.Join(" | ", l.SkipWhile(Function(c) Not c.StartsWith("Patta No :@")).Where(Function(c) Not Regex.IsMatch(c, "^([12]|Raman|Selvi|Kumar|\?+)@")))).ToList()
         Assert.That(lPages(0), Does.Match("^Patta No :@[\d.]+ \| 12@"))
         Assert.That(lPages(0), [Is].EqualTo(lPages(1).Replace(" | 14@", " | 12@")))
+
+        ' With "Ticked Pattas" cleared the grid selects cells: the selected cell of patta 14's row exports that patta alone.
+        Answer(Sub() GetType(FrmMain).GetMethod("btnChitta_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(oMain, {Nothing, EventArgs.Empty}))
+        fList = CType(DefaultForm("FrmChittaDet"), FrmChittaDet)
+        Answer(Sub() fList.btnRefresh.PerformClick())
+        fList.chkTicked.Checked = False
+        fList.grdChitta.ClearSelection()
+        fList.grdChitta.Rows(2).Cells("OwnerNames").IsSelected = True
+        blnStarted = False
+        msgs = RunDialog(Sub() fList.btnExport.PerformClick(),
+                         Sub(frm)
+                             If blnStarted OrElse Not TypeOf frm Is frmWait Then Exit Sub
+                             blnStarted = True
+                             GetType(frmWait).GetMethod("cmdStart_Click", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(frm, {Nothing, EventArgs.Empty})
+                         End Sub)
+        fList.Close()
+        Assert.That(msgs, Has.None.Contains("Please").And.None.Contains("Problem"))
+        Assert.That(PdfCells(sPDF).Select(Function(l) l.SkipWhile(Function(c) Not c.StartsWith("Patta No :@")).ElementAt(1).Split("@"c)(0)), [Is].EqualTo({"14"}))
     End Sub
 
     <Test>

@@ -43,9 +43,9 @@ Public Class FrmChittaDet
         MousePointer(0)
     End Sub
 
-    ''' <summary>The number of rows chosen for the export, counted the way frmWait takes them.</summary>
+    ''' <summary>The ticked rows, or in cell-select mode the selected cells, chosen for the export the way frmWait takes them.</summary>
     Private Function ChosenRows() As Integer
-        If grdChitta.SelectionMode = GridViewSelectionMode.CellSelect Then Return grdChitta.SelectedRows.Count
+        If grdChitta.SelectionMode = GridViewSelectionMode.CellSelect Then Return grdChitta.SelectedCells.Count
         Return GetCheckedRows(grdChitta).Count
     End Function
 

@@ -104,15 +104,15 @@ Partial Public Class frmWait
 
                 ws.Cells("F1").Value = VillCode & "." & VillNameWithCode
 
-                ' In cell-select mode the grid's selected rows decide the export; otherwise the
-                ' checked rows do.
+                ' In cell-select mode the rows of the grid's selected cells decide the export;
+                ' otherwise the checked rows do.
                 If frmChittaDet.grdChitta.SelectionMode = GridViewSelectionMode.CellSelect Then
-                    Dim rC As Integer = frmChittaDet.grdChitta.SelectedRows.Count - 1
+                    Dim rC As Integer = frmChittaDet.grdChitta.SelectedCells.Count - 1
 
                     For i As Integer = 0 To rC
-                        PattaNo = frmChittaDet.grdChitta.SelectedRows(i).Cells("Patta_No").Value
-                        ' Several selected rows can share a patta number, and each patta is
-                        ' exported only once.
+                        PattaNo = frmChittaDet.grdChitta.SelectedCells(i).RowInfo.Cells("Patta_No").Value
+                        ' Several selected cells can share a row or a patta number, and each
+                        ' patta is exported only once.
                         If arrCurPatta.IndexOf(PattaNo) < 0 Then arrCurPatta.Add(PattaNo)
                         MousePointer(1)
                     Next

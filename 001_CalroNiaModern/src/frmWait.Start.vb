@@ -392,16 +392,16 @@ Partial Public Class frmWait
 
 
     ''' <summary>
-    ''' In cell-select mode this counts the grid's selected rows. Otherwise it counts the rows whose
-    ''' "select" cell is true.
+    ''' In cell-select mode this counts the rows that hold a selected cell. Otherwise it counts the
+    ''' rows whose "select" cell is true.
     ''' </summary>
     Function SelectedRows() As Integer
 
         Dim i As Integer
-        Dim j As Byte = 0
+        Dim j As Integer = 0
 
         If FrmChittaDet.grdChitta.SelectionMode = GridViewSelectionMode.CellSelect Then
-            j = FrmChittaDet.grdChitta.SelectedRows.Count
+            j = FrmChittaDet.grdChitta.SelectedCells.Select(Function(c) c.RowInfo.Index).Distinct().Count()
         Else
             For i = 0 To FrmChittaDet.grdChitta.RowCount - 1
                 If FrmChittaDet.grdChitta.Rows(i).Cells("select").Value Then

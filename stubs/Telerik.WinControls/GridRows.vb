@@ -129,6 +129,13 @@ Namespace Telerik.WinControls.UI
 
         Public ReadOnly Property ColumnInfo As GridViewDataColumn
 
+        ''' <summary>The row that holds the cell.</summary>
+        Public ReadOnly Property RowInfo As GridViewRowInfo
+            Get
+                Return New GridViewRowInfo(CType(_cell.DataGridView, RadGridView), _cell.OwningRow)
+            End Get
+        End Property
+
         ''' <summary>
         ''' The cell's value. Text written to a number or date column is kept as that type, as the
         ''' editor would; text that does not convert is kept as it is.
@@ -307,6 +314,14 @@ Namespace Telerik.WinControls.UI
 
         Friend Sub New(rows As IList(Of GridViewRowInfo))
             MyBase.New(rows)
+        End Sub
+    End Class
+
+    Public Class GridViewSelectedCellsCollection
+        Inherits ReadOnlyCollection(Of GridViewCellInfo)
+
+        Friend Sub New(cells As IList(Of GridViewCellInfo))
+            MyBase.New(cells)
         End Sub
     End Class
 

@@ -1,5 +1,5 @@
 ' Stand-in for Telerik UI for WinForms: RadGridView, built on the stock DataGridView. Its Columns,
-' Rows, CurrentRow and SelectedRows are views of the stock grid's; its events carry the grid's
+' Rows, CurrentRow, SelectedRows and SelectedCells are views of the stock grid's; its events carry the grid's
 ' own argument types; what a CellFormatting or ViewCellFormatting handler sets on a cell element
 ' goes into the style the stock grid paints that cell with; summary rows show as a line under the
 ' grid, each value under its column.
@@ -176,24 +176,29 @@ Namespace Telerik.WinControls.UI
             End Set
         End Property
 
-        ''' <summary>The selected data rows in row order; in cell-select mode, the rows that hold a selected cell.</summary>
+        ''' <summary>The selected data rows in row order; none in cell-select mode, where cells are selected and rows are not.</summary>
         Public Shadows ReadOnly Property SelectedRows As GridViewSelectedRowsCollection
             Get
                 Dim indexes As New SortedSet(Of Integer)
-                If MyBase.SelectionMode = DataGridViewSelectionMode.CellSelect Then
-                    For Each c As DataGridViewCell In SelectedCells
-                        indexes.Add(c.RowIndex)
-                    Next
-                Else
-                    For Each r As DataGridViewRow In MyBase.SelectedRows
-                        indexes.Add(r.Index)
-                    Next
-                End If
+                For Each r As DataGridViewRow In MyBase.SelectedRows
+                    indexes.Add(r.Index)
+                Next
                 Dim list As New List(Of GridViewRowInfo)
                 For Each i As Integer In indexes
                     If i >= 0 AndAlso Not MyBase.Rows(i).IsNewRow Then list.Add(New GridViewRowInfo(Me, MyBase.Rows(i)))
                 Next
                 Return New GridViewSelectedRowsCollection(list)
+            End Get
+        End Property
+
+        ''' <summary>The selected cells of the data rows, in row order and then column order.</summary>
+        Public Shadows ReadOnly Property SelectedCells As GridViewSelectedCellsCollection
+            Get
+                Dim list As New List(Of GridViewCellInfo)
+                For Each c As DataGridViewCell In MyBase.SelectedCells.Cast(Of DataGridViewCell)().OrderBy(Function(x) x.RowIndex).ThenBy(Function(x) x.ColumnIndex)
+                    If c.RowIndex >= 0 AndAlso Not MyBase.Rows(c.RowIndex).IsNewRow Then list.Add(New GridViewCellInfo(Columns(c.ColumnIndex), c))
+                Next
+                Return New GridViewSelectedCellsCollection(list)
             End Get
         End Property
 
