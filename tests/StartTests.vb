@@ -123,7 +123,10 @@ Public Class StartTests
         Make("101", "Puthur", "Salem", "Salem")
         Exec("Update Tbl_Pref Set FromMon = 1")
         Exec("Insert Into Tbl_Adangal (G_No, SFNo, SubDiv, SF_No, LType, Ext, LClass, PattaNo, VillNo, WaterRes) Values (5, '5', '1', '5/1', 3, 0.5, 1, '', 0, 'fl;olk; 0.050, bfhl;lif 0.100')")
+        Exec("Insert Into OnlineData (E_SFNo, E_SF_No, E_LandType) Values ('5', '5/1', 'g[d;ir'), ('6', '6', 'g[d;ir')")
         Open("101")
+        ' Imported lines whose IDX starts at 1 are numbered by it.
+        Assert.That(Value("Select Min(E_SeqNo) & ',' & Max(E_SeqNo) from OnlineData"), [Is].EqualTo("1,2"))
         Dim sYr = CStr(Val(Fasli) + 590)
         Assert.That(Value("Select MIdx & ',' & Yr from Tbl_Mon Where Monthh = 1"), [Is].EqualTo("1," & sYr))
         Assert.That(Value("Select MIdx & ',' & Yr from Tbl_Mon Where Monthh = 12"), [Is].EqualTo("12," & sYr))

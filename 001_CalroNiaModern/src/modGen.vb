@@ -441,9 +441,9 @@ Partial Module modGen
         If drV IsNot Nothing Then
             ' sVal is one less than the lowest IDX, so renumbering starts at 1. With a first IDX
             ' of 101, sVal is 100 and IDX 105 gets E_SeqNo 5. When the first IDX is 1, sVal is 0
-            ' and no rows change.
+            ' and E_SeqNo takes IDX as it is.
             sVal = Val(drV("IDX")) - 1
-            If sVal > 0 Then
+            If sVal >= 0 Then
                 ' Only rows still at 0 are renumbered, so numbers set on an earlier run are kept.
                 strSql = "Update OnlineData set E_SeqNo = IDX - " & sVal & " where E_SeqNo = 0"
                 cDB.UpdateDB(strSql, CN, True)
