@@ -111,6 +111,9 @@ Public Class StartTests
         Start()
         Make("101", "Lebbaikudikadu", "Jayankondam", "Thiruvur", sNameT:="லெப்பைக்குடிக்காடு", sTalukT:="ஜெயங்கொண்டம்", sDistrictT:="திருவூர்")
         Assert.That(Value("Select Village & '|' & Taluk & '|' & District from Tbl_Vill Where VillCode = '101'"), [Is].EqualTo("byg;igf;Fof;fhL|b$aA;bfhz;lk;|jpUt{u;"))
+        ' The long u after ட keeps its own code, as after த.
+        Make("102", "Kudur", "Jayankondam", "Thiruvur", sNameT:="கூடூர்")
+        Assert.That(Value("Select Village from Tbl_Vill Where VillCode = '102'"), [Is].EqualTo("TL]u;"))
     End Sub
 
     ''' <summary>

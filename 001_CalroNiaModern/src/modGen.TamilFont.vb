@@ -162,7 +162,7 @@ Partial Module modGen
         strAscii = strAscii.Replace("டி", "o")
         strAscii = strAscii.Replace("டீ", "O")
         strAscii = strAscii.Replace("டு", "L")
-        strAscii = strAscii.Replace("டூ", "L")
+        strAscii = strAscii.Replace("டூ", "L]")
         strAscii = strAscii.Replace("டெ", "bl")
         strAscii = strAscii.Replace("டே", "Bl")
         strAscii = strAscii.Replace("டை", "il")
