@@ -91,9 +91,15 @@ Public Class LanbeTraTests
         IO.File.WriteAllText(sDir & "src/inner/two.txt", "2")
         cZip.ZipIT_New(sDir & "pack.zip", sDir & "src", "*.*", "", "pass")
         cZip.UnZipIT_New(sDir & "pack.zip", sDir & "out", "pass")
-        Assert.That(IO.File.ReadAllText(sDir & "out/two.txt"), [Is].EqualTo("2"))
+        Assert.That(IO.File.ReadAllText(sDir & "out/inner/two.txt"), [Is].EqualTo("2"))
         cZip.UnZipIT_New(sDir & "pack.zip", sDir & "one", "pass", "one.txt")
         Assert.That(IO.Directory.GetFiles(sDir & "one").Select(Function(f) IO.Path.GetFileName(f)), [Is].EqualTo({"one.txt"}))
+        ' Same-named files in two subfolders are both kept.
+        IO.Directory.CreateDirectory(sDir & "src/other")
+        IO.File.WriteAllText(sDir & "src/other/two.txt", "3")
+        cZip.ZipIT_New(sDir & "both.zip", sDir & "src", "*.txt")
+        cZip.UnZipIT_New(sDir & "both.zip", sDir & "both")
+        Assert.That(IO.File.ReadAllText(sDir & "both/other/two.txt"), [Is].EqualTo("3"))
     End Sub
 
     <Test>

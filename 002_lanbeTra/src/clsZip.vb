@@ -23,10 +23,11 @@ Public Class clsZip
             ' added next.
             zipArchive.Password = sZipPassword
             If blnEncryption Then zipArchive.Encryption = Ionic.Zip.EncryptionAlgorithm.WinZipAes256
-            ' With False, subfolder paths are dropped and every file lands directly under
-            ' sFolderName. Same-named files from different subfolders therefore map to the same
-            ' entry name.
-            zipArchive.AddFiles(Directory.GetFiles(sFolderAdd2Zip, sFilePattern, SearchOption.AllDirectories), False, sFolderName)
+            ' Each file lands under sFolderName in its own subfolder below sFolderAdd2Zip, so
+            ' same-named files from different subfolders keep their own entries.
+            For Each sFile As String In Directory.GetFiles(sFolderAdd2Zip, sFilePattern, SearchOption.AllDirectories)
+                zipArchive.AddFile(sFile, Path.Combine(sFolderName, Path.GetDirectoryName(sFile).Substring(sFolderAdd2Zip.TrimEnd("\"c, "/"c).Length).TrimStart("\"c, "/"c)))
+            Next
             zipArchive.Save(sZipFileName)
         End Using
     End Sub
